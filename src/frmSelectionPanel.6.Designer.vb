@@ -1,0 +1,4 @@
+Partial Class frmSelectionPanel
+    Inherits System.Windows.Forms.Form
+
+End Class
