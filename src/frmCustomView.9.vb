@@ -6,15 +6,6 @@ Partial Public Class frmCustomView
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Doubles every "]" so the column name can sit inside [ ] delimiters, e.g. a]b becomes a]]b
-    ''' and is written as [a]]b]. ComboBox1 must have a selected item, or SelectedItem.ToString
-    ''' throws.
-    ''' </summary>
-    Private Function ColumnName() As String
-        Return ComboBox1.SelectedItem.ToString.Replace("]", "]]")
-    End Function
-
-    ''' <summary>
     ''' Runs the time-of-day search chosen in ComboBox2, shows the rows in the paged grid, saves the
     ''' query text as binary to the settings file, then decodes it back into txthidecustom. The
     ''' outer Catch is empty, so a failure outside the inner Try blocks, such as ComboBox2 having no

@@ -133,7 +133,7 @@ Partial Public Class frmSelectionPanel
             If txthidecnn.Text = "" Then
 
                 Show()
-                Dim frm As New frmLogin
+                Dim frm As New frmlogin1
                 frm.ShowDialog(Me)
                 Call convert_at_load()
                 Timer1.Start()
