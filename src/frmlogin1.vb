@@ -201,6 +201,7 @@ Public Class frmlogin1
                 cboData.Items.Clear()
 
                 controls_hide()
+                cboData.Items.Add(readers(0))
                 While readers.Read
                     cboData.Items.Add(readers(0))
                 End While
@@ -258,7 +259,7 @@ Public Class frmlogin1
 
                 cboData.Items.Clear()
                 controls_hide()
-
+                cboData.Items.Add(readers(0))
 
                 While readers.Read
                     cboData.Items.Add(readers(0))
@@ -794,7 +795,7 @@ Public Class frmlogin1
     Private Sub btnCurrentDb_Click_1(sender As System.Object, e As System.EventArgs) Handles btnCurrentDb.Click
         Try
 
-            Dim file_cnn As String = "Connection\My settings\PROETUSQL_Cnn.ini"
+            Dim file_cnn As String = "My settings\Cfg\NORVEDEX_Cnn.ini"
             If Not file_cnn Is Nothing Then
                 Using b As New System.IO.StreamReader(file_cnn)
                     Dim _a_line As String
