@@ -12,11 +12,3 @@ End Class
 Public Class frmHello
     Inherits Form
 End Class
-Module Web_update
-    Sub Main()
-    End Sub
-End Module
-Module Web_Update_AtLoad
-    Sub Main()
-    End Sub
-End Module
