@@ -1,7 +1,7 @@
 Imports System.Threading
 Imports System.Collections.Concurrent
 Imports System.Reflection
-Imports MySql.Data.MySqlClient
+Imports MySqlConnector
 
 ' Shared test kit: one UI thread for every form, answers for modal message boxes and dialogs,
 ' MariaDB access, and the login through the real frmlogin1.
@@ -116,7 +116,7 @@ Public Module Maria
     Public Const Password As String = "Sa-pass1"
 
     Private Function Open(Optional db As String = "") As MySqlConnection
-        Dim con As New MySqlConnection("Server=127.0.0.1;Port=3306;Uid=" & User & ";Pwd=" & Password & ";Database=" & db & ";SslMode=None;Allow User Variables=true")
+        Dim con As New MySqlConnection("Server=127.0.0.1;Port=3306;Uid=" & User & ";Pwd=" & Password & ";Database=" & db & ";SslMode=None;AllowUserVariables=true")
         con.Open()
         Return con
     End Function
