@@ -97,7 +97,6 @@ Partial Public Class frmSelectionPanel
             DefaultToolStripMenuItem.Checked = False
             WhiteToolStripMenuItem.Checked = False
             LightGreenToolStripMenuItem.Checked = False
-            LightYellowToolStripMenuItem.Checked = False
             FloralWhiteToolStripMenuItem.Checked = False
             LightBlueToolStripMenuItem.Checked = False
             SkyBlueToolStripMenuItem.Checked = False

@@ -408,6 +408,7 @@ Partial Class frmSelectionPanel
         Me.StatusStrip6.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel7, Me.ToolStripDropDownButton9, Me.ToolStripSplitButton1})
         Me.StatusStrip6.Location = New System.Drawing.Point(3, 14)
         Me.StatusStrip6.Name = "StatusStrip6"
+        Me.StatusStrip6.Padding = New System.Windows.Forms.Padding(1, 0, 1, 0)
         Me.StatusStrip6.Size = New System.Drawing.Size(106, 51)
         Me.StatusStrip6.SizingGrip = False
         Me.StatusStrip6.TabIndex = 93
@@ -672,6 +673,7 @@ Partial Class frmSelectionPanel
         Me.StatusStrip7.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripStatusLabel8, Me.ToolStripDropDownButton4, Me.ToolStripStatusLabel10, Me.ToolStripStatusLabel11, Me.ToolStripSplitButton5})
         Me.StatusStrip7.Location = New System.Drawing.Point(3, 14)
         Me.StatusStrip7.Name = "StatusStrip7"
+        Me.StatusStrip7.Padding = New System.Windows.Forms.Padding(1, 0, 1, 0)
         Me.StatusStrip7.Size = New System.Drawing.Size(123, 51)
         Me.StatusStrip7.SizingGrip = False
         Me.StatusStrip7.TabIndex = 93
