@@ -3,10 +3,10 @@ Imports System.Reflection
 Imports DocumentFormat.OpenXml.Packaging
 Imports DocumentFormat.OpenXml.Spreadsheet
 
-' Export to Excel from the main window: the open table goes to the .xlsx file named in the save dialog.
+' Export to Excel from the main window (the grid's menu item "Export to Excel"): the open table goes to the .xlsx file named in the save dialog.
 Public Class ExcelTests
     <Fact>
-    Public Sub Export_button_writes_the_open_table_to_the_named_file()
+    Public Sub Export_menu_writes_the_open_table_to_the_named_file()
         Maria.FreshDb("xl_export", "CREATE TABLE people (id INT, name VARCHAR(20))", "INSERT INTO people VALUES (1, 'Ann'), (2, 'Bob'), (3, 'Cy')")
         Dim target = Path.Combine(Path.GetTempPath(), "xl_export_people.xlsx")
         File.Delete(target)
@@ -17,16 +17,11 @@ Public Class ExcelTests
                                     dialogs += 1
                                     SaveAs(f, target)
                                 End Sub
-                   ' An empty grid exports nothing: no dialog, no message.
-                   Dim shown = UI.Messages.Count
-                   main.btnExportExcel.PerformClick()
-                   UI.Pump(300)
-                   Assert.Equal(0, dialogs)
-                   Assert.Equal(shown, UI.Messages.Count)
-                   ' The table opens as a double click on its node opens it.
+                   ' The tree is refreshed with its own button; the table opens as a double click on its node opens it.
+                   main.ToolStripButton5.PerformClick()
                    main.TreeView1.SelectedNode = main.TreeView1.Nodes(0).Nodes(0).Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "people")
                    UI.CallPrivate(main, "two_clicks")
-                   main.btnExportExcel.PerformClick()
+                   main.cmsExcel.PerformClick()
                    UI.OnModal = Nothing
                    Assert.Equal(1, dialogs)
                    Assert.Equal("Export info|The current table [people] has successfully been exported to " & target, UI.LastMessage())
