@@ -80,9 +80,10 @@ Public Module UI
             Seen.Add(f)
             If f.GetType.Name = "MessageBoxForm" Then
                 Messages.Add(f.Text & "|" & MessageText(f))
-                Dim buttons = FieldsOf(Of Button)(f).Where(Function(b) b IsNot Nothing AndAlso b.Visible).ToList()
-                Dim pick = buttons.FirstOrDefault(Function(b) b.DialogResult = Reply)
-                f.DialogResult = If(pick IsNot Nothing, Reply, If(buttons.Any, buttons(0).DialogResult, DialogResult.OK))
+                Dim buttons = FieldsOf(Of Button)(f).Concat(FieldsOf(Of Button())(f).Where(Function(a) a IsNot Nothing).SelectMany(Function(a) a)) _
+                    .Where(Function(b) b IsNot Nothing AndAlso b.Visible).ToList()
+                Dim pick = If(buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = Reply.ToString), buttons.FirstOrDefault())
+                If pick IsNot Nothing Then pick.PerformClick() Else f.DialogResult = DialogResult.OK
             ElseIf OnModal IsNot Nothing Then
                 OnModal(f)
             End If
@@ -103,6 +104,14 @@ Public Module UI
     Public Function LastMessage() As String
         Return If(Messages.Count = 0, "", Messages(Messages.Count - 1))
     End Function
+
+    ' Answers Mono's open or save dialog as a user does: types the file name and presses its button.
+    Public Sub AnswerFileDialog(f As Form, fileName As String)
+        Const all = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+        Dim dlg = f.GetType.GetField("owner", all).GetValue(f)
+        CType(GetType(FileDialog).GetField("fileNameComboBox", all).GetValue(dlg), ComboBox).Text = fileName
+        CType(GetType(FileDialog).GetField("openSaveButton", all).GetValue(dlg), Button).PerformClick()
+    End Sub
 
     ' Calls a member of the program that its own code calls but that is not visible to tests.
     Public Function CallPrivate(target As Object, name As String, ParamArray args() As Object) As Object
@@ -174,4 +183,13 @@ Public Module Session
         UI.Pump(500)
         Return main
     End Function
+
+    ' On the UI thread: refreshes the main window's tree with its button and opens the table as a
+    ' double click on its node does.
+    Public Sub OpenTable(main As frmSelectionPanel, table As String)
+        main.ToolStripButton5.PerformClick()
+        main.TreeView1.SelectedNode = main.TreeView1.Nodes(0).Nodes(0).Nodes.Cast(Of TreeNode).First(Function(n) n.Text = table)
+        UI.CallPrivate(main, "two_clicks")
+        UI.Pump(200)
+    End Sub
 End Module

@@ -13,6 +13,8 @@ Public Class UpdateTests
         Source("99.1" & vbLf & "http://localhost/get")
         Maria.FreshDb("up_newer", "CREATE TABLE t (id INT PRIMARY KEY)")
         UI.Run(Sub()
+                   ' The check runs when the main window loads the table opened last.
+                   Session.OpenTable(Session.MainWindow("up_newer"), "t")
                    Dim main = Session.MainWindow("up_newer")
                    Assert.True(main.btn.Visible)
                    main.btn.PerformClick()
@@ -25,6 +27,7 @@ Public Class UpdateTests
         Source("0.9")
         Maria.FreshDb("up_older", "CREATE TABLE t (id INT PRIMARY KEY)")
         UI.Run(Sub()
+                   Session.OpenTable(Session.MainWindow("up_older"), "t")
                    Dim main = Session.MainWindow("up_older")
                    Assert.False(main.btn.Visible)
                    Web_update.Main()
