@@ -797,9 +797,9 @@ Public Class frmchart
     End Sub
     Private Sub Chart1_PostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataVisualization.Charting.ChartPaintEventArgs)
 
-        ' Rings are drawn only while the series named "ser" is being painted. Every other series
+        ' Rings are drawn only while the series named "Series1" is being painted. Every other series
         ' returns straight away.
-        If Not TypeOf e.ChartElement Is DataVisualization.Charting.Series OrElse DirectCast(e.ChartElement, DataVisualization.Charting.Series).Name <> "ser" Then
+        If Not TypeOf e.ChartElement Is DataVisualization.Charting.Series OrElse DirectCast(e.ChartElement, DataVisualization.Charting.Series).Name <> "Series1" Then
             Return
         End If
         Dim s = e.Chart.Series(0)
@@ -878,7 +878,7 @@ Public Class frmchart
             End With
             'add Title end
             'legend custom 
-            Dim legend As DataVisualization.Charting.Legend = Chart1.Legends(0)
+            Dim legend As DataVisualization.Charting.Legend = Chart1.Legends.Add("Legend1")
 
             With legend
                 .BackColor = Color.Wheat
