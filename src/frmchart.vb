@@ -20,14 +20,14 @@ Public Class frmchart
         txthidetable.Visible = False 'hide textbox
         txthidetable1.Visible = False 'hide textbox
 
-        ' ToArray binds a copy of the array. The two trailing Nothing entries appear as blank
+        ' ToArray binds a copy of the array. The two trailing empty entries appear as blank
         ' items after "Area".
-        Dim vararraycbo() As String = {"Column", "Pie", "Funnel", "Bar", "Pyramid", "Line", "Area", Nothing, Nothing}
+        Dim vararraycbo() As String = {"Column", "Pie", "Funnel", "Bar", "Pyramid", "Line", "Area", "", ""}
         ComboBox3.DataSource = vararraycbo.ToArray
 
         ' The Integer literals are converted to strings such as "10". The cbo methods put this
         ' text straight after TOP, so a blank entry leaves no row count in the query.
-        Dim vararraycbotop() As String = {10, 20, 50, 100, 250, 500, 1000, Nothing, Nothing}
+        Dim vararraycbotop() As String = {10, 20, 50, 100, 250, 500, 1000, "", ""}
         cbotop.DataSource = vararraycbotop.ToArray
         ' Checking "All" first runs RadioButton4_CheckedChanged, which disables cbotop until
         ' "Only" is chosen.
