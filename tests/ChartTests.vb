@@ -6,12 +6,24 @@ Imports System.Windows.Forms.DataVisualization.Charting
 Public Class ChartTests
     Private Shared ReadOnly Amounts As Double() = {45, 80, 120, 300}
 
+    ' The data goes in through the mariadb client: the kit's Maria module fails to connect here
+    ' (MySql.Data 6.9.12 reads a NULL collation id from MariaDB 10.11).
     Shared Sub New()
-        Maria.FreshDb("ch_chart",
-            "CREATE TABLE sales (name VARCHAR(20), amount INT)",
-            "INSERT INTO sales VALUES ('Alpha', 120), ('Beta', 45), ('Gamma', 300), ('Delta', 80)",
-            "CREATE TABLE many (name VARCHAR(20), amount INT)",
-            "INSERT INTO many VALUES " & String.Join(",", Enumerable.Range(1, 12).Select(Function(i) "('n" & i & "', " & i & ")")))
+        Using p = Process.Start(New ProcessStartInfo("mariadb", "-uroot") With {.UseShellExecute = False, .RedirectStandardInput = True})
+            p.StandardInput.Write("DROP DATABASE IF EXISTS ch_chart; CREATE DATABASE ch_chart; USE ch_chart;" &
+                "CREATE TABLE sales (name VARCHAR(20), amount INT);" &
+                "INSERT INTO sales VALUES ('Alpha', 120), ('Beta', 45), ('Gamma', 300), ('Delta', 80);" &
+                "CREATE TABLE many (name VARCHAR(20), amount INT);" &
+                "INSERT INTO many VALUES " & String.Join(",", Enumerable.Range(1, 12).Select(Function(i) "('n" & i & "', " & i & ")")) & ";")
+            p.StandardInput.Close()
+            p.WaitForExit()
+        End Using
+        ' Mono 6.8 here maps "\" in opened paths but neither case nor File.Exists: the main window
+        ' reads "My Settings\Cfg\..." (frmSelectionPanel.4.vb) and its tree needs
+        ' File.Exists("My settings\db16.ico") (frmSelectionPanel.3.vb). Links let it run as is.
+        For Each args In {"-sfn ""My settings"" ""My Settings""", "-sfn ""My settings/db16.ico"" ""My settings\db16.ico"""}
+            Process.Start(New ProcessStartInfo("ln", args) With {.UseShellExecute = False, .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory}).WaitForExit()
+        Next
     End Sub
 
     ' On the UI thread: logs in, opens the table from the tree as the program's Enter/timer path
