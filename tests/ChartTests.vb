@@ -18,12 +18,9 @@ Public Class ChartTests
             p.StandardInput.Close()
             p.WaitForExit()
         End Using
-        ' Mono 6.8 here maps "\" in opened paths but neither case nor File.Exists: the main window
-        ' reads "My Settings\Cfg\..." (frmSelectionPanel.4.vb) and its tree needs
-        ' File.Exists("My settings\db16.ico") (frmSelectionPanel.3.vb). Links let it run as is.
-        For Each args In {"-sfn ""My settings"" ""My Settings""", "-sfn ""My settings/db16.ico"" ""My settings\db16.ico"""}
-            Process.Start(New ProcessStartInfo("ln", args) With {.UseShellExecute = False, .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory}).WaitForExit()
-        Next
+        ' Mono 6.8 here maps "\" in opened paths but not their case, and the main window reads
+        ' "My Settings\Cfg\..." (frmSelectionPanel.4.vb): a link lets it run as is.
+        Process.Start(New ProcessStartInfo("ln", "-sfn ""My settings"" ""My Settings""") With {.UseShellExecute = False, .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory}).WaitForExit()
     End Sub
 
     ' On the UI thread: logs in, opens the table from the tree as the program's Enter/timer path
