@@ -20,14 +20,14 @@ Public Class frmchart
         txthidetable.Visible = False 'hide textbox
         txthidetable1.Visible = False 'hide textbox
 
-        ' ToArray binds a copy of the array. The two trailing Nothing entries appear as blank
+        ' ToArray binds a copy of the array. The two trailing empty entries appear as blank
         ' items after "Area".
-        Dim vararraycbo() As String = {"Column", "Pie", "Funnel", "Bar", "Pyramid", "Line", "Area", Nothing, Nothing}
+        Dim vararraycbo() As String = {"Column", "Pie", "Funnel", "Bar", "Pyramid", "Line", "Area", "", ""}
         ComboBox3.DataSource = vararraycbo.ToArray
 
         ' The Integer literals are converted to strings such as "10". The cbo methods put this
         ' text straight after TOP, so a blank entry leaves no row count in the query.
-        Dim vararraycbotop() As String = {10, 20, 50, 100, 250, 500, 1000, Nothing, Nothing}
+        Dim vararraycbotop() As String = {10, 20, 50, 100, 250, 500, 1000, "", ""}
         cbotop.DataSource = vararraycbotop.ToArray
         ' Checking "All" first runs RadioButton4_CheckedChanged, which disables cbotop until
         ' "Only" is chosen.
@@ -797,9 +797,9 @@ Public Class frmchart
     End Sub
     Private Sub Chart1_PostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataVisualization.Charting.ChartPaintEventArgs)
 
-        ' Rings are drawn only while the series named "ser" is being painted. Every other series
+        ' Rings are drawn only while the series named "Series1" is being painted. Every other series
         ' returns straight away.
-        If Not TypeOf e.ChartElement Is DataVisualization.Charting.Series OrElse DirectCast(e.ChartElement, DataVisualization.Charting.Series).Name <> "ser" Then
+        If Not TypeOf e.ChartElement Is DataVisualization.Charting.Series OrElse DirectCast(e.ChartElement, DataVisualization.Charting.Series).Name <> "Series1" Then
             Return
         End If
         Dim s = e.Chart.Series(0)
@@ -878,7 +878,7 @@ Public Class frmchart
             End With
             'add Title end
             'legend custom 
-            Dim legend As DataVisualization.Charting.Legend = Chart1.Legends(0)
+            Dim legend As DataVisualization.Charting.Legend = Chart1.Legends.Add("Legend1")
 
             With legend
                 .BackColor = Color.Wheat
