@@ -219,6 +219,7 @@ Public Class table_update
             txtlength.Clear()
             ComboBox1.Text = ""
             dgv1.Rows.Clear()
+            txtresult.Clear()
             btnAdd.Enabled = False
             txtcolumn.Enabled = False
             ComboBox1.Enabled = False
@@ -290,17 +291,17 @@ Public Class table_update
 
         If RadioButton1.Checked = True Then
             Dim add0 As String = txtpreview.Text
-            txtresult.Text = "USE " & txthidedatabase.Text & vbNewLine & "ALTER TABLE " & txtcurrenttable.Text & ""
+            txtresult.Text &= vbNewLine & "USE " & txthidedatabase.Text & vbNewLine & "ALTER TABLE " & txtcurrenttable.Text & ""
             txtresult.Text &= vbNewLine & "ADD " + add0.ToString
             txtpreview.Clear()
         ElseIf RadioButton2.Checked = True Then
             Dim remove0 As String = txtpreview.Text
-            txtresult.Text = "USE " & txthidedatabase.Text & vbNewLine & "ALTER TABLE " & txtcurrenttable.Text & ""
+            txtresult.Text &= vbNewLine & "USE " & txthidedatabase.Text & vbNewLine & "ALTER TABLE " & txtcurrenttable.Text & ""
             txtresult.Text &= vbNewLine & "DROP COLUMN " + remove0.ToString
             txtpreview.Clear()
         ElseIf RadioButton3.Checked = True Then
             Dim update0 As String = txtpreview.Text
-            txtresult.Text = "USE " & txthidedatabase.Text & vbNewLine & "ALTER TABLE " & txtcurrenttable.Text & ""
+            txtresult.Text &= vbNewLine & "USE " & txthidedatabase.Text & vbNewLine & "ALTER TABLE " & txtcurrenttable.Text & ""
             txtresult.Text &= vbNewLine & "ALTER COLUMN " + update0.ToString
             txtpreview.Clear()
         End If

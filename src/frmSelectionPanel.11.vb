@@ -478,11 +478,11 @@ Partial Public Class frmSelectionPanel
                    "____________________________________________" & vbCrLf & _
                              "For more help, please press F1")
         ToolTip1.SetToolTip(btnAddUser, _
-                "Change Server event" & vbCrLf & "Changes the current server to another different server." & vbCrLf & _
+                "Add User function" & vbCrLf & "Adds a new login and a user for it to the current database." & vbCrLf & _
                 "____________________________________________" & vbCrLf & _
                           "For more help, please press F1")
         ToolTip1.SetToolTip(btnDeleteUser, _
-                 "Change Database event" & vbCrLf & "Changes the current database to another different  database." & vbCrLf & _
+                 "Delete User function" & vbCrLf & "Deletes a user of the current database and its login." & vbCrLf & _
                  "____________________________________________" & vbCrLf & _
                            "For more help, please please press F1")
         ToolTip1.SetToolTip(btnAddDb, _
