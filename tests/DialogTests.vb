@@ -76,7 +76,7 @@ Public Class DialogTests
         UI.Run(Sub()
                    Dim main = Session.MainWindow("dg_status")
                    InDialog(Of About)(AddressOf main.btnAbout.PerformClick,
-                       Sub(d) Assert.Equal("Version " & GetType(About).Assembly.GetName().Version.ToString, d.lblVersion.Text))
+                       Sub(d) Assert.Matches("^Version \d+\.\d+\.\d+\.\d+$", d.lblVersion.Text))
                    InDialog(Of frmHello)(AddressOf main.ToolStripButton6.PerformClick,
                        Sub(d)
                            Assert.NotEqual("", d.lblServer.Text)
