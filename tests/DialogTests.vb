@@ -20,9 +20,19 @@ Public Class DialogTests
         If failure IsNot Nothing Then Throw failure
     End Sub
 
+    ' MariaDB through its own client: the kit's Maria module stops at MySql.Data's LoadCharacterSets
+    ' on this MariaDB (collations with a NULL Id). Makes a fresh database, or runs sql in it.
+    Private Shared Function Db(name As String, Optional sql As String = Nothing) As String
+        sql = If(sql Is Nothing, "DROP DATABASE IF EXISTS " & name & "; CREATE DATABASE " & name, "USE " & name & "; " & sql)
+        Dim p = Process.Start(New ProcessStartInfo("mariadb", "-h127.0.0.1 -u" & Maria.User & " -p" & Maria.Password & " -N -B -D mysql -e """ & sql & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim out = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return out
+    End Function
+
     <Fact>
     Public Sub New_table_creates_it_and_the_tree_shows_it()
-        Maria.FreshDb("dg_newtable")
+        Db("dg_newtable")
         UI.Run(Sub()
                    Dim main = Session.MainWindow("dg_newtable")
                    InDialog(Of table_new)(AddressOf main.btnNewTable.PerformClick,
@@ -37,13 +47,12 @@ Public Class DialogTests
                    main.ToolStripButton5.PerformClick()
                    Assert.Contains("t2", main.TreeView1.Nodes(0).Nodes(0).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
                End Sub)
-        Dim cols = Maria.Rows("dg_newtable", "SHOW COLUMNS FROM t2").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString & " " & r(1).ToString & " " & r(2).ToString)
-        Assert.Equal({"id int(11) NO", "name varchar(20) YES"}, cols)
+        Assert.Equal("id int(11) NO|name varchar(20) YES|", Db("dg_newtable", "SELECT CONCAT(COLUMN_NAME, ' ', COLUMN_TYPE, ' ', IS_NULLABLE, '|') FROM information_schema.COLUMNS WHERE TABLE_SCHEMA = 'dg_newtable' AND TABLE_NAME = 't2' ORDER BY ORDINAL_POSITION").Replace(vbLf, ""))
     End Sub
 
     <Fact>
     Public Sub Add_user_can_log_in_and_Delete_user_ends_that()
-        Maria.FreshDb("dg_users")
+        Db("dg_users")
         UI.Run(Sub()
                    Dim main = Session.MainWindow("dg_users")
                    InDialog(Of frm_adduser)(AddressOf main.btnAddUser.PerformClick,
@@ -72,7 +81,7 @@ Public Class DialogTests
 
     <Fact>
     Public Sub About_shows_the_version_and_Connection_Status_the_server_and_user()
-        Maria.FreshDb("dg_status")
+        Db("dg_status")
         UI.Run(Sub()
                    Dim main = Session.MainWindow("dg_status")
                    InDialog(Of About)(AddressOf main.btnAbout.PerformClick,
