@@ -1,8 +1,9 @@
 ' The main window's four small dialogs, each opened by its own button as a user opens it.
 Public Class DialogTests
-    ' On the UI thread: clicks the main window's button and lets act fill in and use the dialog
-    ' it opens; the dialog is closed afterwards.
-    Private Shared Sub InDialog(Of T As Form)(click As Action, act As Action(Of T))
+    ' On the UI thread: runs the main window's click handler (its buttons sit on panels a test
+    ' does not show, where PerformClick does nothing) and lets act fill in and use the dialog it
+    ' opens; the dialog is closed afterwards.
+    Private Shared Sub InDialog(Of T As Form)(main As frmSelectionPanel, handler As String, act As Action(Of T))
         Dim failure As Exception = Nothing
         Dim seen As Boolean = False
         UI.OnModal = Sub(f) f.BeginInvoke(Sub()
@@ -14,7 +15,7 @@ Public Class DialogTests
                                               End Try
                                               f.Close()
                                           End Sub)
-        click()
+        UI.CallPrivate(main, handler, main, EventArgs.Empty)
         UI.OnModal = Nothing
         Assert.True(seen)
         If failure IsNot Nothing Then Throw failure
@@ -35,7 +36,7 @@ Public Class DialogTests
         Db("dg_newtable")
         UI.Run(Sub()
                    Dim main = Session.MainWindow("dg_newtable")
-                   InDialog(Of table_new)(AddressOf main.btnNewTable.PerformClick,
+                   InDialog(Of table_new)(main, "btnNewTable_Click_1",
                        Sub(d)
                            d.txttable.Text = "t2"
                            d.NumericUpDown1.Value = 2
@@ -55,7 +56,7 @@ Public Class DialogTests
         Db("dg_users")
         UI.Run(Sub()
                    Dim main = Session.MainWindow("dg_users")
-                   InDialog(Of frm_adduser)(AddressOf main.btnAddUser.PerformClick,
+                   InDialog(Of frm_adduser)(main, "btnAddUser_Click",
                        Sub(d)
                            d.txtlogin.Text = "dg_user1"
                            d.txtpassword.Text = "Pa'ss1"
@@ -66,7 +67,7 @@ Public Class DialogTests
                    Session.LoginWindow("Pa'ss1", "dg_user1").Hide()
                    Assert.Equal("Login info|Connected: dg_user1", UI.LastMessage())
                    UI.Reply = DialogResult.Yes
-                   InDialog(Of frm_adduser)(AddressOf main.btnDeleteUser.PerformClick,
+                   InDialog(Of frm_adduser)(main, "btnDeleteUser_Click",
                        Sub(d)
                            Assert.Equal(2, d.TabControl1.SelectedIndex)
                            d.cboUser.SelectedItem = "dg_user1"
@@ -84,9 +85,9 @@ Public Class DialogTests
         Db("dg_status")
         UI.Run(Sub()
                    Dim main = Session.MainWindow("dg_status")
-                   InDialog(Of About)(AddressOf main.btnAbout.PerformClick,
+                   InDialog(Of About)(main, "Button2_Click_1",
                        Sub(d) Assert.Matches("^Version \d+\.\d+\.\d+\.\d+$", d.lblVersion.Text))
-                   InDialog(Of frmHello)(AddressOf main.ToolStripButton6.PerformClick,
+                   InDialog(Of frmHello)(main, "ToolStripButton6_Click_1",
                        Sub(d)
                            Assert.NotEqual("", d.lblServer.Text)
                            Assert.Equal("sa", d.lblUser.Text)
