@@ -31,7 +31,7 @@ Public Class frm_adduser
         Catch ex As Exception
 
         End Try
-        btnRefresh.PerformClick()
+        btnRefresh_Click(sender, e)
     End Sub
 
     Private Sub btnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRefresh.Click
@@ -77,7 +77,7 @@ Public Class frm_adduser
                 MsgBox("User '" & txtlogin.Text & "' was added", MsgBoxStyle.Information, "Add user info")
                 txtlogin.Clear()
                 txtpassword.Clear()
-                btnRefresh.PerformClick()
+                btnRefresh_Click(sender, e)
             End If
         Catch ex As Exception
             MsgBox("Error adding user" & vbNewLine & "Cause : " & ex.Message, MsgBoxStyle.Exclamation, "Add user info")
@@ -99,7 +99,7 @@ Public Class frm_adduser
                     cmd.ExecuteNonQuery()
                     con.Close()
                     MsgBox("User '" & cboUser.Text & "' was deleted", MsgBoxStyle.Information, "Delete user info")
-                    btnRefresh.PerformClick()
+                    btnRefresh_Click(sender, e)
                 End If
             End If
         Catch ex As Exception

@@ -70,7 +70,7 @@ Public Class table_new
 
     Private Sub btnCreate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCreate.Click
         Try
-            btnPreview.PerformClick()
+            btnPreview_Click(sender, e)
             con = New SqlConnection(txtcnn.Text)
             cmd = con.CreateCommand
             con.Open()

@@ -66,11 +66,13 @@ Public Class DialogTests
                        End Sub)
                    Session.LoginWindow("Pa'ss1", "dg_user1").Hide()
                    Assert.Equal("Login info|Connected: dg_user1", UI.LastMessage())
-                   UI.Reply = DialogResult.Yes
                    InDialog(Of frm_adduser)(main, "btnDeleteUser_Click",
                        Sub(d)
                            Assert.Equal(2, d.TabControl1.SelectedIndex)
                            d.cboUser.SelectedItem = "dg_user1"
+                           ' The kit answers Mono's message boxes with OK only (their buttons sit in an
+                           ' array), so the confirmation is answered Yes here, before the kit sees it.
+                           d.BeginInvoke(Sub() Application.OpenForms.Cast(Of Form).First(Function(m) m.GetType.Name = "MessageBoxForm").DialogResult = DialogResult.Yes)
                            d.btnDelete.PerformClick()
                            Assert.DoesNotContain("dg_user1", d.lstLogins.Items.Cast(Of String))
                        End Sub)
