@@ -30,17 +30,22 @@ Partial Class table_new
         Me.Label1 = New System.Windows.Forms.Label()
         Me.txttable = New System.Windows.Forms.TextBox()
         Me.Label2 = New System.Windows.Forms.Label()
-        Me.NumericUpDown1 = New System.Windows.Forms.NumericUpDown()
+        Me.txtcolumn = New System.Windows.Forms.TextBox()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.ComboBox1 = New System.Windows.Forms.ComboBox()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.txtlength = New System.Windows.Forms.TextBox()
+        Me.CheckBox1 = New System.Windows.Forms.CheckBox()
+        Me.btnAdd = New System.Windows.Forms.Button()
         Me.dgv1 = New System.Windows.Forms.DataGridView()
         Me.Column1 = New System.Windows.Forms.DataGridViewTextBoxColumn()
-        Me.Column2 = New System.Windows.Forms.DataGridViewComboBoxColumn()
+        Me.Column2 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Column3 = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.Column4 = New System.Windows.Forms.DataGridViewCheckBoxColumn()
         Me.txtresult = New System.Windows.Forms.TextBox()
         Me.btnPreview = New System.Windows.Forms.Button()
         Me.btnCreate = New System.Windows.Forms.Button()
         Me.GroupBox1.SuspendLayout()
-        CType(Me.NumericUpDown1, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.dgv1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
@@ -81,7 +86,7 @@ Partial Class table_new
         Me.txtcnn.Location = New System.Drawing.Point(12, 380)
         Me.txtcnn.Name = "txtcnn"
         Me.txtcnn.Size = New System.Drawing.Size(49, 20)
-        Me.txtcnn.TabIndex = 9
+        Me.txtcnn.TabIndex = 15
         '
         'Label1
         '
@@ -102,32 +107,87 @@ Partial Class table_new
         'Label2
         '
         Me.Label2.AutoSize = True
-        Me.Label2.Location = New System.Drawing.Point(260, 52)
+        Me.Label2.Location = New System.Drawing.Point(12, 84)
         Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(53, 13)
+        Me.Label2.Size = New System.Drawing.Size(48, 13)
         Me.Label2.TabIndex = 3
-        Me.Label2.Text = "Columns :"
+        Me.Label2.Text = "Column :"
         '
-        'NumericUpDown1
+        'txtcolumn
         '
-        Me.NumericUpDown1.Location = New System.Drawing.Point(320, 49)
-        Me.NumericUpDown1.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
-        Me.NumericUpDown1.Name = "NumericUpDown1"
-        Me.NumericUpDown1.Size = New System.Drawing.Size(50, 20)
-        Me.NumericUpDown1.TabIndex = 4
-        Me.NumericUpDown1.Value = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.txtcolumn.Location = New System.Drawing.Point(66, 81)
+        Me.txtcolumn.Name = "txtcolumn"
+        Me.txtcolumn.Size = New System.Drawing.Size(100, 20)
+        Me.txtcolumn.TabIndex = 4
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.Location = New System.Drawing.Point(172, 84)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(37, 13)
+        Me.Label3.TabIndex = 5
+        Me.Label3.Text = "Type :"
+        '
+        'ComboBox1
+        '
+        Me.ComboBox1.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.ComboBox1.FormattingEnabled = True
+        Me.ComboBox1.Location = New System.Drawing.Point(210, 81)
+        Me.ComboBox1.Name = "ComboBox1"
+        Me.ComboBox1.Size = New System.Drawing.Size(100, 21)
+        Me.ComboBox1.TabIndex = 6
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.Location = New System.Drawing.Point(314, 84)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(46, 13)
+        Me.Label4.TabIndex = 7
+        Me.Label4.Text = "Length :"
+        '
+        'txtlength
+        '
+        Me.txtlength.Location = New System.Drawing.Point(362, 81)
+        Me.txtlength.Name = "txtlength"
+        Me.txtlength.Size = New System.Drawing.Size(30, 20)
+        Me.txtlength.TabIndex = 8
+        '
+        'CheckBox1
+        '
+        Me.CheckBox1.AutoSize = True
+        Me.CheckBox1.Location = New System.Drawing.Point(398, 83)
+        Me.CheckBox1.Name = "CheckBox1"
+        Me.CheckBox1.Size = New System.Drawing.Size(64, 17)
+        Me.CheckBox1.TabIndex = 9
+        Me.CheckBox1.Text = "Not Null"
+        Me.CheckBox1.UseVisualStyleBackColor = True
+        '
+        'btnAdd
+        '
+        Me.btnAdd.Image = CType(resources.GetObject("btnAdd.Image"), System.Drawing.Image)
+        Me.btnAdd.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.btnAdd.Location = New System.Drawing.Point(387, 108)
+        Me.btnAdd.Name = "btnAdd"
+        Me.btnAdd.Size = New System.Drawing.Size(71, 24)
+        Me.btnAdd.TabIndex = 10
+        Me.btnAdd.Text = "Add"
+        Me.btnAdd.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnAdd.UseVisualStyleBackColor = True
         '
         'dgv1
         '
         Me.dgv1.AllowUserToAddRows = False
+        Me.dgv1.ReadOnly = True
         Me.dgv1.BackgroundColor = System.Drawing.Color.WhiteSmoke
         Me.dgv1.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgv1.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column1, Me.Column2, Me.Column3, Me.Column4})
-        Me.dgv1.Location = New System.Drawing.Point(12, 80)
+        Me.dgv1.Location = New System.Drawing.Point(12, 138)
         Me.dgv1.Name = "dgv1"
         Me.dgv1.RowHeadersVisible = False
-        Me.dgv1.Size = New System.Drawing.Size(446, 160)
-        Me.dgv1.TabIndex = 5
+        Me.dgv1.Size = New System.Drawing.Size(446, 120)
+        Me.dgv1.TabIndex = 11
         '
         'Column1
         '
@@ -155,13 +215,13 @@ Partial Class table_new
         '
         'txtresult
         '
-        Me.txtresult.Location = New System.Drawing.Point(12, 248)
+        Me.txtresult.Location = New System.Drawing.Point(12, 266)
         Me.txtresult.Multiline = True
         Me.txtresult.Name = "txtresult"
         Me.txtresult.ReadOnly = True
         Me.txtresult.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
-        Me.txtresult.Size = New System.Drawing.Size(446, 120)
-        Me.txtresult.TabIndex = 6
+        Me.txtresult.Size = New System.Drawing.Size(446, 102)
+        Me.txtresult.TabIndex = 12
         '
         'btnPreview
         '
@@ -170,7 +230,7 @@ Partial Class table_new
         Me.btnPreview.Location = New System.Drawing.Point(306, 376)
         Me.btnPreview.Name = "btnPreview"
         Me.btnPreview.Size = New System.Drawing.Size(71, 24)
-        Me.btnPreview.TabIndex = 7
+        Me.btnPreview.TabIndex = 13
         Me.btnPreview.Text = "Preview"
         Me.btnPreview.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnPreview.UseVisualStyleBackColor = True
@@ -182,7 +242,7 @@ Partial Class table_new
         Me.btnCreate.Location = New System.Drawing.Point(387, 376)
         Me.btnCreate.Name = "btnCreate"
         Me.btnCreate.Size = New System.Drawing.Size(71, 24)
-        Me.btnCreate.TabIndex = 8
+        Me.btnCreate.TabIndex = 14
         Me.btnCreate.Text = "Create"
         Me.btnCreate.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.btnCreate.UseVisualStyleBackColor = True
@@ -197,7 +257,13 @@ Partial Class table_new
         Me.Controls.Add(Me.btnPreview)
         Me.Controls.Add(Me.txtresult)
         Me.Controls.Add(Me.dgv1)
-        Me.Controls.Add(Me.NumericUpDown1)
+        Me.Controls.Add(Me.btnAdd)
+        Me.Controls.Add(Me.CheckBox1)
+        Me.Controls.Add(Me.txtlength)
+        Me.Controls.Add(Me.Label4)
+        Me.Controls.Add(Me.ComboBox1)
+        Me.Controls.Add(Me.Label3)
+        Me.Controls.Add(Me.txtcolumn)
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.txttable)
         Me.Controls.Add(Me.Label1)
@@ -212,7 +278,6 @@ Partial Class table_new
         Me.Text = "New table"
         Me.GroupBox1.ResumeLayout(False)
         Me.GroupBox1.PerformLayout()
-        CType(Me.NumericUpDown1, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.dgv1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
@@ -225,10 +290,16 @@ Partial Class table_new
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents txttable As System.Windows.Forms.TextBox
     Friend WithEvents Label2 As System.Windows.Forms.Label
-    Friend WithEvents NumericUpDown1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents txtcolumn As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txtlength As System.Windows.Forms.TextBox
+    Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents btnAdd As System.Windows.Forms.Button
     Friend WithEvents dgv1 As System.Windows.Forms.DataGridView
     Friend WithEvents Column1 As System.Windows.Forms.DataGridViewTextBoxColumn
-    Friend WithEvents Column2 As System.Windows.Forms.DataGridViewComboBoxColumn
+    Friend WithEvents Column2 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column3 As System.Windows.Forms.DataGridViewTextBoxColumn
     Friend WithEvents Column4 As System.Windows.Forms.DataGridViewCheckBoxColumn
     Friend WithEvents txtresult As System.Windows.Forms.TextBox

@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Imports System.Text.RegularExpressions
 Imports System.IO
 ''' <summary>
-''' Form for creating one table: a name, a number of columns and, per column, a name, a type from
+''' Form for creating one table: a name and its columns, each added with a name, a type from
 ''' table_update's list, a length and NOT NULL. Preview builds the CREATE TABLE statement and
 ''' Create runs it on the database of the connection decoded from the config files.
 ''' </summary>
@@ -15,8 +15,7 @@ Public Class table_new
     End Sub
 
     Private Sub table_new_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        Column2.Items.AddRange("[nvarchar]", "[varchar]", "[nchar]", "[char]", "[text] ", "[int] ", "[real]", "[smallint]", "[money] ", "[float]", "[decimal]", "[time] ", "[date] ", "[datetime] ", "[bit]", "[uniqueidentifier]", "[xml] ", "[sql_variant] ", "[image]", "[smalldatetime]", "[graphic]")
-        dgv1.RowCount = CInt(NumericUpDown1.Value)
+        ComboBox1.Items.AddRange({"[nvarchar]", "[varchar]", "[nchar]", "[char]", "[text] ", "[int] ", "[real]", "[smallint]", "[money] ", "[float]", "[decimal]", "[time] ", "[date] ", "[datetime] ", "[bit]", "[uniqueidentifier]", "[xml] ", "[sql_variant] ", "[image]", "[smalldatetime]", "[graphic]"})
         Try
             txtcnn.Visible = False
             Dim path As String = "My settings\Cfg\NORVEDEX_Cnn.ini"
@@ -46,12 +45,16 @@ Public Class table_new
         End Try
     End Sub
 
-    Private Sub NumericUpDown1_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericUpDown1.ValueChanged
-        dgv1.RowCount = CInt(NumericUpDown1.Value)
+    Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
+        If ComboBox1.Text <> "" And txtcolumn.Text <> "" Then
+            dgv1.Rows.Add(txtcolumn.Text, ComboBox1.Text, txtlength.Text, CheckBox1.Checked)
+            txtcolumn.Clear()
+            txtlength.Clear()
+            CheckBox1.Checked = False
+        End If
     End Sub
 
     Private Sub btnPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreview.Click
-        dgv1.EndEdit()
         ' Names are bracket-quoted with ] doubled, so a]b becomes [a]]b].
         txtresult.Text = "CREATE TABLE [" & txttable.Text.Replace("]", "]]") & "]"
         txtresult.Text &= vbNewLine & "("

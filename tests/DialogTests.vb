@@ -39,9 +39,14 @@ Public Class DialogTests
                    InDialog(Of table_new)(main, "btnNewTable_Click_1",
                        Sub(d)
                            d.txttable.Text = "t2"
-                           d.NumericUpDown1.Value = 2
-                           d.dgv1.Rows(0).SetValues("id", "[int] ", "", True)
-                           d.dgv1.Rows(1).SetValues("name", "[nvarchar]", "20", False)
+                           d.txtcolumn.Text = "id"
+                           d.ComboBox1.SelectedItem = "[int] "
+                           d.CheckBox1.Checked = True
+                           d.btnAdd.PerformClick()
+                           d.txtcolumn.Text = "name"
+                           d.ComboBox1.SelectedItem = "[nvarchar]"
+                           d.txtlength.Text = "20"
+                           d.btnAdd.PerformClick()
                            d.btnCreate.PerformClick()
                        End Sub)
                    Assert.Equal("New table info|Table 't2' was created", UI.LastMessage())
