@@ -21,19 +21,9 @@ Public Class DialogTests
         If failure IsNot Nothing Then Throw failure
     End Sub
 
-    ' MariaDB through its own client: the kit's Maria module stops at MySql.Data's LoadCharacterSets
-    ' on this MariaDB (collations with a NULL Id). Makes a fresh database, or runs sql in it.
-    Private Shared Function Db(name As String, Optional sql As String = Nothing) As String
-        sql = If(sql Is Nothing, "DROP DATABASE IF EXISTS " & name & "; CREATE DATABASE " & name, "USE " & name & "; " & sql)
-        Dim p = Process.Start(New ProcessStartInfo("mariadb", "-h127.0.0.1 -u" & Maria.User & " -p" & Maria.Password & " -N -B -D mysql -e """ & sql & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim out = p.StandardOutput.ReadToEnd()
-        p.WaitForExit()
-        Return out
-    End Function
-
     <Fact>
     Public Sub New_table_creates_it_and_the_tree_shows_it()
-        Db("dg_newtable")
+        Maria.FreshDb("dg_newtable")
         UI.Run(Sub()
                    Dim main = Session.MainWindow("dg_newtable")
                    InDialog(Of table_new)(main, "btnNewTable_Click_1",
@@ -53,12 +43,13 @@ Public Class DialogTests
                    main.ToolStripButton5.PerformClick()
                    Assert.Contains("t2", main.TreeView1.Nodes(0).Nodes(0).Nodes.Cast(Of TreeNode).Select(Function(n) n.Text))
                End Sub)
-        Assert.Equal("id int(11) NO|name varchar(20) YES|", Db("dg_newtable", "SELECT CONCAT(COLUMN_NAME, ' ', COLUMN_TYPE, ' ', IS_NULLABLE, '|') FROM information_schema.COLUMNS WHERE TABLE_SCHEMA = 'dg_newtable' AND TABLE_NAME = 't2' ORDER BY ORDINAL_POSITION").Replace(vbLf, ""))
+        Dim cols = Maria.Rows("dg_newtable", "SHOW COLUMNS FROM t2").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString & " " & r(1).ToString & " " & r(2).ToString)
+        Assert.Equal({"id int(11) NO", "name varchar(20) YES"}, cols)
     End Sub
 
     <Fact>
     Public Sub Add_user_can_log_in_and_Delete_user_ends_that()
-        Db("dg_users")
+        Maria.FreshDb("dg_users")
         UI.Run(Sub()
                    Dim main = Session.MainWindow("dg_users")
                    InDialog(Of frm_adduser)(main, "btnAddUser_Click",
@@ -89,7 +80,7 @@ Public Class DialogTests
 
     <Fact>
     Public Sub About_shows_the_version_and_Connection_Status_the_server_and_user()
-        Db("dg_status")
+        Maria.FreshDb("dg_status")
         UI.Run(Sub()
                    Dim main = Session.MainWindow("dg_status")
                    InDialog(Of About)(main, "Button2_Click_1",
