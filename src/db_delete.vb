@@ -49,7 +49,7 @@ Public Class db_delete
         Try
             If txtdatabase.Text <> "" Then
                 ' The DROP runs only after a non-empty name and a Yes answer.
-                Dim result As DialogResult = MessageBox.Show("Do you want to delete database '" + txtdatabase.Text + "'?", "Delete table", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+                Dim result As DialogResult = MessageBox.Show("Do you want to delete database '" + txtdatabase.Text + "'?", "Delete database", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                 If result = DialogResult.Yes Then
                     Dim xml As String = txthidesv.Text
                     Dim strconnect As String
@@ -156,7 +156,7 @@ Public Class db_delete
             ' Whatever text is typed runs as one batch, and the success message is shown for any
             ' statement.
             cmd.ExecuteNonQuery()
-            MsgBox("Database was deleted", vbInformation, "Delete database info")
+            MsgBox("SQL statement was executed", vbInformation, "Execute info")
             con.Close()
         Catch ex As Exception
             txtresult.Clear()

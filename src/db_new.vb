@@ -162,7 +162,7 @@ Public Class db_new
             con.Open()
             cmd.CommandText = statement
             cmd.ExecuteNonQuery()
-            MsgBox("Database was deleted", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "Delete database info")
+            MsgBox("SQL statement was executed", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "Execute info")
             con.Close()
         Catch ex As Exception
             txtresult.Clear()

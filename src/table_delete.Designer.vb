@@ -185,7 +185,7 @@ Partial Class table_delete
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.Size(213, 13)
         Me.Label4.TabIndex = 71
-        Me.Label4.Text = "Delete database by using SQL Statements :"
+        Me.Label4.Text = "Delete table by using SQL Statements :"
         '
         'txthidetable
         '

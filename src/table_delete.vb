@@ -174,7 +174,7 @@ Public Class table_delete
             con.Open()
             cmd.CommandText = result
             cmd.ExecuteNonQuery()
-            MsgBox("Table was deleted", vbInformation, "Delete table info")
+            MsgBox("SQL statement was executed", vbInformation, "Execute info")
             con.Close()
 
         Catch ex As Exception
