@@ -175,7 +175,7 @@ Public Class table_update
 
             Dim rdr As SqlDataReader = cmd.ExecuteReader()
             Dim imageList As New ImageList()
-            imageList.Images.Add("Server", System.Drawing.Icon.ExtractAssociatedIcon("My settings\db16.ico"))
+            imageList.Images.Add("Server", New System.Drawing.Icon("My settings\db16.ico"))
             TreeView1.ImageList = imageList
             Me.Controls.Add(TreeView1)
             TreeView1.Nodes.Clear()

@@ -23,7 +23,7 @@ Public Class db_delete
             Dim imgList As New ImageList
             ' The icon path is relative to the working directory, so a missing file throws and the
             ' Catch swallows it without a message.
-            imgList.Images.Add("Server", Icon.ExtractAssociatedIcon("My settings\db16.ico"))
+            imgList.Images.Add("Server", New Icon("My settings\db16.ico"))
             TreeView1.ImageList = imgList
             Me.Controls.Add(TreeView1)
             ' Clearing first means repeated refreshes don't duplicate the list.

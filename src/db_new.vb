@@ -127,7 +127,7 @@ Public Class db_new
             Dim result As SqlDataReader
             result = dbcmd.ExecuteReader()
             Dim img As New ImageList
-            img.Images.Add("Server", Icon.ExtractAssociatedIcon("My settings\db16.ico"))
+            img.Images.Add("Server", New Icon("My settings\db16.ico"))
             TreeView1.ImageList = img
             Me.Controls.Add(TreeView1)
             TreeView1.Nodes.Clear()

@@ -23,7 +23,7 @@ Public Class table_delete
             Dim imageList1 As New ImageList
             ' The icon file must exist. Otherwise the exception is swallowed before the tree is
             ' cleared, so the old list stays.
-            imageList1.Images.Add("Server", System.Drawing.Icon.ExtractAssociatedIcon("My settings\db16.ico"))
+            imageList1.Images.Add("Server", New System.Drawing.Icon("My settings\db16.ico"))
             TreeView1.ImageList = imageList1
             Controls.Add(TreeView1)
             TreeView1.Nodes.Clear()
