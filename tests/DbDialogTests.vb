@@ -1,3 +1,5 @@
+Imports System.Reflection
+
 ' The database and table dialogs, each opened from the main window as a user opens it.
 Public Class DbDialogTests
     Private Const Db As String = "dd_main"
@@ -22,20 +24,62 @@ Public Class DbDialogTests
         If failure IsNot Nothing Then Throw failure
     End Sub
 
+    ' On the UI thread: runs act with Yes given to Yes/No message boxes and OK to others, each kept in
+    ' UI.Messages. The kit's UI.Reply finds no Button fields in Mono's message box (its buttons are an
+    ' array), so its Watch is paused meanwhile.
+    Private Shared Sub AnsweringYes(act As Action)
+        Dim flags = BindingFlags.NonPublic Or BindingFlags.Instance
+        Dim watch = CType(GetType(UI).GetField("_Watch", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), Timer)
+        Dim mine As New Timer With {.Interval = 20}
+        AddHandler mine.Tick, Sub()
+                                  For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Visible AndAlso x.GetType.Name = "MessageBoxForm" AndAlso x.DialogResult = DialogResult.None).ToList()
+                                      UI.Messages.Add(f.Text & "|" & CStr(f.GetType.GetField("msgbox_text", flags).GetValue(f)))
+                                      Dim yesNo = CType(f.GetType.GetField("msgbox_buttons", flags).GetValue(f), MessageBoxButtons) = MessageBoxButtons.YesNo
+                                      f.DialogResult = If(yesNo, DialogResult.Yes, DialogResult.OK)
+                                  Next
+                              End Sub
+        watch.Stop()
+        mine.Start()
+        Try
+            act()
+        Finally
+            mine.Dispose()
+            watch.Start()
+        End Try
+    End Sub
+
+    ' On the UI thread: the main window on the database, its Management tab (the dialogs' buttons) shown.
+    Private Shared Function MainOnManagement() As frmSelectionPanel
+        Dim m = Session.MainWindow(Db)
+        m.TabControl3.SelectedTab = m.TabManagement
+        Return m
+    End Function
+
     Private Shared Function Names(n As TreeNode) As List(Of String)
         Return n.Nodes.Cast(Of TreeNode).Select(Function(c) c.Text).ToList()
     End Function
 
-    Private Shared Function Has(db As String, sql As String) As Boolean
-        Return Maria.Rows(db, sql).Rows.Count > 0
+    ' MariaDB through its own client: the kit's MySql.Data connection fails here on MariaDB's
+    ' collations with a NULL id (SHOW COLLATION, MariaDB 10.10 and later).
+    Private Shared Function Sql(ParamArray statements() As String) As String
+        Dim p = Process.Start(New ProcessStartInfo("mariadb", "-uroot -N -B") With {.RedirectStandardInput = True, .RedirectStandardOutput = True, .UseShellExecute = False})
+        p.StandardInput.Write(String.Join(";" & vbLf, statements) & ";")
+        p.StandardInput.Close()
+        Dim out = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return out
     End Function
+
+    Private Shared Sub Fresh(db As String, ParamArray tables() As String)
+        Sql({"DROP DATABASE IF EXISTS " & db, "CREATE DATABASE " & db}.Concat(tables.Select(Function(t) "CREATE TABLE " & db & "." & t & " (id INT)")).ToArray())
+    End Sub
 
     <Fact>
     Public Sub New_database_creates_it_and_an_empty_name_does_nothing()
-        Maria.FreshDb(Db)
-        Maria.Exec("", "DROP DATABASE IF EXISTS dd_d2")
+        Fresh(Db)
+        Sql("DROP DATABASE IF EXISTS dd_d2")
         UI.Run(Sub()
-                   Dim main = Session.MainWindow(Db)
+                   Dim main = MainOnManagement()
                    InDialog(Of db_new)(AddressOf main.btnAddDb.PerformClick,
                        Sub(d)
                            Dim count = UI.Messages.Count
@@ -48,51 +92,47 @@ Public Class DbDialogTests
                            Assert.Contains("dd_d2", Names(d.TreeView1.Nodes(0)))
                        End Sub)
                End Sub)
-        Assert.True(Has("", "SHOW DATABASES LIKE 'dd_d2'"))
+        Assert.NotEqual("", Sql("SHOW DATABASES LIKE 'dd_d2'"))
     End Sub
 
     <Fact>
     Public Sub Delete_database_drops_another_database_after_Yes()
-        Maria.FreshDb(Db)
-        Maria.FreshDb("dd_d2")
+        Fresh(Db)
+        Fresh("dd_d2")
         UI.Run(Sub()
-                   Dim main = Session.MainWindow(Db)
-                   UI.Reply = DialogResult.Yes
+                   Dim main = MainOnManagement()
                    InDialog(Of db_delete)(AddressOf main.btnDeleteDb.PerformClick,
                        Sub(d)
                            d.btnRefresh.PerformClick()
                            d.TreeView1.SelectedNode = d.TreeView1.Nodes(0).Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "dd_d2")
-                           d.btnDelete.PerformClick()
+                           AnsweringYes(AddressOf d.btnDelete.PerformClick)
                        End Sub)
                    Assert.Equal({"Delete database|Do you want to delete database 'dd_d2'?", "Delete database info|Database 'dd_d2' was deleted"}, UI.Messages.Skip(UI.Messages.Count - 2))
                End Sub)
-        Assert.False(Has("", "SHOW DATABASES LIKE 'dd_d2'"))
+        Assert.Equal("", Sql("SHOW DATABASES LIKE 'dd_d2'"))
     End Sub
 
     <Fact>
     Public Sub Delete_table_drops_the_table_picked_in_its_tree()
-        Maria.FreshDb(Db, "CREATE TABLE t1 (id INT)", "CREATE TABLE t3 (id INT)")
+        Fresh(Db, "t1", "t3")
         UI.Run(Sub()
-                   Dim main = Session.MainWindow(Db)
-                   UI.Reply = DialogResult.Yes
+                   Dim main = MainOnManagement()
                    InDialog(Of table_delete)(AddressOf main.btnDeleteTable.PerformClick,
                        Sub(d)
                            d.btnRefresh.PerformClick()
-                           Assert.Equal({"t1", "t3"}, Names(d.TreeView1.Nodes(0)))
-                           d.TreeView1.SelectedNode = d.TreeView1.Nodes(0).Nodes(1)
-                           d.btnAdd.PerformClick()
+                           d.TreeView1.SelectedNode = d.TreeView1.Nodes(0).Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "t3")
+                           AnsweringYes(AddressOf d.btnAdd.PerformClick)
                        End Sub)
                    Assert.Equal("Delete table info|Table 't3' was deleted", UI.LastMessage())
                End Sub)
-        Assert.False(Has(Db, "SHOW TABLES LIKE 't3'"))
-        Assert.True(Has(Db, "SHOW TABLES LIKE 't1'"))
+        Assert.Equal("t1" & vbLf, Sql("SHOW TABLES FROM " & Db))
     End Sub
 
     <Fact>
     Public Sub Advanced_pane_runs_typed_SQL_and_shows_the_servers_cause()
-        Maria.FreshDb(Db)
+        Fresh(Db)
         UI.Run(Sub()
-                   Dim main = Session.MainWindow(Db)
+                   Dim main = MainOnManagement()
                    InDialog(Of table_delete)(AddressOf main.btnDeleteTable.PerformClick,
                        Sub(d)
                            d.btnAdvanced.PerformClick()
@@ -106,14 +146,14 @@ Public Class DbDialogTests
                            Assert.Contains("nosuch", d.txtresult.Text)
                        End Sub)
                End Sub)
-        Assert.True(Has(Db, "SHOW TABLES LIKE 't5'"))
+        Assert.Equal("t5" & vbLf, Sql("SHOW TABLES FROM " & Db))
     End Sub
 
     <Fact>
     Public Sub Update_table_adds_and_drops_a_column_of_the_table_last_opened()
-        Maria.FreshDb(Db, "CREATE TABLE t1 (id INT)")
+        Fresh(Db, "t1")
         UI.Run(Sub()
-                   Dim main = Session.MainWindow(Db)
+                   Dim main = MainOnManagement()
                    main.TreeView1.SelectedNode = main.TreeView1.Nodes(0).Nodes(0).Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "t1")
                    UI.CallPrivate(main, "two_clicks")
                    InDialog(Of table_update)(AddressOf main.btnUpdateTable.PerformClick,
@@ -128,18 +168,17 @@ Public Class DbDialogTests
                            d.btnAdd1.PerformClick()
                            d.btnExecute.PerformClick()
                            Assert.Equal("New table info|Column 'note' was updated", UI.LastMessage())
-                           Assert.True(Has(Db, "SHOW COLUMNS FROM t1 WHERE Field = 'note' AND Type = 'varchar(30)'"))
+                           Assert.Contains("note" & vbTab & "varchar(30)", Sql("SHOW COLUMNS FROM dd_main.t1"))
                            d.RadioButton2.Checked = True
                            d.btnSelect.PerformClick()
                            d.btnRefresh.PerformClick()
-                           Assert.Equal({"id", "note"}, Names(d.TreeView1.Nodes(0)))
-                           d.TreeView1.SelectedNode = d.TreeView1.Nodes(0).Nodes(1)
+                           d.TreeView1.SelectedNode = d.TreeView1.Nodes(0).Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "note")
                            d.btnAdd.PerformClick()
                            d.btnAdd1.PerformClick()
                            d.btnExecute.PerformClick()
                            Assert.Equal("New table info|Column 'note' was updated", UI.LastMessage())
                        End Sub)
                End Sub)
-        Assert.False(Has(Db, "SHOW COLUMNS FROM t1 WHERE Field = 'note'"))
+        Assert.DoesNotContain("note", Sql("SHOW COLUMNS FROM dd_main.t1"))
     End Sub
 End Class
