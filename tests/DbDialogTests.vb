@@ -59,25 +59,14 @@ Public Class DbDialogTests
         Return n.Nodes.Cast(Of TreeNode).Select(Function(c) c.Text).ToList()
     End Function
 
-    ' MariaDB through its own client: the kit's MySql.Data connection fails here on MariaDB's
-    ' collations with a NULL id (SHOW COLLATION, MariaDB 10.10 and later).
-    Private Shared Function Sql(ParamArray statements() As String) As String
-        Dim p = Process.Start(New ProcessStartInfo("mariadb", "-uroot -N -B") With {.RedirectStandardInput = True, .RedirectStandardOutput = True, .UseShellExecute = False})
-        p.StandardInput.Write(String.Join(";" & vbLf, statements) & ";")
-        p.StandardInput.Close()
-        Dim out = p.StandardOutput.ReadToEnd()
-        p.WaitForExit()
-        Return out
+    Private Shared Function Rows(db As String, sql As String) As String
+        Return String.Join(" ", Maria.Rows(db, sql).Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray)))
     End Function
-
-    Private Shared Sub Fresh(db As String, ParamArray tables() As String)
-        Sql({"DROP DATABASE IF EXISTS " & db, "CREATE DATABASE " & db}.Concat(tables.Select(Function(t) "CREATE TABLE " & db & "." & t & " (id INT)")).ToArray())
-    End Sub
 
     <Fact>
     Public Sub New_database_creates_it_and_an_empty_name_does_nothing()
-        Fresh(Db)
-        Sql("DROP DATABASE IF EXISTS dd_d2")
+        Maria.FreshDb(Db)
+        Maria.Exec("", "DROP DATABASE IF EXISTS dd_d2")
         UI.Run(Sub()
                    Dim main = MainOnManagement()
                    InDialog(Of db_new)(AddressOf main.btnAddDb.PerformClick,
@@ -92,13 +81,13 @@ Public Class DbDialogTests
                            Assert.Contains("dd_d2", Names(d.TreeView1.Nodes(0)))
                        End Sub)
                End Sub)
-        Assert.NotEqual("", Sql("SHOW DATABASES LIKE 'dd_d2'"))
+        Assert.Equal("dd_d2", Rows("", "SHOW DATABASES LIKE 'dd_d2'"))
     End Sub
 
     <Fact>
     Public Sub Delete_database_drops_another_database_after_Yes()
-        Fresh(Db)
-        Fresh("dd_d2")
+        Maria.FreshDb(Db)
+        Maria.FreshDb("dd_d2")
         UI.Run(Sub()
                    Dim main = MainOnManagement()
                    InDialog(Of db_delete)(AddressOf main.btnDeleteDb.PerformClick,
@@ -109,12 +98,12 @@ Public Class DbDialogTests
                        End Sub)
                    Assert.Equal({"Delete database|Do you want to delete database 'dd_d2'?", "Delete database info|Database 'dd_d2' was deleted"}, UI.Messages.Skip(UI.Messages.Count - 2))
                End Sub)
-        Assert.Equal("", Sql("SHOW DATABASES LIKE 'dd_d2'"))
+        Assert.Equal("", Rows("", "SHOW DATABASES LIKE 'dd_d2'"))
     End Sub
 
     <Fact>
     Public Sub Delete_table_drops_the_table_picked_in_its_tree()
-        Fresh(Db, "t1", "t3")
+        Maria.FreshDb(Db, "CREATE TABLE t1 (id INT)", "CREATE TABLE t3 (id INT)")
         UI.Run(Sub()
                    Dim main = MainOnManagement()
                    InDialog(Of table_delete)(AddressOf main.btnDeleteTable.PerformClick,
@@ -125,12 +114,12 @@ Public Class DbDialogTests
                        End Sub)
                    Assert.Equal("Delete table info|Table 't3' was deleted", UI.LastMessage())
                End Sub)
-        Assert.Equal("t1" & vbLf, Sql("SHOW TABLES FROM " & Db))
+        Assert.Equal("t1", Rows(Db, "SHOW TABLES"))
     End Sub
 
     <Fact>
     Public Sub Advanced_pane_runs_typed_SQL_and_shows_the_servers_cause()
-        Fresh(Db)
+        Maria.FreshDb(Db)
         UI.Run(Sub()
                    Dim main = MainOnManagement()
                    InDialog(Of table_delete)(AddressOf main.btnDeleteTable.PerformClick,
@@ -146,12 +135,12 @@ Public Class DbDialogTests
                            Assert.Contains("nosuch", d.txtresult.Text)
                        End Sub)
                End Sub)
-        Assert.Equal("t5" & vbLf, Sql("SHOW TABLES FROM " & Db))
+        Assert.Equal("t5", Rows(Db, "SHOW TABLES"))
     End Sub
 
     <Fact>
     Public Sub Update_table_adds_and_drops_a_column_of_the_table_last_opened()
-        Fresh(Db, "t1")
+        Maria.FreshDb(Db, "CREATE TABLE t1 (id INT)")
         UI.Run(Sub()
                    Dim main = MainOnManagement()
                    main.TreeView1.SelectedNode = main.TreeView1.Nodes(0).Nodes(0).Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "t1")
@@ -168,7 +157,7 @@ Public Class DbDialogTests
                            d.btnAdd1.PerformClick()
                            d.btnExecute.PerformClick()
                            Assert.Equal("New table info|Column 'note' was updated", UI.LastMessage())
-                           Assert.Contains("note" & vbTab & "varchar(30)", Sql("SHOW COLUMNS FROM dd_main.t1"))
+                           Assert.Contains("note varchar(30)", Rows(Db, "SHOW COLUMNS FROM t1"))
                            d.RadioButton2.Checked = True
                            d.btnSelect.PerformClick()
                            d.btnRefresh.PerformClick()
@@ -179,6 +168,6 @@ Public Class DbDialogTests
                            Assert.Equal("New table info|Column 'note' was updated", UI.LastMessage())
                        End Sub)
                End Sub)
-        Assert.DoesNotContain("note", Sql("SHOW COLUMNS FROM dd_main.t1"))
+        Assert.DoesNotContain("note", Rows(Db, "SHOW COLUMNS FROM t1"))
     End Sub
 End Class
