@@ -8,14 +8,4 @@ Partial Public Class frmSelectionPanel
     End Sub
     Private Sub open_query()
     End Sub
-    Private Sub add_table()
-    End Sub
-    Private Sub remove_table()
-    End Sub
-    Private Sub remove_others_tabs()
-    End Sub
-    Private Sub save_querytable()
-    End Sub
-    Private Sub open_querytable()
-    End Sub
 End Class

@@ -258,8 +258,8 @@ Partial Public Class frmCustomView
 
 #Region " Remove "
     ''' <summary>
-    ''' Empties NORVEDEX_CurrentView.ini rather than deleting it. The relative path resolves against
-    ''' the working directory, and the folder must already exist. Nothing happens unless the user
+    ''' Empties NORVEDEX_Customview.ini, the saved-view name Load reads, rather than deleting it.
+    ''' The relative path resolves against the working directory, and the folder must already exist. Nothing happens unless the user
     ''' answers Yes.
     ''' </summary>
     Private Sub remove()
@@ -271,7 +271,7 @@ Partial Public Class frmCustomView
             Response = MessageBox.Show(Msg, Title, _
             MessageBoxButtons.YesNo, MessageBoxIcon.Question)
             If Response = DialogResult.Yes Then
-                Dim path As String = "My settings\Custom\NORVEDEX_CurrentView.ini"
+                Dim path As String = "My settings\Custom\NORVEDEX_Customview.ini"
                 Using writer As StreamWriter = New StreamWriter(path)
                     writer.Write("")
                     writer.Close()

@@ -32,7 +32,7 @@ Partial Public Class frmCustomView
                         Next
                         abc = binascii.ToString.Substring(0, binascii.ToString.Length - 0)
                         Me.txthidecustom.Text = abc
-                        Using sw As New StreamWriter("My settings\Cfg\NORVEDEX_Customcnn1.ini")
+                        Using sw As New StreamWriter("My settings\Custom\NORVEDEX_Customcnn1.ini")
                             sw.Write(txthidecustom.Text.ToCharArray())
                             sw.Close()
                         End Using
@@ -70,7 +70,7 @@ Partial Public Class frmCustomView
                         Next
                         abc = binascii.ToString.Substring(0, binascii.ToString.Length - 0)
                         Me.txthidecustom.Text = abc
-                        Using sw As New StreamWriter("My settings\Cfg\NORVEDEX_Customcnn1.ini")
+                        Using sw As New StreamWriter("My settings\Custom\NORVEDEX_Customcnn1.ini")
                             sw.Write(txthidecustom.Text.ToCharArray())
                             sw.Close()
                         End Using
@@ -108,7 +108,7 @@ Partial Public Class frmCustomView
                         Next
                         abc = binascii.ToString.Substring(0, binascii.ToString.Length - 0)
                         Me.txthidecustom.Text = abc
-                        Using sw As New StreamWriter("My settings\Cfg\NORVEDEX_Customcnn1.ini")
+                        Using sw As New StreamWriter("My settings\Custom\NORVEDEX_Customcnn1.ini")
                             sw.Write(txthidecustom.Text.ToCharArray())
                             sw.Close()
                         End Using
@@ -146,7 +146,7 @@ Partial Public Class frmCustomView
                         Next
                         abc = binascii.ToString.Substring(0, binascii.ToString.Length - 0)
                         Me.txthidecustom.Text = abc
-                        Using sw As New StreamWriter("My settings\Cfg\NORVEDEX_Customcnn1.ini")
+                        Using sw As New StreamWriter("My settings\Custom\NORVEDEX_Customcnn1.ini")
                             sw.Write(txthidecustom.Text.ToCharArray())
                             sw.Close()
                         End Using
@@ -184,7 +184,7 @@ Partial Public Class frmCustomView
                         Next
                         abc = binascii.ToString.Substring(0, binascii.ToString.Length - 0)
                         Me.txthidecustom.Text = abc
-                        Using sw As New StreamWriter("My settings\Cfg\NORVEDEX_Customcnn1.ini")
+                        Using sw As New StreamWriter("My settings\Custom\NORVEDEX_Customcnn1.ini")
                             sw.Write(txthidecustom.Text.ToCharArray())
                             sw.Close()
                         End Using

@@ -89,7 +89,7 @@ Partial Public Class frmCustomView
                         'Original string to binary
                         txthidecustom.Text = Display_Text
                         'ini
-                        Using outfile As New StreamWriter("My settings\Cfg\NORVEDEX_Customcnn1.ini")
+                        Using outfile As New StreamWriter("My settings\Custom\NORVEDEX_Customcnn1.ini")
                             ' The path is relative to the current working directory. The folder
                             ' must exist or StreamWriter throws, and that error shows in the
                             ' message box after the grid has already been refreshed. Each run
@@ -166,7 +166,7 @@ Partial Public Class frmCustomView
                         'Original string to binary
                         txthidecustom.Text = Display_Text
                         'ini
-                        Using outfile As New StreamWriter("My settings\Cfg\NORVEDEX_Customcnn1.ini")
+                        Using outfile As New StreamWriter("My settings\Custom\NORVEDEX_Customcnn1.ini")
                             outfile.Write(txthidecustom.Text.ToCharArray)
                             outfile.Close()
                         End Using
@@ -231,7 +231,7 @@ Partial Public Class frmCustomView
                         'Original string to binary
                         txthidecustom.Text = Display_Text
                         'ini
-                        Using outfile As New StreamWriter("My settings\Cfg\NORVEDEX_Customcnn1.ini")
+                        Using outfile As New StreamWriter("My settings\Custom\NORVEDEX_Customcnn1.ini")
                             outfile.Write(txthidecustom.Text.ToCharArray)
                             outfile.Close()
                         End Using
@@ -295,7 +295,7 @@ Partial Public Class frmCustomView
                         'Original string to binary
                         txthidecustom.Text = Display_Text
                         'ini
-                        Using outfile As New StreamWriter("My settings\Cfg\NORVEDEX_Customcnn1.ini")
+                        Using outfile As New StreamWriter("My settings\Custom\NORVEDEX_Customcnn1.ini")
                             outfile.Write(txthidecustom.Text.ToCharArray)
                             outfile.Close()
                         End Using
@@ -360,7 +360,7 @@ Partial Public Class frmCustomView
                         'Original string to binary
                         txthidecustom.Text = Display_Text
                         'ini
-                        Using outfile As New StreamWriter("My settings\Cfg\NORVEDEX_Customcnn1.ini")
+                        Using outfile As New StreamWriter("My settings\Custom\NORVEDEX_Customcnn1.ini")
                             outfile.Write(txthidecustom.Text.ToCharArray)
                             outfile.Close()
                         End Using

@@ -102,10 +102,10 @@ Partial Public Class frmCustomView
                         orgText = sBuilder.ToString().Substring(0, sBuilder.ToString().Length - 0)
                         txthidecustom.Text = orgText
                         ' The path is relative to the current directory, and the file is
-                        ' overwritten on each search. If the My settings\Cfg folder is missing,
+                        ' overwritten on each search. If the My settings\Custom folder is missing,
                         ' the write throws and the inner Catch shows the message. The grid keeps
                         ' the new rows either way.
-                        Using destination As StreamWriter = New StreamWriter("My settings\Cfg\NORVEDEX_Customcnn1.ini")
+                        Using destination As StreamWriter = New StreamWriter("My settings\Custom\NORVEDEX_Customcnn1.ini")
                             destination.Write(txthidecustom.Text.ToCharArray)
                             destination.Close() ' close file
                         End Using
@@ -192,7 +192,7 @@ Partial Public Class frmCustomView
                         Next b
                         orgText = sBuilder.ToString().Substring(0, sBuilder.ToString().Length - 0)
                         txthidecustom.Text = orgText
-                        Using destination As StreamWriter = New StreamWriter("My settings\Cfg\NORVEDEX_Customcnn1.ini")
+                        Using destination As StreamWriter = New StreamWriter("My settings\Custom\NORVEDEX_Customcnn1.ini")
                             destination.Write(txthidecustom.Text.ToCharArray)
                             destination.Close() ' close file
                         End Using
@@ -266,7 +266,7 @@ Partial Public Class frmCustomView
                         Next b
                         orgText = sBuilder.ToString().Substring(0, sBuilder.ToString().Length - 0)
                         txthidecustom.Text = orgText
-                        Using destination As StreamWriter = New StreamWriter("My settings\Cfg\NORVEDEX_Customcnn1.ini")
+                        Using destination As StreamWriter = New StreamWriter("My settings\Custom\NORVEDEX_Customcnn1.ini")
                             destination.Write(txthidecustom.Text.ToCharArray)
                             destination.Close() ' close file
                         End Using
@@ -340,7 +340,7 @@ Partial Public Class frmCustomView
                         Next b
                         orgText = sBuilder.ToString().Substring(0, sBuilder.ToString().Length - 0)
                         txthidecustom.Text = orgText
-                        Using destination As StreamWriter = New StreamWriter("My settings\Cfg\NORVEDEX_Customcnn1.ini")
+                        Using destination As StreamWriter = New StreamWriter("My settings\Custom\NORVEDEX_Customcnn1.ini")
                             destination.Write(txthidecustom.Text.ToCharArray)
                             destination.Close() ' close file
                         End Using
@@ -413,7 +413,7 @@ Partial Public Class frmCustomView
                         Next b
                         orgText = sBuilder.ToString().Substring(0, sBuilder.ToString().Length - 0)
                         txthidecustom.Text = orgText
-                        Using destination As StreamWriter = New StreamWriter("My settings\Cfg\NORVEDEX_Customcnn1.ini")
+                        Using destination As StreamWriter = New StreamWriter("My settings\Custom\NORVEDEX_Customcnn1.ini")
                             destination.Write(txthidecustom.Text.ToCharArray)
                             destination.Close() ' close file
                         End Using

@@ -55,10 +55,10 @@ Partial Public Class frmCustomView
                         Next
                         encryptedString = byteStr.ToString().Substring(0, byteStr.ToString().Length - 0)
                         txthidecustom.Text = encryptedString
-                        ' The path is relative to the current directory, and "My settings\Cfg"
+                        ' The path is relative to the current directory, and "My settings\Custom"
                         ' must already exist, or the Catch below reports the error. StreamWriter
                         ' overwrites the file, so only the last search is kept.
-                        Using outfile As New StreamWriter("My settings\Cfg\NORVEDEX_Customcnn1.ini")
+                        Using outfile As New StreamWriter("My settings\Custom\NORVEDEX_Customcnn1.ini")
                             outfile.Write(txthidecustom.Text.ToCharArray)
                             outfile.Close()
                         End Using
@@ -115,7 +115,7 @@ Partial Public Class frmCustomView
                         Next
                         encryptedString = byteStr.ToString().Substring(0, byteStr.ToString().Length - 0)
                         txthidecustom.Text = encryptedString
-                        Using outfile As New StreamWriter("My settings\Cfg\NORVEDEX_Customcnn1.ini")
+                        Using outfile As New StreamWriter("My settings\Custom\NORVEDEX_Customcnn1.ini")
                             outfile.Write(txthidecustom.Text.ToCharArray)
                             outfile.Close()
                         End Using
@@ -158,7 +158,7 @@ Partial Public Class frmCustomView
                         Next
                         encryptedString = byteStr.ToString().Substring(0, byteStr.ToString().Length - 0)
                         txthidecustom.Text = encryptedString
-                        Using outfile As New StreamWriter("My settings\Cfg\NORVEDEX_Customcnn1.ini")
+                        Using outfile As New StreamWriter("My settings\Custom\NORVEDEX_Customcnn1.ini")
                             outfile.Write(txthidecustom.Text.ToCharArray)
                             outfile.Close()
                         End Using
@@ -201,7 +201,7 @@ Partial Public Class frmCustomView
                         Next
                         encryptedString = byteStr.ToString().Substring(0, byteStr.ToString().Length - 0)
                         txthidecustom.Text = encryptedString
-                        Using outfile As New StreamWriter("My settings\Cfg\NORVEDEX_Customcnn1.ini")
+                        Using outfile As New StreamWriter("My settings\Custom\NORVEDEX_Customcnn1.ini")
                             outfile.Write(txthidecustom.Text.ToCharArray)
                             outfile.Close()
                         End Using
@@ -244,7 +244,7 @@ Partial Public Class frmCustomView
                         Next
                         encryptedString = byteStr.ToString().Substring(0, byteStr.ToString().Length - 0)
                         txthidecustom.Text = encryptedString
-                        Using outfile As New StreamWriter("My settings\Cfg\NORVEDEX_Customcnn1.ini")
+                        Using outfile As New StreamWriter("My settings\Custom\NORVEDEX_Customcnn1.ini")
                             outfile.Write(txthidecustom.Text.ToCharArray)
                             outfile.Close()
                         End Using
