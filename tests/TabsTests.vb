@@ -1,0 +1,102 @@
+Imports System.IO
+Imports System.Reflection
+
+' Result tabs of the main window, saved searches and the custom view window.
+Public Class TabsTests
+    Private Const Db As String = "tb_tabs"
+
+    Private Shared Sub MakeDb()
+        Maria.FreshDb(Db, "CREATE TABLE stock (id INT PRIMARY KEY, item VARCHAR(20), qty INT)",
+                      "INSERT INTO stock VALUES (1,'a',2),(2,'b',7),(3,'c',9),(4,'d',5),(5,'e',12)")
+    End Sub
+
+    ' On the UI thread: the main window with the table stock opened as a double click in the tree opens it.
+    Private Shared Function MainWithStock() As frmSelectionPanel
+        Dim main = Session.MainWindow(Db)
+        main.TreeView1.SelectedNode = main.TreeView1.Nodes(0).Nodes(0).Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "stock")
+        UI.CallPrivate(main, "two_clicks")
+        UI.Pump(300)
+        Return main
+    End Function
+
+    Private Shared Function DataRows(g As DataGridView) As Integer
+        Return g.Rows.Cast(Of DataGridViewRow).Count(Function(r) Not r.IsNewRow)
+    End Function
+
+    Private Shared Function OpenCustomView(open As ToolStripItem) As frmCustomView
+        open.PerformClick()
+        Dim cv = Application.OpenForms.OfType(Of frmCustomView).Last()
+        UI.WaitFor(Function() cv.ComboBox1.Items.Count > 0)
+        Return cv
+    End Function
+
+    <Fact>
+    Public Sub New_tab_adds_a_working_grid_and_close_tab_removes_it()
+        MakeDb()
+        UI.Run(Sub()
+                   Dim main = MainWithStock()
+                   main.tsmAdd.PerformClick()
+                   Dim grid = Assert.IsType(Of DataGridView)(main.TabControl2.SelectedTab.Controls(0))
+                   Assert.Equal("Table 2", main.TabControl2.SelectedTab.Text)
+                   Assert.Same(grid, GetType(frmSelectionPanel).GetField("addgv", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(main))
+                   UI.CallPrivate(main, "two_clicks")
+                   Assert.Equal(5, DataRows(grid))
+                   main.tsmAdd.PerformClick()
+                   UI.CallPrivate(main, "CloseOthersTabsToolStripMenuItem_Click", Nothing, EventArgs.Empty)
+                   Assert.Equal({"Table 3"}, main.TabControl2.TabPages.Cast(Of TabPage).Select(Function(t) t.Text))
+                   main.tsmAdd.PerformClick()
+                   main.tsmRemove.PerformClick()
+                   main.tsmRemove.PerformClick()
+                   Assert.Equal(1, main.TabControl2.TabPages.Count)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Saved_search_opens_in_the_custom_view_window_reruns_and_is_deleted()
+        MakeDb()
+        UI.Run(Sub()
+                   Dim main = MainWithStock()
+                   main.ComboBox1.SelectedItem = "qty"
+                   main.ComboBox2.SelectedItem = ">"
+                   main.txtvalor.Text = "5"
+                   main.btnSearching.PerformClick()
+                   Assert.Equal(3, DataRows(CType(main.TabControl2.SelectedTab.Controls(0), DataGridView)))
+                   UI.OnModal = Sub(f)
+                                    f.Controls.OfType(Of TextBox).First().Text = "big qty"
+                                    f.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+                                End Sub
+                   main.ToolStripMenuItem2.PerformClick()
+                   UI.OnModal = Nothing
+                   Dim cv = OpenCustomView(main.ToolStripMenuItem1)
+                   Assert.Equal("big qty", cv.txtcurrentname.Text)
+                   cv.RadioButton1.Checked = True
+                   Assert.Equal({7, 9, 12}, cv.dgv1.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CInt(r.Cells("qty").Value)).OrderBy(Function(q) q))
+                   UI.Reply = DialogResult.Yes
+                   cv.RadioButton3.Checked = True
+                   Assert.Equal("Delete View|Do you want to delete saved search 'big qty'?", UI.LastMessage())
+                   cv.Close()
+                   Assert.Equal("", File.ReadAllText(Path.Combine("My settings", "Custom", "NORVEDEX_Customview.ini")))
+                   cv = OpenCustomView(main.ToolStripMenuItem1)
+                   Assert.Equal("", cv.txtcurrentname.Text)
+                   cv.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Filter_in_the_custom_view_window_fills_the_grid_and_pages()
+        MakeDb()
+        UI.Run(Sub()
+                   Dim main = MainWithStock()
+                   Dim cv = OpenCustomView(main.ToolStripMenuItem9)
+                   cv.ComboBox1.SelectedItem = "qty"
+                   cv.ComboBox2.SelectedItem = ">"
+                   cv.txtvalor.Text = "5"
+                   cv.btnAvSearch.PerformClick()
+                   Assert.Equal(3, DataRows(cv.dgv1))
+                   cv.BindingNavigatorMoveNextItem.PerformClick()
+                   Assert.Equal(1, cv.BindingSource1.Position)
+                   Assert.Equal("2 of 3", cv.BindingNavigatorPositionItem.Text & " " & cv.BindingNavigatorCountItem.Text)
+                   cv.Close()
+               End Sub)
+    End Sub
+End Class
