@@ -307,6 +307,8 @@ Partial Public Class frmCustomView
         For Each row As DataRow In tb.Rows
             ComboBox1.Items.Add(row(0))
         Next
+        ' The searches fill ds and show ds.Tables(0), so the column list must not stay in it.
+        ds.Tables.Remove(tb)
     End Sub
 #End Region
 

@@ -109,7 +109,7 @@ Partial Public Class frmCustomView
         RadioButton6.Checked = True
         RadioButton4.Checked = True
 
-        Dim numbers(9) As String
+        Dim numbers(7) As String
         numbers(0) = CStr(50)
         numbers(1) = CStr(100)
         numbers(2) = CStr(250)
