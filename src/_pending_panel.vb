@@ -2,12 +2,6 @@
 Partial Public Class frmSelectionPanel
     Private Sub InitializeComponentPart3()
     End Sub
-    Private Sub open_tsql()
-    End Sub
-    Private Sub close_tsql()
-    End Sub
-    Private Sub open_query()
-    End Sub
     Private Sub add_table()
     End Sub
     Private Sub remove_table()
