@@ -117,7 +117,7 @@ Partial Public Class frmSelectionPanel
 
         ' The path is relative to the current working directory, and a missing file makes the
         ' StreamReader throw inside Load.
-        Dim fileReadername As String = "My Settings\Cfg\NORVEDEX_Cnn.ini"
+        Dim fileReadername As String = "My settings\Cfg\NORVEDEX_Cnn.ini"
 
         If fileReadername IsNot Nothing = True Then
 
