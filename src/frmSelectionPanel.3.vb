@@ -344,7 +344,7 @@ Partial Public Class frmSelectionPanel
             Dim imagelist1 As New System.Windows.Forms.ImageList
             ' The icon path is relative to the current directory as well. If it is missing, the
             ' exception ends the tree block.
-            imagelist1.Images.Add("Server", Drawing.Icon.ExtractAssociatedIcon("My settings\db16.ico"))
+            imagelist1.Images.Add("Server", New Drawing.Icon("My settings\db16.ico"))
             TreeView1.ImageList = imagelist1
             con = New SqlConnection(txthidecnn.Text)
             '====================
@@ -481,7 +481,7 @@ Partial Public Class frmSelectionPanel
         Try
 
             Dim imagelist1 As New System.Windows.Forms.ImageList
-            imagelist1.Images.Add("Server", Drawing.Icon.ExtractAssociatedIcon("My settings\db16.ico"))
+            imagelist1.Images.Add("Server", New Drawing.Icon("My settings\db16.ico"))
             TreeView1.ImageList = imagelist1
             con = New SqlConnection(txthidecnn.Text)
             '====================
