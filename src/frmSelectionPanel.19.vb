@@ -10,9 +10,11 @@ Partial Public Class frmSelectionPanel
     ''' and btnTsql1 (close) replaces btnTsql (open).
     ''' </summary>
     Private Sub open_tsql()
+        ' The menu item and Ctrl+Alt+8 call this while the pane is open too.
+        If TabControl1.Visible = True Then Exit Sub
         TabControl1.Location = New Point(TabControl2.Location.X, TabControl1.Location.Y)
         TabControl1.Width = TabControl2.Width
-        TabControl2.Height = TabControl1.Top - TabControl2.Top - 6
+        TabControl2.Height -= TabControl1.Height
         TabControl1.Visible = True
         btnTsql.Visible = False
         btnTsql1.Visible = True
@@ -20,7 +22,7 @@ Partial Public Class frmSelectionPanel
 
     Private Sub close_tsql()
         TabControl1.Visible = False
-        TabControl2.Height = TabControl1.Bottom - TabControl2.Top - 6
+        TabControl2.Height += TabControl1.Height
         btnTsql.Visible = True
         btnTsql1.Visible = False
     End Sub

@@ -41,6 +41,9 @@ Public Class TsqlTests
                    Assert.True(main.TabControl2.Bottom < main.TabControl1.Top)
                    Assert.True(main.btnTsql1.Visible)
                    Assert.False(main.btnTsql.Visible)
+                   Dim opened = main.TabControl2.Height
+                   main.TSQLToolStripMenuItem.PerformClick()
+                   Assert.Equal(opened, main.TabControl2.Height)
                    main.btnTsql1.PerformClick()
                    Assert.False(main.TabControl1.Visible)
                    Assert.Equal(height, main.TabControl2.Height)
@@ -52,7 +55,7 @@ Public Class TsqlTests
     Public Sub Query_in_TSQL_puts_the_current_table_query_in_the_editor()
         UI.Run(Sub()
                    Dim main = Session.MainWindow(Db)
-                   main.TreeView1.SelectedNode = main.TreeView1.Nodes(0).Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "t")
+                   main.TreeView1.SelectedNode = main.TreeView1.Nodes(0).Nodes(0).Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "t")
                    UI.CallPrivate(main, "two_clicks")
                    main.QueryInTSQLToolStripMenuItem.PerformClick()
                    Assert.True(main.TabControl1.Visible)
