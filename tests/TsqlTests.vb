@@ -6,18 +6,9 @@ Public Class TsqlTests
     Private Const Db As String = "tq_tests"
 
     Public Sub New()
-        Sql("DROP DATABASE IF EXISTS " & Db & "; CREATE DATABASE " & Db & "; USE " & Db & ";" &
-            "CREATE TABLE t (id INT PRIMARY KEY, name VARCHAR(20)); INSERT INTO t VALUES (1,'alpha'),(2,'beta'),(3,'gamma')")
+        Maria.FreshDb(Db, "CREATE TABLE t (id INT PRIMARY KEY, name VARCHAR(20))",
+                      "INSERT INTO t VALUES (1,'alpha'),(2,'beta'),(3,'gamma')")
     End Sub
-
-    ' MariaDB through its own client: the kit's MySql.Data 6.9.12 cannot open a connection to
-    ' MariaDB 10.11 (collations with a NULL id).
-    Private Shared Function Sql(statement As String) As String
-        Dim p = Process.Start(New ProcessStartInfo("mariadb", "-h127.0.0.1 -u" & Maria.User & " -p" & Maria.Password & " -N -B -e """ & statement & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
-        Dim out = p.StandardOutput.ReadToEnd()
-        p.WaitForExit()
-        Return out.Trim()
-    End Function
 
     ' Opens the main window on the test database with the T-SQL pane shown and the text typed.
     Private Function Pane(Optional text As String = "") As frmSelectionPanel
@@ -77,7 +68,7 @@ Public Class TsqlTests
                    Assert.True(main.lblMessage.Visible)
                    Assert.Contains("syntax", main.lblMessage.Text.ToLower)
                End Sub)
-        Assert.Equal("3", Sql("SELECT COUNT(*) FROM " & Db & ".t"))
+        Assert.Equal(3, Maria.Rows(Db, "SELECT * FROM t").Rows.Count)
     End Sub
 
     <Fact>
@@ -104,7 +95,7 @@ Public Class TsqlTests
                    Assert.StartsWith("Execute info|Error executing SQL statement", UI.LastMessage())
                    Assert.Contains("nosuch", main.txtresult.Text)
                End Sub)
-        Assert.Equal("delta", Sql("SELECT name FROM " & Db & ".t WHERE id = 4"))
+        Assert.Equal("delta", Maria.Rows(Db, "SELECT name FROM t WHERE id = 4").Rows(0)(0))
     End Sub
 
     <Fact>
