@@ -172,8 +172,7 @@ Partial Public Class frmSelectionPanel
     End Sub
 
     ''' <summary>
-    ''' Loads the first 250 rows with every column. Fill without a table name calls the table
-    ''' "Table"; only Tables(0) is read, so the name does not matter.
+    ''' Loads the first 250 rows with every column.
     ''' </summary>
     Private Sub Top250ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Top250ToolStripMenuItem.Click
         Dim dt As DataTable
@@ -188,7 +187,7 @@ Partial Public Class frmSelectionPanel
             adap = New SqlDataAdapter(query, con)
             ds = New DataSet
             con.Open()
-            adap.Fill(ds)
+            adap.Fill(ds, "CustomTable")
             lblAllCount.Text = "1" & " - " & ds.Tables(0).Rows.Count & " of " & ds.Tables(0).Rows.Count & " rows fetched"
             dt = ds.Tables(0)
             CType(TabControl2.SelectedTab.Controls(0), DataGridView).DataSource = dt

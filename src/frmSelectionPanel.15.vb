@@ -634,15 +634,13 @@ Partial Public Class frmSelectionPanel
     Private Sub AllToolStripMenuItem1_Click_1(sender As Object, e As EventArgs) Handles AllToolStripMenuItem1.Click
         Try
             con = New SqlConnection(txthidecnn.Text.ToString)
-            ' The table name is bracket-quoted with every ] doubled, so a name such as a]b becomes
-            ' [a]]b] and stays one identifier.
-            Dim KLN As String = "Select Distinct TOP 50 * from [" & txthidetable.Text.Replace("]", "]]") & "]"
+            Dim KLN As String = "Select Distinct TOP 50 * from " & txthidetable.Text
             adap = New SqlDataAdapter(KLN, con)
             ' adap and ds are replaced here, so later reloads and rollbacks work on this query and
             ' this DataSet.
             ds = New DataSet
             con.Open()
-            adap.Fill(ds)
+            adap.Fill(ds, "CustomTable")
             ' The total shown is the number of rows fetched, capped at 50. It is not the table's
             ' row count: a table of 500 rows still shows "1 - 50 of 50".
             lblAllCount.Text = 1 & " - " & ds.Tables(0).Rows.Count & " of " & ds.Tables(0).Rows.Count

@@ -27,7 +27,7 @@ Partial Public Class frmSelectionPanel
             adap = New System.Data.SqlClient.SqlDataAdapter(sql_cmd, con)
             ds = New DataSet
             con.Open()
-            adap.Fill(ds)
+            adap.Fill(ds, "CustomTable")
             ' Both numbers are the count just returned, not the table's total, e.g. "1 - 100 of
             ' 100".
             lblAllCount.Text = 1 & " - " & ds.Tables(0).Rows.Count & " of " & ds.Tables(0).Rows.Count
@@ -65,7 +65,7 @@ Partial Public Class frmSelectionPanel
             adap = New System.Data.SqlClient.SqlDataAdapter(sql_cmd, con)
             ds = New DataSet
             con.Open()
-            adap.Fill(ds)
+            adap.Fill(ds, "CustomTable")
             lblAllCount.Text = 1 & " - " & ds.Tables(0).Rows.Count & " of " & ds.Tables(0).Rows.Count
             dt = New DataTable()
             dt.Locale = System.Globalization.CultureInfo.InvariantCulture
@@ -96,7 +96,7 @@ Partial Public Class frmSelectionPanel
             adap = New System.Data.SqlClient.SqlDataAdapter(sql_cmd, con)
             ds = New DataSet
             con.Open()
-            adap.Fill(ds)
+            adap.Fill(ds, "CustomTable")
             lblAllCount.Text = 1 & " - " & ds.Tables(0).Rows.Count & " of " & ds.Tables(0).Rows.Count
             dt = New DataTable()
             dt.Locale = System.Globalization.CultureInfo.InvariantCulture
@@ -233,11 +233,14 @@ Partial Public Class frmSelectionPanel
                 lblAllCount.Text = take + 1 & "-" & take + shoot & " of " & ds1.Tables(0).Rows.Count & " rows fetched"
             End If
 
+            ' Mono's grid does not show rows filled into its bound table after Clear: unbound meanwhile.
+            CType(TabControl2.SelectedTab.Controls(0), DataGridView).DataSource = Nothing
             ds.Clear()
             ' Fill with a start record still runs the full query and throws away the first take
             ' rows on the client, so later pages cost more to reach. ds.Clear above empties the
             ' tables so rows from the previous page do not stay.
             adap.Fill(ds, take, shoot, "CustomTable")
+            CType(TabControl2.SelectedTab.Controls(0), DataGridView).DataSource = BindingNavigator1.BindingSource
             setrownumber(TabControl2.SelectedTab.Controls(0))
         Catch ex As Exception
             Exit Sub

@@ -96,7 +96,7 @@ Partial Public Class frmSelectionPanel
                 Catch ex As Exception
                     MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, vbExclamation, "Advanced Search info")
                 End Try
-            ElseIf ComboBox2.SelectedItem.ToString = "Does not contain" Then
+            ElseIf ComboBox2.SelectedItem.ToString = "Does not Contain" Then
                 Try
                     con = New SqlConnection(txthidecnn.Text)
                     con.Open()
@@ -194,7 +194,7 @@ Partial Public Class frmSelectionPanel
 
 #Region "Bitrow"
     Private Sub bit()
-        If ComboBox2.SelectedItem.ToString = "checked" Then
+        If ComboBox2.SelectedItem.ToString = "Checked" Then
             Try
                 con = New SqlConnection(txthidecnn.Text)
                 con.Open()

@@ -94,7 +94,7 @@ Partial Public Class frmSelectionPanel
                 Catch ex As Exception
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
-            ElseIf ComboBox2.SelectedItem.ToString = "Does not contain" Then
+            ElseIf ComboBox2.SelectedItem.ToString = "Does not Contain" Then
                 Try
                     con = New SqlConnection(txthidecnn.Text)
                     con.Open()

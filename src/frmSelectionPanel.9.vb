@@ -80,7 +80,7 @@ Partial Public Class frmSelectionPanel
                 Try
                     con = New SqlConnection(txthidecnn.Text)
                     con.Open()
-                    Dim query As String = "SELECT * FROM " + txthidetable.Text + "where [" & ComboBox1.SelectedItem.ToString.Replace("]", "]]") & "]<> Convert(date, getdate()) and [" & ComboBox1.SelectedItem.ToString.Replace("]", "]]") & "] >= '" & DateTimePicker1.Text.Replace("'", "''") & "'"
+                    Dim query As String = "SELECT * FROM " + txthidetable.Text + "where [" & ComboBox1.SelectedItem.ToString.Replace("]", "]]") & "]<> Convert(date, getdate()) and [" & ComboBox1.SelectedItem.ToString.Replace("]", "]]") & "] <= '" & DateTimePicker1.Text.Replace("'", "''") & "'"
                     Dim dAdapter As New SqlDataAdapter(query, con)
                     ds = New DataSet
                     dAdapter.Fill(ds, "CustomTable")
@@ -200,7 +200,7 @@ Partial Public Class frmSelectionPanel
                 Try
                     con = New SqlConnection(txthidecnn.Text)
                     con.Open()
-                    Dim query As String = "SELECT TOP " + cbotop.SelectedItem.ToString + " *  FROM " + txthidetable.Text + "where [" & ComboBox1.SelectedItem.ToString.Replace("]", "]]") & "]<> Convert(date, getdate()) and [" & ComboBox1.SelectedItem.ToString.Replace("]", "]]") & "] >= '" & DateTimePicker1.Text.Replace("'", "''") & "'"
+                    Dim query As String = "SELECT TOP " + cbotop.SelectedItem.ToString + " *  FROM " + txthidetable.Text + "where [" & ComboBox1.SelectedItem.ToString.Replace("]", "]]") & "]<> Convert(date, getdate()) and [" & ComboBox1.SelectedItem.ToString.Replace("]", "]]") & "] <= '" & DateTimePicker1.Text.Replace("'", "''") & "'"
                     Dim dAdapter As New SqlDataAdapter(query, con)
                     ds = New DataSet
                     dAdapter.Fill(ds, "CustomTable")
