@@ -54,7 +54,6 @@ Partial Public Class frmSelectionPanel
         If (CType(TabControl2.SelectedTab.Controls(0), DataGridView).GetCellCount(DataGridViewElementStates.Selected) > 0) Then
             Try
                 Clipboard.SetDataObject(CType(TabControl2.SelectedTab.Controls(0), DataGridView).GetClipboardContent)
-                CType(TabControl2.SelectedTab.Controls(0), DataGridView).CurrentCell = Clipboard.GetDataObject
             Catch ex As System.Runtime.InteropServices.ExternalException
                 ' SetDataObject throws ExternalException when the clipboard cannot be opened; the
                 ' message goes to the grid's Text.

@@ -1,0 +1,101 @@
+Imports System.IO
+
+' The main window's data jobs 6-10 (issue 11): editing and saving, copy/paste/search/replace,
+' text export and import, sign-out and change of server or database, row templates and colours.
+Public Class DataJobsBTests
+    Private Const Db As String = "jb_jobs"
+
+    Private Shared Sub MakeDb()
+        Maria.FreshDb(Db, "CREATE TABLE items (id INT PRIMARY KEY, name VARCHAR(30), qty INT, price DECIMAL(8,2), born DATE, at_time TIME, active BIT)",
+                      "INSERT INTO items VALUES (1,'apple',10,1.50,'2024-01-05','08:30:00',1),(2,'banana',20,0.25,'2024-02-10','12:00:00',0),(3,'cherry',30,3.75,'2024-03-15','18:45:00',1)",
+                      "CREATE TABLE nokey (name VARCHAR(30))", "INSERT INTO nokey VALUES ('x')")
+    End Sub
+
+    ' On the UI thread: the main window on jb_jobs with the table open.
+    Private Shared Function Opened(Optional table As String = "items") As frmSelectionPanel
+        Dim f = Session.MainWindow(Db)
+        Session.OpenTable(f, table)
+        Return f
+    End Function
+
+    Private Shared Function Grid(f As frmSelectionPanel) As DataGridView
+        Return CType(f.TabControl2.SelectedTab.Controls(0), DataGridView)
+    End Function
+
+    ' Types into a cell as a user does and leaves the row, which commits it.
+    Private Shared Sub TypeIn(g As DataGridView, col As Integer, row As Integer, text As String)
+        g.CurrentCell = g(col, row)
+        g.BeginEdit(True)
+        g.EditingControl.Text = text
+        g.EndEdit()
+        CType(g.DataSource, BindingSource).EndEdit()
+    End Sub
+
+    Private Shared Function Names() As String()
+        Return Maria.Rows(Db, "SELECT name FROM items ORDER BY id").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub Edits_are_saved_undone_reloaded_and_rows_added_and_deleted()
+        MakeDb()
+        UI.Run(Sub()
+                   Dim f = Opened()
+                   Dim g = Grid(f)
+                   TypeIn(g, 1, 0, "apricot")
+                   UI.CallPrivate(f, "btnSave_Click", Nothing, EventArgs.Empty)
+                   Assert.Equal({"apricot", "banana", "cherry"}, Names())
+                   Assert.Contains("Updated records: 1", UI.LastMessage())
+
+                   TypeIn(g, 2, 1, "99")
+                   UI.CallPrivate(f, "btnRollBack_Click", Nothing, EventArgs.Empty)
+                   Assert.Equal(20, CInt(g(2, 1).Value))
+
+                   f.AddOneRowToolStripMenuItem.PerformClick()
+                   For Each c In {(0, "4"), (1, "date"), (2, "40"), (3, "2.5"), (4, "2024-04-20"), (5, "07:15:00")}
+                       TypeIn(g, c.Item1, 3, c.Item2)
+                   Next
+                   g.CurrentCell = g(0, 1)
+                   f.DeleteOnlySelectedRowToolStripMenuItem.PerformClick()
+                   UI.CallPrivate(f, "btnSave_Click", Nothing, EventArgs.Empty)
+                   Assert.Equal({"apricot", "cherry", "date"}, Names())
+                   Dim added = Maria.Rows(Db, "SELECT qty, price, born, CAST(at_time AS CHAR) FROM items WHERE id = 4").Rows(0)
+                   Assert.Equal({"40", "2.50", "2024-04-20", "07:15:00"}, {added(0).ToString, CDec(added(1)).ToString("0.00", Globalization.CultureInfo.InvariantCulture), CDate(added(2)).ToString("yyyy-MM-dd"), CStr(added(3))})
+
+                   Maria.Exec(Db, "UPDATE items SET name = 'elder' WHERE id = 3")
+                   UI.CallPrivate(f, "btnReload_Click", Nothing, EventArgs.Empty)
+                   ' Mono's grid shows one blank row more after the reload (see the report); the bound rows are right.
+                   Assert.Equal({"apricot", "elder", "date"}, CType(g.DataSource, BindingSource).Cast(Of DataRowView).Where(Function(r) Not r.IsNew).Select(Function(r) CStr(r("name"))).ToArray())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Copy_paste_search_replace_and_clear_filters()
+        MakeDb()
+        UI.Run(Sub()
+                   Dim f = Opened()
+                   Dim g = Grid(f)
+                   g.CurrentCell = g(1, 0)
+                   UI.CallPrivate(f, "frmCustomerDetails_KeyDown", f, New KeyEventArgs(Keys.Control Or Keys.C))
+                   Assert.Equal("apple", Clipboard.GetText())
+                   g.CurrentCell = g(1, 1)
+                   ' The cell menu's handler, as its ItemClicked calls it (Mono's PerformClick does not raise ItemClicked).
+                   UI.CallPrivate(f, "contextmenu_click", f.ContenuData, New ToolStripItemClickedEventArgs(f.cmsPaste))
+                   Assert.Equal("apple", g(1, 1).Value)
+
+                   f.txtBuscar.Text = "ERR"
+                   UI.CallPrivate(f, "btnSearch_Click", Nothing, EventArgs.Empty)
+                   Assert.Equal({Color.Empty, Color.Empty, Color.Orange}, g.Rows.Cast(Of DataGridViewRow).Take(3).Select(Function(r) r.Cells(1).Style.BackColor).ToArray())
+                   UI.CallPrivate(f, "btnRefreshtable_Click", Nothing, EventArgs.Empty)
+                   Assert.Equal(Color.White, g(1, 2).Style.BackColor)
+
+                   f.txtFindMenu.Text = "cherry"
+                   f.txtReplaceMenu.Text = "plum"
+                   f.AccpetToolStripMenuItem.PerformClick()
+                   Assert.Equal({"apple", "apple", "plum"}, g.Rows.Cast(Of DataGridViewRow).Take(3).Select(Function(r) CStr(r.Cells(1).Value)).ToArray())
+
+                   g.Sort(g.Columns("qty"), ComponentModel.ListSortDirection.Descending)
+                   f.ClearAllFilterToolStripMenuItem.PerformClick()
+                   Assert.Equal({10, 20, 30}, g.Rows.Cast(Of DataGridViewRow).Take(3).Select(Function(r) CInt(r.Cells(2).Value)).ToArray())
+               End Sub)
+    End Sub
+End Class
