@@ -405,7 +405,7 @@ Partial Public Class frmSelectionPanel
         ' The other theme items are unchecked only when this one is checked. The colors above
         ' apply either way.
         If BlackWhiteToolStripMenuItem.Checked = True Then
-            DefaultToolStripMenuItem.Checked = False
+            DefaultToolStripMenuItem1.Checked = False
             RougeYellowToolStripMenuItem.Checked = False
             SkyBlueWhiteToolStripMenuItem.Checked = False
             GrayWhiteToolStripMenuItem.Checked = False
@@ -426,7 +426,7 @@ Partial Public Class frmSelectionPanel
         ' The other theme items are unchecked only when this one is checked. The colors above
         ' apply either way.
         If RougeYellowToolStripMenuItem.Checked = True Then
-            DefaultToolStripMenuItem.Checked = False
+            DefaultToolStripMenuItem1.Checked = False
             BlackWhiteToolStripMenuItem.Checked = False
             SkyBlueWhiteToolStripMenuItem.Checked = False
             GrayWhiteToolStripMenuItem.Checked = False
@@ -444,8 +444,8 @@ Partial Public Class frmSelectionPanel
         ' Sky blue on every row, with white smoke overriding the odd-indexed rows.
         CType(TabControl2.SelectedTab.Controls(0), DataGridView).RowsDefaultCellStyle.BackColor = Color.SkyBlue
         CType(TabControl2.SelectedTab.Controls(0), DataGridView).AlternatingRowsDefaultCellStyle.BackColor = Color.WhiteSmoke
-        If SkyBlueToolStripMenuItem.Checked = True Then
-            DefaultToolStripMenuItem.Checked = False
+        If SkyBlueWhiteToolStripMenuItem.Checked = True Then
+            DefaultToolStripMenuItem1.Checked = False
             RougeYellowToolStripMenuItem.Checked = False
             GrayWhiteToolStripMenuItem.Checked = False
             OrangeBlackToolStripMenuItem.Checked = False
@@ -466,7 +466,7 @@ Partial Public Class frmSelectionPanel
         ' The other theme items are unchecked only when this one is checked. The colors above
         ' apply either way.
         If GrayWhiteToolStripMenuItem.Checked = True Then
-            DefaultToolStripMenuItem.Checked = False
+            DefaultToolStripMenuItem1.Checked = False
             RougeYellowToolStripMenuItem.Checked = False
             SkyBlueWhiteToolStripMenuItem.Checked = False
             OrangeBlackToolStripMenuItem.Checked = False

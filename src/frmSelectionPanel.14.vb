@@ -20,7 +20,7 @@ Partial Public Class frmSelectionPanel
         ' Other items are unchecked only when this one ends up checked. Unchecking it leaves the
         ' rest as they are.
         If OrangeBlackToolStripMenuItem.Checked = True Then
-            DefaultToolStripMenuItem.Checked = False
+            DefaultToolStripMenuItem1.Checked = False
             RougeYellowToolStripMenuItem.Checked = False
             SkyBlueWhiteToolStripMenuItem.Checked = False
             GrayWhiteToolStripMenuItem.Checked = False
@@ -38,7 +38,7 @@ Partial Public Class frmSelectionPanel
         CType(TabControl2.SelectedTab.Controls(0), DataGridView).RowsDefaultCellStyle.BackColor = Color.Violet
         CType(TabControl2.SelectedTab.Controls(0), DataGridView).AlternatingRowsDefaultCellStyle.BackColor = Color.Pink
         If VioletLightPinkToolStripMenuItem.Checked = True Then
-            DefaultToolStripMenuItem.Checked = False
+            DefaultToolStripMenuItem1.Checked = False
             RougeYellowToolStripMenuItem.Checked = False
             SkyBlueWhiteToolStripMenuItem.Checked = False
             GrayWhiteToolStripMenuItem.Checked = False
@@ -55,7 +55,7 @@ Partial Public Class frmSelectionPanel
         CType(TabControl2.SelectedTab.Controls(0), DataGridView).DefaultCellStyle.Font = New Font("Verdana", 8, FontStyle.Regular)
         CType(TabControl2.SelectedTab.Controls(0), DataGridView).RowsDefaultCellStyle.BackColor = Color.Gainsboro
         CType(TabControl2.SelectedTab.Controls(0), DataGridView).AlternatingRowsDefaultCellStyle.BackColor = Color.White
-        If DefaultToolStripMenuItem.Checked = True Then
+        If DefaultToolStripMenuItem1.Checked = True Then
             RougeYellowToolStripMenuItem.Checked = False
             SkyBlueWhiteToolStripMenuItem.Checked = False
             GrayWhiteToolStripMenuItem.Checked = False

@@ -68,6 +68,86 @@ Public Class DataJobsBTests
                End Sub)
     End Sub
 
+    ' Runs the main window's handler with its file dialog answered with the path.
+    Private Shared Sub WithFile(f As frmSelectionPanel, handler As String, path As String)
+        UI.OnModal = Sub(m) UI.AnswerFileDialog(m, path)
+        Try
+            UI.CallPrivate(f, handler, Nothing, EventArgs.Empty)
+        Finally
+            UI.OnModal = Nothing
+        End Try
+    End Sub
+
+    Private Shared Function Shown(g As DataGridView) As String
+        Return String.Join("|", g.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) String.Join(";", r.Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value))))
+    End Function
+
+    <Fact>
+    Public Sub The_grid_is_exported_to_text_and_a_csv_file_imported()
+        MakeDb()
+        Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "jb_export.txt")
+        Dim csv = IO.Path.Combine(IO.Path.GetTempPath(), "jb_import.csv")
+        File.Delete(path)
+        File.Delete(path & "2.txt")
+        File.WriteAllText(csv, "code,label" & vbLf & "7,seven" & vbLf & "8,eight")
+        UI.Run(Sub()
+                   Dim f = Opened()
+                   f.cbHeaderCol.Checked = True
+                   WithFile(f, "btnExportTxt_Click", path)
+                   Dim lines = File.ReadAllLines(path)
+                   Assert.Equal("id, name, qty, price, born, at_time, active", lines(0))
+                   Assert.Equal(4, lines.Length)
+                   Assert.StartsWith("2, banana, 20, 0.25, ", lines(2))
+                   f.cbWithoutHeader.Checked = True
+                   WithFile(f, "btnExportTxt_Click", path & "2.txt")
+                   Assert.Equal(lines.Skip(1).ToArray(), File.ReadAllLines(path & "2.txt"))
+
+                   f.cbHeaderImport.Checked = True
+                   f.cbCommaImport.Checked = True
+                   WithFile(f, "Button2_Click", csv)
+                   Assert.Equal({"code", "label"}, Grid(f).Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.HeaderText).ToArray())
+                   Assert.Equal("7;seven|8;eight", Shown(Grid(f)))
+               End Sub)
+    End Sub
+
+    ' On the UI thread: signs in again on the login window the main window opened, picks db and
+    ' returns the new main window.
+    Private Shared Function SignInAgain(old As frmSelectionPanel, database As String) As frmSelectionPanel
+        Assert.False(old.Visible)
+        Assert.Equal(0L, New FileInfo("My settings/Cfg/NORVEDEX_Cnn.ini").Length)
+        Dim login = Application.OpenForms.OfType(Of frmlogin1).Last(Function(l) l.Visible)
+        login.cboServer.Text = "localhost"
+        login.CheckBox2.Checked = True
+        login.txtuser.Text = Maria.User
+        login.txtpass.Text = Maria.Password
+        login.btnValidate.PerformClick()
+        UI.Pump(300)
+        login.cboData.SelectedItem = database
+        UI.WaitFor(Function() Application.OpenForms.OfType(Of frmSelectionPanel).Any(Function(p) p.Visible))
+        Dim main = Application.OpenForms.OfType(Of frmSelectionPanel).First(Function(p) p.Visible)
+        UI.Pump(500)
+        Assert.Equal(database, main.txtdbshow.Text)
+        main.ToolStripButton5.PerformClick()
+        Assert.Equal(database, main.TreeView1.Nodes(0).Nodes(0).Text)
+        Return main
+    End Function
+
+    <Fact>
+    Public Sub Sign_out_and_change_of_server_or_database_open_a_new_main_window()
+        MakeDb()
+        Maria.FreshDb("jb_other", "CREATE TABLE t (id INT PRIMARY KEY)")
+        UI.Run(Sub()
+                   UI.Reply = DialogResult.Yes
+                   Dim f = Session.MainWindow(Db)
+                   UI.CallPrivate(f, "LinkLabel1_LinkClicked", f.LinkLabel1, Nothing)
+                   f = SignInAgain(f, "jb_other")
+                   f.ServerToolStripMenuItem.PerformClick()
+                   f = SignInAgain(f, Db)
+                   f.DatabaseToolStripMenuItem.PerformClick()
+                   f = SignInAgain(f, "jb_other")
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub Copy_paste_search_replace_and_clear_filters()
         MakeDb()
@@ -96,6 +176,49 @@ Public Class DataJobsBTests
                    g.Sort(g.Columns("qty"), ComponentModel.ListSortDirection.Descending)
                    f.ClearAllFilterToolStripMenuItem.PerformClick()
                    Assert.Equal({10, 20, 30}, g.Rows.Cast(Of DataGridViewRow).Take(3).Select(Function(r) CInt(r.Cells(2).Value)).ToArray())
+               End Sub)
+    End Sub
+
+    ' Answers the program's colour or font dialog with its OK button.
+    Private Shared Sub PressOk(m As Form)
+        Dim all = New List(Of Control) From {m}
+        For i = 0 To Integer.MaxValue
+            If i >= all.Count Then Exit For
+            all.AddRange(all(i).Controls.Cast(Of Control))
+        Next
+        all.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "OK").PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub Row_templates_and_cell_and_row_colours_and_fonts()
+        MakeDb()
+        UI.Run(Sub()
+                   Dim f = Opened()
+                   Dim g = Grid(f)
+                   Dim templates = f.SkinToolStripMenuItem.DropDownItems.Cast(Of ToolStripMenuItem).ToList()
+                   ' The window's colour menu is its own: a template leaves it be, and a chosen colour does not stop a template.
+                   f.PinkToolStripMenuItem.PerformClick()
+                   For Each item In {f.BlackWhiteToolStripMenuItem, f.SkyBlueWhiteToolStripMenuItem, f.DefaultToolStripMenuItem1}
+                       item.PerformClick()
+                       Assert.Equal({item.Text}, templates.Where(Function(m) m.Checked).Select(Function(m) m.Text).ToArray())
+                   Next
+                   Assert.True(f.PinkToolStripMenuItem.Checked)
+                   f.BlackWhiteToolStripMenuItem.PerformClick()
+                   Assert.Equal({Color.Black, Color.White}, {g.RowsDefaultCellStyle.BackColor, g.AlternatingRowsDefaultCellStyle.BackColor})
+
+                   UI.OnModal = AddressOf PressOk
+                   g.CurrentCell = g(1, 0)
+                   f.ColorDialog1.Color = Color.Red
+                   f.BackcolorCellToolStripMenuItem.PerformClick()
+                   UI.Pump() ' lets the kit see the reused dialog close
+                   f.ColorDialog1.Color = Color.Blue
+                   f.BackcolorRowToolStripMenuItem.PerformClick()
+                   f.FontDialog1.Font = New Font("Courier New", 12)
+                   f.ToolStripMenuItem5.PerformClick()
+                   UI.OnModal = Nothing
+                   Assert.Equal(Color.Red.ToArgb, g(1, 0).Style.BackColor.ToArgb)
+                   Assert.Equal(Color.Blue.ToArgb, g(1, 0).Style.ForeColor.ToArgb)
+                   Assert.Equal(12, CInt(g(1, 0).Style.Font.Size))
                End Sub)
     End Sub
 End Class
