@@ -110,6 +110,52 @@ Public Class DataJobsBTests
                End Sub)
     End Sub
 
+    <Fact>
+    Public Sub Import_splits_on_the_chosen_delimiter_and_names_columns_without_a_header()
+        Dim txt = IO.Path.Combine(IO.Path.GetTempPath(), "jb_import.txt")
+        Dim csv = IO.Path.Combine(IO.Path.GetTempPath(), "jb_point.csv")
+        File.WriteAllText(txt, "7,se.ven" & vbLf & "8,eight")
+        File.WriteAllText(csv, "a.b" & vbLf & "1,5.2")
+        MakeDb()
+        UI.Run(Sub()
+                   Dim f = Opened()
+                   For Each c In {(False, True, "Button1_Click", txt, "Column0|Column1", "7;se.ven|8;eight"),
+                                  (False, False, "Button1_Click", txt, "Column0|Column1", "7,se;ven|8,eight;"),
+                                  (True, False, "Button2_Click", csv, "a|b", "1,5;2")}
+                       f.cbHeaderImport.Checked = c.Item1
+                       f.cbWithoutHeaderImport.Checked = Not c.Item1
+                       f.cbCommaImport.Checked = c.Item2
+                       f.cbPointImport.Checked = Not c.Item2
+                       WithFile(f, c.Item3, c.Item4)
+                       Assert.Equal(c.Item5, String.Join("|", Grid(f).Columns.Cast(Of DataGridViewColumn).Select(Function(col) col.HeaderText)))
+                       Assert.Equal(c.Item6, Shown(Grid(f)))
+                   Next
+                   ' Unchecking leaves both boxes of a pair clear: neither job runs.
+                   f.cbPointImport.Checked = False
+                   UI.CallPrivate(f, "Button2_Click", Nothing, EventArgs.Empty)
+                   Assert.Equal("Import info|Select at least two options", UI.LastMessage())
+                   f.cbHeaderCol.Checked = False
+                   f.cbWithoutHeader.Checked = False
+                   UI.CallPrivate(f, "btnExportTxt_Click", Nothing, EventArgs.Empty)
+                   Assert.Equal("Export info|Select at least one option to export the current table", UI.LastMessage())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Save_reports_no_changes_and_a_table_without_a_key()
+        MakeDb()
+        UI.Run(Sub()
+                   Dim f = Opened()
+                   UI.CallPrivate(f, "btnSave_Click", Nothing, EventArgs.Empty)
+                   Assert.Equal("Save info|No changes found!", UI.LastMessage())
+                   Session.OpenTable(f, "nokey")
+                   TypeIn(Grid(f), 0, 0, "y")
+                   UI.CallPrivate(f, "btnSave_Click", Nothing, EventArgs.Empty)
+                   Assert.StartsWith("Save info|The table name [nokey] could not be updated", UI.LastMessage())
+                   Assert.Equal("x", Maria.Rows(Db, "SELECT name FROM nokey").Rows(0)(0))
+               End Sub)
+    End Sub
+
     ' On the UI thread: signs in again on the login window the main window opened, picks db and
     ' returns the new main window.
     Private Shared Function SignInAgain(old As frmSelectionPanel, database As String) As frmSelectionPanel
