@@ -6,21 +6,11 @@ Imports System.Windows.Forms.DataVisualization.Charting
 Public Class ChartTests
     Private Shared ReadOnly Amounts As Double() = {45, 80, 120, 300}
 
-    ' The data goes in through the mariadb client: the kit's Maria module fails to connect here
-    ' (MySql.Data 6.9.12 reads a NULL collation id from MariaDB 10.11).
     Shared Sub New()
-        Using p = Process.Start(New ProcessStartInfo("mariadb", "-uroot") With {.UseShellExecute = False, .RedirectStandardInput = True})
-            p.StandardInput.Write("DROP DATABASE IF EXISTS ch_chart; CREATE DATABASE ch_chart; USE ch_chart;" &
-                "CREATE TABLE sales (name VARCHAR(20), amount INT);" &
-                "INSERT INTO sales VALUES ('Alpha', 120), ('Beta', 45), ('Gamma', 300), ('Delta', 80);" &
-                "CREATE TABLE many (name VARCHAR(20), amount INT);" &
-                "INSERT INTO many VALUES " & String.Join(",", Enumerable.Range(1, 12).Select(Function(i) "('n" & i & "', " & i & ")")) & ";")
-            p.StandardInput.Close()
-            p.WaitForExit()
-        End Using
-        ' Mono 6.8 here maps "\" in opened paths but not their case, and the main window reads
-        ' "My Settings\Cfg\..." (frmSelectionPanel.4.vb): a link lets it run as is.
-        Process.Start(New ProcessStartInfo("ln", "-sfn ""My settings"" ""My Settings""") With {.UseShellExecute = False, .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory}).WaitForExit()
+        Maria.FreshDb("ch_chart", "CREATE TABLE sales (name VARCHAR(20), amount INT)",
+            "INSERT INTO sales VALUES ('Alpha', 120), ('Beta', 45), ('Gamma', 300), ('Delta', 80)",
+            "CREATE TABLE many (name VARCHAR(20), amount INT)",
+            "INSERT INTO many VALUES " & String.Join(",", Enumerable.Range(1, 12).Select(Function(i) "('n" & i & "', " & i & ")")))
     End Sub
 
     ' On the UI thread: logs in, opens the table from the tree as the program's Enter/timer path
@@ -30,8 +20,7 @@ Public Class ChartTests
         For Each old In Application.OpenForms.OfType(Of frmchart).ToList()
             old.Dispose()
         Next
-        main.TreeView1.SelectedNode = main.TreeView1.Nodes(0).Nodes(0).Nodes.Cast(Of TreeNode).First(Function(n) n.Text = table)
-        UI.CallPrivate(main, "two_clicks")
+        Session.OpenTable(main, table)
         main.ToolStripButton4.PerformClick()
         UI.WaitFor(Function() Application.OpenForms.OfType(Of frmchart).Any(Function(c) c.Visible))
         Dim f = Application.OpenForms.OfType(Of frmchart).First()

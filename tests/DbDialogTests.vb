@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ' The database and table dialogs, each opened from the main window as a user opens it.
 Public Class DbDialogTests
     Private Const Db As String = "dd_main"
@@ -22,30 +20,6 @@ Public Class DbDialogTests
         UI.OnModal = Nothing
         Assert.True(seen)
         If failure IsNot Nothing Then Throw failure
-    End Sub
-
-    ' On the UI thread: runs act with Yes given to Yes/No message boxes and OK to others, each kept in
-    ' UI.Messages. The kit's UI.Reply finds no Button fields in Mono's message box (its buttons are an
-    ' array), so its Watch is paused meanwhile.
-    Private Shared Sub AnsweringYes(act As Action)
-        Dim flags = BindingFlags.NonPublic Or BindingFlags.Instance
-        Dim watch = CType(GetType(UI).GetField("_Watch", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), Timer)
-        Dim mine As New Timer With {.Interval = 20}
-        AddHandler mine.Tick, Sub()
-                                  For Each f In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Visible AndAlso x.GetType.Name = "MessageBoxForm" AndAlso x.DialogResult = DialogResult.None).ToList()
-                                      UI.Messages.Add(f.Text & "|" & CStr(f.GetType.GetField("msgbox_text", flags).GetValue(f)))
-                                      Dim yesNo = CType(f.GetType.GetField("msgbox_buttons", flags).GetValue(f), MessageBoxButtons) = MessageBoxButtons.YesNo
-                                      f.DialogResult = If(yesNo, DialogResult.Yes, DialogResult.OK)
-                                  Next
-                              End Sub
-        watch.Stop()
-        mine.Start()
-        Try
-            act()
-        Finally
-            mine.Dispose()
-            watch.Start()
-        End Try
     End Sub
 
     ' On the UI thread: the main window on the database, its Management tab (the dialogs' buttons) shown.
@@ -94,7 +68,7 @@ Public Class DbDialogTests
                        Sub(d)
                            d.btnRefresh.PerformClick()
                            d.TreeView1.SelectedNode = d.TreeView1.Nodes(0).Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "dd_d2")
-                           AnsweringYes(AddressOf d.btnDelete.PerformClick)
+                           d.btnDelete.PerformClick()
                        End Sub)
                    Assert.Equal({"Delete database|Do you want to delete database 'dd_d2'?", "Delete database info|Database 'dd_d2' was deleted"}, UI.Messages.Skip(UI.Messages.Count - 2))
                End Sub)
@@ -110,7 +84,7 @@ Public Class DbDialogTests
                        Sub(d)
                            d.btnRefresh.PerformClick()
                            d.TreeView1.SelectedNode = d.TreeView1.Nodes(0).Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "t3")
-                           AnsweringYes(AddressOf d.btnAdd.PerformClick)
+                           d.btnAdd.PerformClick()
                        End Sub)
                    Assert.Equal("Delete table info|Table 't3' was deleted", UI.LastMessage())
                End Sub)
@@ -143,8 +117,7 @@ Public Class DbDialogTests
         Maria.FreshDb(Db, "CREATE TABLE t1 (id INT)")
         UI.Run(Sub()
                    Dim main = MainOnManagement()
-                   main.TreeView1.SelectedNode = main.TreeView1.Nodes(0).Nodes(0).Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "t1")
-                   UI.CallPrivate(main, "two_clicks")
+                   Session.OpenTable(main, "t1")
                    InDialog(Of table_update)(AddressOf main.btnUpdateTable.PerformClick,
                        Sub(d)
                            Assert.Equal("[t1]", d.txtcurrenttable.Text)

@@ -2,13 +2,8 @@
 Public Class MainWindowTests
     Private Shared Sub MakeDb()
         Dim values = String.Join(",", Enumerable.Range(1, 150).Select(Function(i) "(" & i & ",'n" & i & "')"))
-        ' Through the mariadb client: the kit's MySql.Data 6.9 fails to open on MariaDB 10.11 (DBNull in LoadCharacterSets).
-        Dim p = Process.Start(New ProcessStartInfo("mariadb", "-h127.0.0.1 -usa -pSa-pass1") With {.RedirectStandardInput = True, .UseShellExecute = False})
-        p.StandardInput.Write("DROP DATABASE IF EXISTS p3_main; CREATE DATABASE p3_main; USE p3_main; CREATE TABLE alpha (id INT); CREATE TABLE alpine (id INT);" &
-                              "CREATE TABLE numbers (id INT, label VARCHAR(20)); INSERT INTO numbers VALUES " & values & ";")
-        p.StandardInput.Close()
-        p.WaitForExit()
-        Assert.Equal(0, p.ExitCode)
+        Maria.FreshDb("p3_main", "CREATE TABLE alpha (id INT)", "CREATE TABLE alpine (id INT)",
+                      "CREATE TABLE numbers (id INT, label VARCHAR(20))", "INSERT INTO numbers VALUES " & values)
     End Sub
 
     Private Shared Function Item(items As ToolStripItemCollection, text As String) As ToolStripItem
@@ -39,9 +34,7 @@ Public Class MainWindowTests
         MakeDb()
         UI.Run(Sub()
                    Dim f = Session.MainWindow("p3_main")
-                   f.ToolStripButton5.PerformClick()
-                   f.TreeView1.SelectedNode = f.TreeView1.Nodes(0).Nodes(0).Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "numbers")
-                   UI.CallPrivate(f, "two_clicks")
+                   Session.OpenTable(f, "numbers")
                    Dim top100 = CType(Item(f.ToolStripDropDownButton1.DropDownItems, "Top 100"), ToolStripMenuItem)
                    Dim columns = CType(Item(top100.DropDownItems, "Columns"), ToolStripMenuItem)
                    Dim combo = CType(columns.DropDownItems(0), ToolStripComboBox)

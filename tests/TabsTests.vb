@@ -5,20 +5,14 @@ Imports System.Reflection
 Public Class TabsTests
     Private Const Db As String = "tb_tabs"
 
-    ' Through the mariadb client: the kit's MySql.Data 6.9 fails on MariaDB 10.11's collations with NULL ids.
     Private Shared Sub MakeDb()
-        Dim p = Process.Start(New ProcessStartInfo("mariadb", "-h127.0.0.1 -u" & Maria.User & " -p" & Maria.Password) With {.UseShellExecute = False, .RedirectStandardInput = True})
-        p.StandardInput.Write("DROP DATABASE IF EXISTS " & Db & "; CREATE DATABASE " & Db & "; USE " & Db & "; CREATE TABLE stock (id INT PRIMARY KEY, item VARCHAR(20), qty INT); INSERT INTO stock VALUES (1,'a',2),(2,'b',7),(3,'c',9),(4,'d',5),(5,'e',12);")
-        p.StandardInput.Close()
-        p.WaitForExit()
+        Maria.FreshDb(Db, "CREATE TABLE stock (id INT PRIMARY KEY, item VARCHAR(20), qty INT)", "INSERT INTO stock VALUES (1,'a',2),(2,'b',7),(3,'c',9),(4,'d',5),(5,'e',12)")
     End Sub
 
     ' On the UI thread: the main window with the table stock opened as a double click in the tree opens it.
     Private Shared Function MainWithStock() As frmSelectionPanel
         Dim main = Session.MainWindow(Db)
-        main.TreeView1.SelectedNode = main.TreeView1.Nodes(0).Nodes(0).Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "stock")
-        UI.CallPrivate(main, "two_clicks")
-        UI.Pump(300)
+        Session.OpenTable(main, "stock")
         Return main
     End Function
 
