@@ -30,7 +30,7 @@ Public Class Session
     Private ReadOnly _client As TcpClient, _s As NetworkStream, _w As TdsWriter
     Private _conn As MySqlConnection
     Private _user, _db, _initialDb As String
-    Private _fmtOnly, _browse, _noCount As Boolean
+    Private _fmtOnly, _browse, _noCount, _noExec, _parseOnly As Boolean
 
     Sub New(c As TcpClient)
         _client = c : _s = c.GetStream() : _w = New TdsWriter(_s)
@@ -137,7 +137,7 @@ Public Class Session
 
     ''' <summary>RESETCONNECTION (a pooled connection used again): session options off, login database.</summary>
     Private Sub ResetSession()
-        _fmtOnly = False : _browse = False : _noCount = False
+        _fmtOnly = False : _browse = False : _noCount = False : _noExec = False : _parseOnly = False
         If _initialDb <> "" AndAlso _db <> _initialDb Then
             Using c As New MySqlCommand("USE `" & _initialDb.Replace("`", "``") & "`", _conn)
                 c.ExecuteNonQuery()
@@ -172,7 +172,7 @@ Public Class Session
 
     ''' <summary>Runs a batch statement by statement on MariaDB and sends the results.</summary>
     Private Sub Execute(sql As String, prms As List(Of MySqlParameter), rpc As Boolean)
-        Dim doneTok = If(rpc, &HFF, &HFD), failed = False
+        Dim doneTok = If(rpc, &HFF, &HFD), failed = False, wasNoExec = _noExec, wasParseOnly = _parseOnly
         Try
             For Each st In Translate.Split(sql)
                 Dim w = Words(st), first = w(0).ToUpper()
@@ -182,12 +182,15 @@ Public Class Session
                         Case "FMTONLY" : _fmtOnly = isOn
                         Case "NO_BROWSETABLE" : _browse = isOn
                         Case "NOCOUNT" : _noCount = isOn
+                        Case "NOEXEC" : _noExec = isOn
+                        Case "PARSEONLY" : _parseOnly = isOn
                     End Select ' other T-SQL session options have no MariaDB counterpart and are accepted
                     Continue For
                 End If
                 If _fmtOnly AndAlso first <> "SELECT" AndAlso first <> "WITH" Then Continue For
                 Dim text = Translate.ToMariaDb(st, _db)
-                If Trace Then Console.WriteLine("[" & _user & "] " & text)
+                If Trace Then Console.WriteLine("[" & _user & "] " & If(_noExec OrElse _parseOnly, "(check) ", "") & text)
+                If _noExec OrElse _parseOnly Then Check(text) : Continue For
                 Using cmd As New MySqlCommand(text, _conn)
                     If prms IsNot Nothing Then
                         For Each p In prms
@@ -236,9 +239,23 @@ Public Class Session
             _w.ErrorTok(50000, 16, ex.Message) : failed = True
             Console.WriteLine("error: " & ex.Message)
         End Try
+        ' a failed batch counts as not run (as a compile error in SQL Server): its SET NOEXEC / PARSEONLY too
+        If failed Then _noExec = wasNoExec : _parseOnly = wasParseOnly
         If rpc Then _w.B(&H79) : _w.I32(If(failed, -6, 0))
         _w.Done(If(rpc, &HFE, &HFD), If(failed, 2, 0), 0, 0)
         _w.Flush()
+    End Sub
+
+    ''' <summary>NOEXEC / PARSEONLY: MariaDB prepares the statement (parses it, resolves its names) without running it.</summary>
+    Private Sub Check(text As String)
+        Try
+            Using c As New MySqlCommand("PREPARE standin_check FROM @standin_sql; DEALLOCATE PREPARE standin_check", _conn)
+                c.Parameters.AddWithValue("@standin_sql", text)
+                c.ExecuteNonQuery()
+            End Using
+        Catch ex As MySqlException When ex.ErrorCode = MySqlErrorCode.UnsupportedPreparedStatement
+            Throw New NotSupportedException("Not checked: the SQL Server stand-in checks statements under NOEXEC/PARSEONLY with MariaDB's PREPARE, which does not take this one (" & ex.Message & ")")
+        End Try
     End Sub
 
     Private Sub SendResult(rd As MySqlDataReader, doneTok As Integer)
