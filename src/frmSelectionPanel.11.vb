@@ -620,14 +620,14 @@ Partial Public Class frmSelectionPanel
     ''' <summary>
     ''' Clearing the text along with disabling leaves no old value in cbotop.
     ''' </summary>
-    Private Sub RadioButton4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButton4_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton4.CheckedChanged
         If RadioButton4.Checked = True Then
             cbotop.Enabled = False
             cbotop.Text = ""
         End If
 
     End Sub
-    Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButton2_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton2.CheckedChanged
         If RadioButton2.Checked = True Then
             cbotop.Enabled = True
             RadioButton4.Checked = False

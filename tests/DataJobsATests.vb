@@ -31,9 +31,11 @@ Public Class DataJobsATests
         f.DateTimePicker1.Value = New Date(2024, 3, 1)
         If top Then
             f.RadioButton2.Checked = True
-            f.cbotop.SelectedItem = "50"
+            Assert.True(f.cbotop.Enabled)
+            f.cbotop.Text = "50"
         Else
             f.RadioButton4.Checked = True
+            Assert.False(f.cbotop.Enabled)
         End If
         Grid(f).DataSource = Nothing
         UI.CallPrivate(f, "SearchAdvanced_Click", f.btnSearching, EventArgs.Empty)
