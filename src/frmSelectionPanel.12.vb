@@ -46,140 +46,43 @@ Partial Public Class frmSelectionPanel
             VioletToolStripMenuItem.Checked = False
         End If
     End Sub
-    Private Sub DefaultToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DefaultToolStripMenuItem.Click
-        Me.BackColor = Color.White
-        If DefaultToolStripMenuItem.Checked = True Then
-            WhiteToolStripMenuItem.Checked = False
-            LightGreenToolStripMenuItem.Checked = False
-            LightYellowToolStripMenuItem.Checked = False
-            FloralWhiteToolStripMenuItem.Checked = False
-            LightBlueToolStripMenuItem.Checked = False
-            SkyBlueToolStripMenuItem.Checked = False
-            PinkToolStripMenuItem.Checked = False
-            DeepPinkToolStripMenuItem.Checked = False
-            VioletToolStripMenuItem.Checked = False
-            OrangeToolStripMenuItem.Checked = False
+    ' The single-check rule of the Violet and Orange items: sets the back colour and, when the
+    ' click leaves this item checked, unchecks every other colour item.
+    Private Sub check_backcolor(item As ToolStripMenuItem, backcolor As Color)
+        Me.BackColor = backcolor
+        If item.Checked = True Then
+            For Each other In {DefaultToolStripMenuItem, WhiteToolStripMenuItem, LightGreenToolStripMenuItem, LightYellowToolStripMenuItem, FloralWhiteToolStripMenuItem,
+                               LightBlueToolStripMenuItem, SkyBlueToolStripMenuItem, PinkToolStripMenuItem, DeepPinkToolStripMenuItem, VioletToolStripMenuItem, OrangeToolStripMenuItem}
+                If other IsNot item Then other.Checked = False
+            Next
         End If
+    End Sub
+    Private Sub DefaultToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DefaultToolStripMenuItem.Click
+        check_backcolor(DefaultToolStripMenuItem, Color.White)
     End Sub
     Private Sub WhiteToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles WhiteToolStripMenuItem.Click
-        Me.BackColor = Color.LightGray
-        If WhiteToolStripMenuItem.Checked = True Then
-            DefaultToolStripMenuItem.Checked = False
-            LightGreenToolStripMenuItem.Checked = False
-            LightYellowToolStripMenuItem.Checked = False
-            FloralWhiteToolStripMenuItem.Checked = False
-            LightBlueToolStripMenuItem.Checked = False
-            SkyBlueToolStripMenuItem.Checked = False
-            PinkToolStripMenuItem.Checked = False
-            DeepPinkToolStripMenuItem.Checked = False
-            VioletToolStripMenuItem.Checked = False
-            OrangeToolStripMenuItem.Checked = False
-        End If
+        check_backcolor(WhiteToolStripMenuItem, Color.LightGray)
     End Sub
     Private Sub LightGreenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LightGreenToolStripMenuItem.Click
-        Me.BackColor = Color.LightGreen
-        If LightGreenToolStripMenuItem.Checked = True Then
-            DefaultToolStripMenuItem.Checked = False
-            WhiteToolStripMenuItem.Checked = False
-            LightYellowToolStripMenuItem.Checked = False
-            FloralWhiteToolStripMenuItem.Checked = False
-            LightBlueToolStripMenuItem.Checked = False
-            SkyBlueToolStripMenuItem.Checked = False
-            PinkToolStripMenuItem.Checked = False
-            DeepPinkToolStripMenuItem.Checked = False
-            VioletToolStripMenuItem.Checked = False
-            OrangeToolStripMenuItem.Checked = False
-        End If
+        check_backcolor(LightGreenToolStripMenuItem, Color.LightGreen)
     End Sub
     Private Sub LightYellowToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LightYellowToolStripMenuItem.Click
-        Me.BackColor = Color.LightYellow
-        If LightYellowToolStripMenuItem.Checked = True Then
-            DefaultToolStripMenuItem.Checked = False
-            WhiteToolStripMenuItem.Checked = False
-            LightGreenToolStripMenuItem.Checked = False
-            FloralWhiteToolStripMenuItem.Checked = False
-            LightBlueToolStripMenuItem.Checked = False
-            SkyBlueToolStripMenuItem.Checked = False
-            PinkToolStripMenuItem.Checked = False
-            DeepPinkToolStripMenuItem.Checked = False
-            VioletToolStripMenuItem.Checked = False
-            OrangeToolStripMenuItem.Checked = False
-        End If
+        check_backcolor(LightYellowToolStripMenuItem, Color.LightYellow)
     End Sub
     Private Sub FloralWhiteToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FloralWhiteToolStripMenuItem.Click
-        Me.BackColor = Color.FloralWhite
-        If FloralWhiteToolStripMenuItem.Checked = True Then
-            DefaultToolStripMenuItem.Checked = False
-            WhiteToolStripMenuItem.Checked = False
-            LightGreenToolStripMenuItem.Checked = False
-            LightYellowToolStripMenuItem.Checked = False
-            LightBlueToolStripMenuItem.Checked = False
-            SkyBlueToolStripMenuItem.Checked = False
-            PinkToolStripMenuItem.Checked = False
-            DeepPinkToolStripMenuItem.Checked = False
-            VioletToolStripMenuItem.Checked = False
-            OrangeToolStripMenuItem.Checked = False
-        End If
+        check_backcolor(FloralWhiteToolStripMenuItem, Color.FloralWhite)
     End Sub
     Private Sub LightBlueToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LightBlueToolStripMenuItem.Click
-        Me.BackColor = Color.LightBlue
-        If LightBlueToolStripMenuItem.Checked = True Then
-            DefaultToolStripMenuItem.Checked = False
-            WhiteToolStripMenuItem.Checked = False
-            LightGreenToolStripMenuItem.Checked = False
-            LightYellowToolStripMenuItem.Checked = False
-            FloralWhiteToolStripMenuItem.Checked = False
-            SkyBlueToolStripMenuItem.Checked = False
-            PinkToolStripMenuItem.Checked = False
-            DeepPinkToolStripMenuItem.Checked = False
-            VioletToolStripMenuItem.Checked = False
-            OrangeToolStripMenuItem.Checked = False
-        End If
+        check_backcolor(LightBlueToolStripMenuItem, Color.LightBlue)
     End Sub
     Private Sub SkyBlueToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SkyBlueToolStripMenuItem.Click
-        Me.BackColor = Color.SkyBlue
-        If SkyBlueToolStripMenuItem.Checked = True Then
-            DefaultToolStripMenuItem.Checked = False
-            WhiteToolStripMenuItem.Checked = False
-            LightGreenToolStripMenuItem.Checked = False
-            LightYellowToolStripMenuItem.Checked = False
-            FloralWhiteToolStripMenuItem.Checked = False
-            LightBlueToolStripMenuItem.Checked = False
-            PinkToolStripMenuItem.Checked = False
-            DeepPinkToolStripMenuItem.Checked = False
-            VioletToolStripMenuItem.Checked = False
-            OrangeToolStripMenuItem.Checked = False
-        End If
+        check_backcolor(SkyBlueToolStripMenuItem, Color.SkyBlue)
     End Sub
     Private Sub PinkToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PinkToolStripMenuItem.Click
-        Me.BackColor = Color.Pink
-        If PinkToolStripMenuItem.Checked = True Then
-            DefaultToolStripMenuItem.Checked = False
-            WhiteToolStripMenuItem.Checked = False
-            LightGreenToolStripMenuItem.Checked = False
-            LightYellowToolStripMenuItem.Checked = False
-            FloralWhiteToolStripMenuItem.Checked = False
-            LightBlueToolStripMenuItem.Checked = False
-            SkyBlueToolStripMenuItem.Checked = False
-            DeepPinkToolStripMenuItem.Checked = False
-            VioletToolStripMenuItem.Checked = False
-            OrangeToolStripMenuItem.Checked = False
-        End If
+        check_backcolor(PinkToolStripMenuItem, Color.Pink)
     End Sub
     Private Sub DeepPinkToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DeepPinkToolStripMenuItem.Click
-        Me.BackColor = Color.DeepPink
-        If DeepPinkToolStripMenuItem.Checked = True Then
-            DefaultToolStripMenuItem.Checked = False
-            WhiteToolStripMenuItem.Checked = False
-            LightGreenToolStripMenuItem.Checked = False
-            LightYellowToolStripMenuItem.Checked = False
-            FloralWhiteToolStripMenuItem.Checked = False
-            LightBlueToolStripMenuItem.Checked = False
-            SkyBlueToolStripMenuItem.Checked = False
-            PinkToolStripMenuItem.Checked = False
-            VioletToolStripMenuItem.Checked = False
-            OrangeToolStripMenuItem.Checked = False
-        End If
+        check_backcolor(DeepPinkToolStripMenuItem, Color.DeepPink)
     End Sub
 #End Region
 
