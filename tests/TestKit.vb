@@ -39,6 +39,8 @@ Public Module UI
         Using ready As New ManualResetEventSlim
             Worker = New Thread(Sub()
                                     Environment.CurrentDirectory = AppDomain.CurrentDomain.BaseDirectory
+                                    ' Mono's file dialogs open in the Desktop folder and refuse to save while it is missing.
+                                    IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
                                     Watch = New System.Windows.Forms.Timer With {.Interval = 100}
                                     Watch.Start()
                                     ready.Set()
@@ -75,19 +77,25 @@ Public Module UI
     Private ReadOnly Seen As New HashSet(Of Form)
 
     Private Sub Watch_Tick(sender As Object, e As EventArgs) Handles Watch.Tick
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If Not f.Visible OrElse Not f.Modal OrElse Seen.Contains(f) Then Continue For
+        Dim open = Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible AndAlso f.Modal AndAlso Not Seen.Contains(f)).ToList()
+        Dim boxes = open.Where(Function(f) f.GetType.Name = "MessageBoxForm").ToList()
+        For Each f In boxes
             Seen.Add(f)
-            If f.GetType.Name = "MessageBoxForm" Then
-                Messages.Add(f.Text & "|" & MessageText(f))
-                Dim buttons = FieldsOf(Of Button)(f).Concat(FieldsOf(Of Button())(f).Where(Function(a) a IsNot Nothing).SelectMany(Function(a) a)) _
-                    .Where(Function(b) b IsNot Nothing AndAlso b.Visible).ToList()
-                Dim pick = If(buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = Reply.ToString), buttons.FirstOrDefault())
-                If pick IsNot Nothing Then pick.PerformClick() Else f.DialogResult = DialogResult.OK
-            ElseIf OnModal IsNot Nothing Then
-                OnModal(f)
-            End If
+            Messages.Add(f.Text & "|" & MessageText(f))
+            Dim buttons = FieldsOf(Of Button)(f).Concat(FieldsOf(Of Button())(f).Where(Function(a) a IsNot Nothing).SelectMany(Function(a) a)) _
+                .Where(Function(b) b IsNot Nothing AndAlso b.Visible).ToList()
+            Dim pick = If(buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = Reply.ToString), buttons.FirstOrDefault())
+            If pick IsNot Nothing Then pick.PerformClick() Else f.DialogResult = DialogResult.OK
         Next
+        ' Another modal form is answered once no message box stands over it, and posted, so that
+        ' this tick ends and can answer a message box the answer opens.
+        If boxes.Count = 0 AndAlso OnModal IsNot Nothing Then
+            Dim answer = OnModal
+            For Each f In open
+                Seen.Add(f)
+                f.BeginInvoke(Sub() answer(f))
+            Next
+        End If
         Seen.RemoveWhere(Function(f) f.IsDisposed OrElse Not f.Visible)
     End Sub
 

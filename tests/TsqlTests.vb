@@ -102,10 +102,7 @@ Public Class TsqlTests
         Dim path = IO.Path.Combine(IO.Path.GetTempPath(), "tq_query.sql")
         File.Delete(path)
         ' The file dialogs are answered as a user would: the file name typed, then Open/Save.
-        UI.OnModal = Sub(f)
-                         f.Controls.OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = path
-                         CType(f.AcceptButton, Button).PerformClick()
-                     End Sub
+        UI.OnModal = Sub(f) UI.AnswerFileDialog(f, path)
         Try
             UI.Run(Sub()
                        Dim main = Pane("SELECT * FROM [t]")
