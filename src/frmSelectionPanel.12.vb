@@ -683,6 +683,7 @@ Partial Public Class frmSelectionPanel
             dt = ds.Tables(0)
 
             CType(TabControl2.SelectedTab.Controls(0), DataGridView).DataSource = dt
+            txthidecustom.Text = query
 
 
             txttableshow.Text = "[" + TreeView1.SelectedNode.Text + "]" 'tablename

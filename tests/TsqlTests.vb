@@ -43,14 +43,25 @@ Public Class TsqlTests
     End Sub
 
     <Fact>
-    Public Sub Query_in_TSQL_puts_the_current_table_query_in_the_editor()
-        UI.Run(Sub()
-                   Dim main = Session.MainWindow(Db)
-                   Session.OpenTable(main, "t")
-                   main.QueryInTSQLToolStripMenuItem.PerformClick()
-                   Assert.True(main.TabControl1.Visible)
-                   Assert.Equal("Select * from [t]", main.RichTextBox1.Text)
-               End Sub)
+    Public Sub Query_in_TSQL_and_Save_As_New_Search_use_the_table_opened_after_an_executed_query()
+        UI.OnModal = Sub(f) f.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+        Try
+            UI.Run(Sub()
+                       Dim main = Pane("SELECT name FROM [t] WHERE id >= 2")
+                       main.btnparser.PerformClick()
+                       main.btnExecute.PerformClick()
+                       Assert.Equal(2, CType(Grid(main).DataSource, BindingSource).Count)
+                       Session.OpenTable(main, "t")
+                       main.QueryInTSQLToolStripMenuItem.PerformClick()
+                       Assert.True(main.TabControl1.Visible)
+                       Assert.Equal("Select * from [t]", main.RichTextBox1.Text)
+                       main.ToolStripMenuItem2.PerformClick()
+                   End Sub)
+        Finally
+            UI.OnModal = Nothing
+        End Try
+        Dim saved = File.ReadAllText("My settings/Custom/NORVEDEX_Customcnn0.ini").Split({" "c}, StringSplitOptions.RemoveEmptyEntries)
+        Assert.Equal("Select * from [t]", String.Concat(saved.Select(Function(b) ChrW(Convert.ToInt32(b, 2)))))
     End Sub
 
     <Fact>
