@@ -495,7 +495,7 @@ Partial Public Class frmSelectionPanel
         End Try
     End Sub
 
-    Private Sub CloseOthersTabsToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub CloseOthersTabsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CloseOthersTabsToolStripMenuItem.Click
         remove_others_tabs()
         Exit Sub
     End Sub

@@ -82,6 +82,7 @@ Partial Class frmSelectionPanel
         Me.contexTab = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.tsmAdd = New System.Windows.Forms.ToolStripMenuItem()
         Me.tsmRemove = New System.Windows.Forms.ToolStripMenuItem()
+        Me.CloseOthersTabsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.tsmSeparator = New System.Windows.Forms.ToolStripSeparator()
         Me.ReloadToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.RenameTabToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()

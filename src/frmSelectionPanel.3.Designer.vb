@@ -10,9 +10,9 @@ Partial Class frmSelectionPanel
         '
         'contexTab
         '
-        Me.contexTab.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmAdd, Me.tsmRemove, Me.tsmSeparator, Me.ReloadToolStripMenuItem, Me.RenameTabToolStripMenuItem, Me.DuplicateToolStripMenuItem, Me.ToolStripSeparator3, Me.tsmExportExcel, Me.tsmExportText, Me.ToolStripSeparator14, Me.SaveChangesToolStripMenuItem})
+        Me.contexTab.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmAdd, Me.tsmRemove, Me.CloseOthersTabsToolStripMenuItem, Me.tsmSeparator, Me.ReloadToolStripMenuItem, Me.RenameTabToolStripMenuItem, Me.DuplicateToolStripMenuItem, Me.ToolStripSeparator3, Me.tsmExportExcel, Me.tsmExportText, Me.ToolStripSeparator14, Me.SaveChangesToolStripMenuItem})
         Me.contexTab.Name = "contexTab"
-        Me.contexTab.Size = New System.Drawing.Size(214, 198)
+        Me.contexTab.Size = New System.Drawing.Size(214, 220)
         '
         'tsmAdd
         '
@@ -31,6 +31,12 @@ Partial Class frmSelectionPanel
                     Or System.Windows.Forms.Keys.R), System.Windows.Forms.Keys)
         Me.tsmRemove.Size = New System.Drawing.Size(213, 22)
         Me.tsmRemove.Text = "Close tab"
+        '
+        'CloseOthersTabsToolStripMenuItem
+        '
+        Me.CloseOthersTabsToolStripMenuItem.Name = "CloseOthersTabsToolStripMenuItem"
+        Me.CloseOthersTabsToolStripMenuItem.Size = New System.Drawing.Size(213, 22)
+        Me.CloseOthersTabsToolStripMenuItem.Text = "Close other tabs"
         '
         'tsmSeparator
         '

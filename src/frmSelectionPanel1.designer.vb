@@ -59,6 +59,7 @@ Partial Class frmSelectionPanel
     Friend WithEvents contexTab As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents tsmAdd As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tsmRemove As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CloseOthersTabsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tsmSeparator As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents tsmExportExcel As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tsmExportText As System.Windows.Forms.ToolStripMenuItem

@@ -39,7 +39,7 @@ Public Class TabsTests
                    UI.CallPrivate(main, "two_clicks")
                    Assert.Equal(5, DataRows(grid))
                    main.tsmAdd.PerformClick()
-                   UI.CallPrivate(main, "CloseOthersTabsToolStripMenuItem_Click", Nothing, EventArgs.Empty)
+                   main.CloseOthersTabsToolStripMenuItem.PerformClick()
                    Assert.Equal({"Table 3"}, main.TabControl2.TabPages.Cast(Of TabPage).Select(Function(t) t.Text))
                    main.tsmAdd.PerformClick()
                    main.tsmRemove.PerformClick()
