@@ -73,6 +73,22 @@ Public Class TabsTests
     End Sub
 
     <Fact>
+    Public Sub Open_a_Saved_Search_on_a_first_run_opens_the_custom_view_window()
+        MakeDb()
+        UI.Run(Sub()
+                   ' A fresh settings folder: the one the program ships with, as on a clean checkout.
+                   Directory.Delete("My settings", True)
+                   FileIO.FileSystem.CopyDirectory(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../src/My settings"), "My settings")
+                   Dim main = Session.MainWindow(Db)
+                   Dim shown = UI.Messages.Count
+                   main.ToolStripMenuItem1.PerformClick()
+                   Assert.True(Application.OpenForms.OfType(Of frmCustomView).Single().Visible)
+                   Assert.Equal(shown, UI.Messages.Count)
+                   Application.OpenForms.OfType(Of frmCustomView).Single().Close()
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub Filter_in_the_custom_view_window_fills_the_grid_and_pages()
         MakeDb()
         UI.Run(Sub()
