@@ -302,7 +302,7 @@ Partial Public Class frmSelectionPanel
     End Sub
 
     Private Sub CreateMultiStatementToolStripMenuItem_Click_1(sender As Object, e As EventArgs) Handles CreateMultiStatementToolStripMenuItem.Click
-        RichTextBox1.Text = "CREATE FUNCTION [$SchemaName$].[$FunctionName$]" & vbNewLine & "(" & vbNewLine & "@$Param1$ $Datatype_Param1$," & vbNewLine & "@$Param2$ $Datatype_Param2$" & vbNewLine & ")" & vbNewLine & "RETURNS @$TableVarName$ TABLE """ & vbNewLine & "(" & vbNewLine & "[$Column1$] $Datatype_Column1$," & vbNewLine & "[$Column2$] $Datatype_Column2$" & vbNewLine & ")" & vbNewLine & "AS" & vbNewLine & "BEGIN" & vbNewLine & "INSERT @$TableVarName$" & vbNewLine & "SELECT @$Param1$, @$Param2$" & vbNewLine & "RETURN" & vbNewLine & "END"
+        RichTextBox1.Text = "CREATE FUNCTION [$SchemaName$].[$FunctionName$]" & vbNewLine & "(" & vbNewLine & "@$Param1$ $Datatype_Param1$," & vbNewLine & "@$Param2$ $Datatype_Param2$" & vbNewLine & ")" & vbNewLine & "RETURNS @$TableVarName$ TABLE" & vbNewLine & "(" & vbNewLine & "[$Column1$] $Datatype_Column1$," & vbNewLine & "[$Column2$] $Datatype_Column2$" & vbNewLine & ")" & vbNewLine & "AS" & vbNewLine & "BEGIN" & vbNewLine & "INSERT @$TableVarName$" & vbNewLine & "SELECT @$Param1$, @$Param2$" & vbNewLine & "RETURN" & vbNewLine & "END"
     End Sub
 
     Private Sub CreateScalarFunctionToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CreateScalarFunctionToolStripMenuItem.Click

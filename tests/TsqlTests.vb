@@ -138,6 +138,9 @@ Public Class TsqlTests
                    main.CreateTableToolStripMenuItem1.PerformClick()
                    Assert.True(main.TabControl1.Visible)
                    Assert.StartsWith("CREATE TABLE $SchemaName$.$Tablename$", main.RichTextBox1.Text)
+                   main.CreateMultiStatementToolStripMenuItem.PerformClick()
+                   Assert.Contains("RETURNS @$TableVarName$ TABLE", main.RichTextBox1.Text)
+                   Assert.DoesNotContain("""", main.RichTextBox1.Text)
                End Sub)
     End Sub
 End Class
