@@ -56,12 +56,15 @@ Public Class TsqlTests
                        Assert.True(main.TabControl1.Visible)
                        Assert.Equal("Select * from [t]", main.RichTextBox1.Text)
                        main.ToolStripMenuItem2.PerformClick()
+                       UI.OnModal = Nothing
+                       main.ToolStripMenuItem1.PerformClick()
+                       Dim cv = Application.OpenForms.OfType(Of frmCustomView).Last()
+                       Assert.Equal("Select * from [t]", cv.txthidecustom0.Text)
+                       cv.Close()
                    End Sub)
         Finally
             UI.OnModal = Nothing
         End Try
-        Dim saved = File.ReadAllText("My settings/Custom/NORVEDEX_Customcnn0.ini").Split({" "c}, StringSplitOptions.RemoveEmptyEntries)
-        Assert.Equal("Select * from [t]", String.Concat(saved.Select(Function(b) ChrW(Convert.ToInt32(b, 2)))))
     End Sub
 
     <Fact>
