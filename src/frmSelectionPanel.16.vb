@@ -10,7 +10,7 @@ Partial Public Class frmSelectionPanel
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub ToolStripComboBox5_Click_1(sender As Object, e As EventArgs) Handles ToolStripComboBox5.Click
+    Private Sub ToolStripComboBox5_Click_1(sender As Object, e As EventArgs) Handles ToolStripComboBox5.Click, ToolStripComboBox5.SelectedIndexChanged
         Dim myindex As Integer = ToolStripComboBox5.SelectedIndex
         top50()
     End Sub
@@ -51,7 +51,7 @@ Partial Public Class frmSelectionPanel
     End Sub
 
 
-    Private Sub ToolStripComboBox6_Click_1(sender As Object, e As EventArgs) Handles ToolStripComboBox6.Click
+    Private Sub ToolStripComboBox6_Click_1(sender As Object, e As EventArgs) Handles ToolStripComboBox6.Click, ToolStripComboBox6.SelectedIndexChanged
         Dim myindex As Integer = ToolStripComboBox6.SelectedIndex
         top100()
     End Sub
@@ -82,7 +82,7 @@ Partial Public Class frmSelectionPanel
         End Try
     End Sub
 
-    Private Sub ToolStripComboBox7_Click_1(sender As Object, e As EventArgs) Handles ToolStripComboBox7.Click
+    Private Sub ToolStripComboBox7_Click_1(sender As Object, e As EventArgs) Handles ToolStripComboBox7.Click, ToolStripComboBox7.SelectedIndexChanged
         Dim myindex As Integer = ToolStripComboBox7.SelectedIndex
         top250()
     End Sub
@@ -114,7 +114,7 @@ Partial Public Class frmSelectionPanel
     End Sub
 
 
-    Private Sub ToolStripComboBox8_Click_1(sender As Object, e As EventArgs) Handles ToolStripComboBox8.Click
+    Private Sub ToolStripComboBox8_Click_1(sender As Object, e As EventArgs) Handles ToolStripComboBox8.Click, ToolStripComboBox8.SelectedIndexChanged
         Dim myindex As Integer = ToolStripComboBox8.SelectedIndex
         top1000()
     End Sub

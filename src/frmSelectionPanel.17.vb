@@ -480,25 +480,25 @@ Partial Public Class frmSelectionPanel
         End If
     End Sub
 
-    Private Sub ToolStripComboBox14_Click(sender As Object, e As EventArgs) Handles ToolStripComboBox14.Click
+    Private Sub ToolStripComboBox14_Click(sender As Object, e As EventArgs) Handles ToolStripComboBox14.Click, ToolStripComboBox14.SelectedIndexChanged
         Dim number As Integer
         number = ToolStripComboBox14.SelectedIndex
         avg()
     End Sub
 
-    Private Sub ToolStripComboBox12_Click(sender As Object, e As EventArgs) Handles ToolStripComboBox12.Click
+    Private Sub ToolStripComboBox12_Click(sender As Object, e As EventArgs) Handles ToolStripComboBox12.Click, ToolStripComboBox12.SelectedIndexChanged
         Dim number As Integer
         number = ToolStripComboBox12.SelectedIndex
         sum()
     End Sub
 
-    Private Sub ToolStripComboBox11_Click_1(sender As Object, e As EventArgs) Handles ToolStripComboBox11.Click
+    Private Sub ToolStripComboBox11_Click_1(sender As Object, e As EventArgs) Handles ToolStripComboBox11.Click, ToolStripComboBox11.SelectedIndexChanged
         Dim number As Integer
         number = ToolStripComboBox11.SelectedIndex
         min()
     End Sub
 
-    Private Sub ToolStripComboBox13_Click_1(sender As Object, e As EventArgs) Handles ToolStripComboBox13.Click
+    Private Sub ToolStripComboBox13_Click_1(sender As Object, e As EventArgs) Handles ToolStripComboBox13.Click, ToolStripComboBox13.SelectedIndexChanged
         Dim number As Integer
         number = ToolStripComboBox13.SelectedIndex
         max()

@@ -124,8 +124,8 @@ Public Class DataJobsATests
         UI.Run(Sub()
                    Dim f = MainOnGoods()
                    For Each view In {Tuple.Create(f.ToolStripComboBox5, 50), Tuple.Create(f.ToolStripComboBox8, 120)}
+                       ' Picking a column raises SelectedIndexChanged, as Mono does for a user's pick (never Click).
                        view.Item1.SelectedItem = "name"
-                       view.Item1.PerformClick()
                        Assert.Equal(view.Item2, Shown(f).Rows.Count)
                        Assert.Equal({"name"}, Shown(f).Columns.Cast(Of DataColumn).Select(Function(c) c.ColumnName).ToArray())
                    Next
@@ -141,7 +141,6 @@ Public Class DataJobsATests
                    For Each agg In {Tuple.Create(f.ToolStripComboBox14, "qty", 4.5D), Tuple.Create(f.ToolStripComboBox12, "qty", 540D),
                                     Tuple.Create(f.ToolStripComboBox11, "price", 1.5D), Tuple.Create(f.ToolStripComboBox13, "price", 120.5D)}
                        agg.Item1.SelectedItem = agg.Item2
-                       agg.Item1.PerformClick()
                        Assert.Equal(agg.Item3, CDec(Shown(f).Rows.Cast(Of DataRow).Single()(0)))
                    Next
                End Sub)

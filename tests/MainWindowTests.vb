@@ -39,7 +39,6 @@ Public Class MainWindowTests
                    Dim columns = CType(Item(top100.DropDownItems, "Columns"), ToolStripMenuItem)
                    Dim combo = CType(columns.DropDownItems(0), ToolStripComboBox)
                    combo.SelectedItem = "label"
-                   combo.PerformClick()
                    Dim grid = CType(f.TabControl2.SelectedTab.Controls(0), DataGridView)
                    Assert.Equal(100, CType(grid.DataSource, BindingSource).Count)
                    Assert.Equal("label", grid.Columns.Cast(Of DataGridViewColumn).Single().Name)
