@@ -100,11 +100,9 @@ Partial Public Class frmSelectionPanel
     End Sub
 
     ''' <summary>
-    ''' Same flow as avg, with MAX on ToolStripComboBox13's column. A non-numeric text or date
-    ''' maximum cannot convert to Integer and ends in the catch.
+    ''' Same flow as avg, with MAX on ToolStripComboBox13's column.
     ''' </summary>
     Private Sub max()
-        Dim id As Integer
         Dim dt As DataTable
         Dim bsource As BindingSource
         Dim query As String
@@ -116,7 +114,6 @@ Partial Public Class frmSelectionPanel
             con.Open()
             cmd = New SqlCommand(query, con)
             adap = New SqlDataAdapter(cmd)
-            id = Convert.ToInt32(cmd.ExecuteScalar())
             ds = New DataSet
             adap.Fill(ds, "CustomTable")
             lblAllCount.Text = "1" & " - " & ds.Tables(0).Rows.Count & " of " & ds.Tables(0).Rows.Count & " rows fetched"
@@ -140,7 +137,6 @@ Partial Public Class frmSelectionPanel
     ''' Same flow as max, using MIN on ToolStripComboBox11's column.
     ''' </summary>
     Private Sub min()
-        Dim id As Integer
         Dim dt As DataTable
         Dim bsource As BindingSource
         Dim query As String
@@ -152,7 +148,6 @@ Partial Public Class frmSelectionPanel
             con.Open()
             cmd = New SqlCommand(query, con)
             adap = New SqlDataAdapter(cmd)
-            id = Convert.ToInt32(cmd.ExecuteScalar())
             ds = New DataSet
             adap.Fill(ds, "CustomTable")
             lblAllCount.Text = "1" & " - " & ds.Tables(0).Rows.Count & " of " & ds.Tables(0).Rows.Count & " rows fetched"

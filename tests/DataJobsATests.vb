@@ -143,6 +143,11 @@ Public Class DataJobsATests
                        agg.Item1.SelectedItem = agg.Item2
                        Assert.Equal(agg.Item3, CDec(Shown(f).Rows.Cast(Of DataRow).Single()(0)))
                    Next
+                   ' Max and Min of a text and of a date column.
+                   f.ToolStripComboBox13.SelectedItem = "name"
+                   Assert.Equal("item99", Shown(f).Rows(0)(0))
+                   f.ToolStripComboBox11.SelectedItem = "made"
+                   Assert.Equal(New Date(2024, 1, 2), Shown(f).Rows(0)(0))
                End Sub)
     End Sub
 
