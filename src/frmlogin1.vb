@@ -542,6 +542,9 @@ Public Class frmlogin1
 
     Private Sub btnAdd_Click(sender As System.Object, e As System.EventArgs) Handles btnAddDb.Click
         Dim fadddb As New db_new
+        ' db_new reads its connection from NORVEDEX_Cnn.ini, which holds this login only once a database is picked.
+        Dim csb As New SqlClient.SqlConnectionStringBuilder With {.DataSource = cboServer.Text, .IntegratedSecurity = CheckBox1.Checked, .UserID = txtuser.Text, .Password = txtpass.Text}
+        AddHandler fadddb.Load, Sub() fadddb.txtcnn.Text = csb.ConnectionString
         fadddb.ShowDialog()
     End Sub
 

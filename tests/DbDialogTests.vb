@@ -59,6 +59,23 @@ Public Class DbDialogTests
     End Sub
 
     <Fact>
+    Public Sub New_database_from_the_login_window_on_a_first_run_uses_the_login()
+        Maria.Exec("", "DROP DATABASE IF EXISTS m17_first")
+        IO.File.WriteAllText(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "My settings", "Cfg", "NORVEDEX_Cnn.ini"), "")
+        UI.Run(Sub()
+                   Dim login = Session.LoginWindow()
+                   UI.WaitFor(Function() login.btnAddDb.Visible)
+                   InDialog(Of db_new)(AddressOf login.btnAddDb.PerformClick,
+                       Sub(d)
+                           d.txtdatabase.Text = "m17_first"
+                           d.btnAdd.PerformClick()
+                       End Sub)
+                   login.Hide()
+               End Sub)
+        Assert.Equal("m17_first", Rows("", "SHOW DATABASES LIKE 'm17_first'"))
+    End Sub
+
+    <Fact>
     Public Sub Delete_database_drops_another_database_after_Yes()
         Maria.FreshDb(Db)
         Maria.FreshDb("dd_d2")
