@@ -105,7 +105,7 @@ Partial Public Class frmSelectionPanel
                         If FontDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
                             For i = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedCells.Count - 1 To 0 Step -1
                                 Dim cnt As DataGridViewCell = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedCells(i)
-                                cnt.Style.Font = FontDialog1.Font
+                                cnt.Style.Font = FontDialog1.Font.Clone
                             Next
                         End If
                     Else
@@ -115,7 +115,7 @@ Partial Public Class frmSelectionPanel
                         If FontDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
                             For i = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedCells.Count - 1 To 0 Step -1
                                 Dim cnt As DataGridViewCell = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedCells(i)
-                                cnt.Style.Font = FontDialog1.Font
+                                cnt.Style.Font = FontDialog1.Font.Clone
                             Next
                         End If
                     Else
@@ -148,7 +148,7 @@ Partial Public Class frmSelectionPanel
                             For x = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedCells.Count - 1 To 0 Step -1
                                 For xy = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedRows.Count - 1 To 0 Step -1
                                     Dim row00 As DataGridViewCell = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedRows(xy).Cells(x)
-                                    row00.Style.Font = FontDialog1.Font
+                                    row00.Style.Font = FontDialog1.Font.Clone
                                 Next
                             Next
                         End If

@@ -225,12 +225,17 @@ Public Class DataJobsBTests
                End Sub)
     End Sub
 
-    ' Answers the program's colour or font dialog with its OK button.
-    Private Shared Sub PressOk(m As Form)
+    ' Answers the program's colour or font dialog with its OK button, first picking the given
+    ' entries (a font style, a size) in its lists as a user does.
+    Private Shared Sub PressOk(m As Form, ParamArray picks() As String)
         Dim all = New List(Of Control) From {m}
         For i = 0 To Integer.MaxValue
             If i >= all.Count Then Exit For
             all.AddRange(all(i).Controls.Cast(Of Control))
+        Next
+        For Each pick In picks
+            Dim list = all.OfType(Of ListBox).First(Function(l) l.FindStringExact(pick) >= 0)
+            list.SelectedIndex = list.FindStringExact(pick)
         Next
         all.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "OK").PerformClick()
     End Sub
@@ -261,10 +266,21 @@ Public Class DataJobsBTests
                    f.BackcolorRowToolStripMenuItem.PerformClick()
                    f.FontDialog1.Font = New Font("Courier New", 12)
                    f.ToolStripMenuItem5.PerformClick()
+                   ' Font row twice on another row, a style and size picked in the dialog each time;
+                   ' the grid still paints every cell's font.
+                   g.CurrentCell = g(0, 1)
+                   g.Rows(1).Selected = True
+                   For Each pick In {({"Bold", "11"}), ({"Italic", "14"})}
+                       UI.Pump()
+                       UI.OnModal = Sub(m) PressOk(m, pick)
+                       f.ToolStripMenuItem6.PerformClick()
+                   Next
                    UI.OnModal = Nothing
+                   g.DrawToBitmap(New Bitmap(g.Width, g.Height), g.ClientRectangle)
                    Assert.Equal(Color.Red.ToArgb, g(1, 0).Style.BackColor.ToArgb)
                    Assert.Equal(Color.Blue.ToArgb, g(1, 0).Style.ForeColor.ToArgb)
                    Assert.Equal(12, CInt(g(1, 0).Style.Font.Size))
+                   Assert.Equal({FontStyle.Italic, 14}, {g(2, 1).Style.Font.Style, CInt(g(2, 1).Style.Font.Size)})
                End Sub)
     End Sub
 End Class
