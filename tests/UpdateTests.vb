@@ -35,6 +35,33 @@ Public Class UpdateTests
                End Sub)
     End Sub
 
+    ' As the README says: the address edited in NORVEDEX.exe.config beside the program. The program
+    ' runs in a domain of its own (as in its own process), where its update check reads it.
+    <Fact>
+    Public Sub Address_edited_in_the_programs_config_file_is_followed()
+        Dim dir = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "m17_program")).FullName
+        Dim exe = GetType(frmlogin1).Assembly.Location
+        IO.File.Copy(exe, IO.Path.Combine(dir, "NORVEDEX.exe"), True)
+        IO.File.WriteAllText(IO.Path.Combine(dir, "version.txt"), "99.2")
+        IO.File.WriteAllText(IO.Path.Combine(dir, "NORVEDEX.exe.config"), IO.File.ReadAllText(exe & ".config").Replace("http://localhost:8080/NORVEDEX/version.txt", New Uri(IO.Path.Combine(dir, "version.txt")).AbsoluteUri))
+        Dim program = AppDomain.CreateDomain("program", Nothing, AppDomain.CurrentDomain.SetupInformation)
+        Dim run As New Threading.Thread(Sub() program.ExecuteAssembly(IO.Path.Combine(dir, "NORVEDEX.exe")))
+        run.Start()
+        program.DoCallBack(AddressOf CheckAndQuit)
+        run.Join()
+        Assert.Equal("99.2", program.GetData("latest"))
+        AppDomain.Unload(program)
+    End Sub
+
+    ' In the program's domain: once its login window is up, reads the update source and closes it.
+    Private Shared Sub CheckAndQuit()
+        Do While Application.OpenForms.Count = 0
+            Threading.Thread.Sleep(50)
+        Loop
+        AppDomain.CurrentDomain.SetData("latest", Web_Update_AtLoad.update_lines()(0))
+        Application.OpenForms(0).Invoke(New MethodInvoker(AddressOf Application.ExitThread))
+    End Sub
+
     <Fact>
     Public Sub Missing_source_says_why_the_check_failed()
         Source(Nothing)

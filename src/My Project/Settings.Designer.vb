@@ -15,7 +15,7 @@ Namespace My
         End Property
 
         'The address the update check reads the latest version number from.
-        <Global.System.Configuration.UserScopedSettingAttribute(), _
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
          Global.System.Configuration.DefaultSettingValueAttribute("http://localhost:8080/NORVEDEX/version.txt")> _
         Public Property UpdateSource() As String
