@@ -401,11 +401,16 @@ Partial Public Class frmSelectionPanel
         Try
 
             ' A property can carry only one binding, so the old "Text" binding must go before a
-            ' new one is added.
+            ' new one is added. Mono keeps a cleared binding writing into its old cell, so it is
+            ' set to Never first.
+            For Each old As Binding In txtCellContent.DataBindings
+                old.DataSourceUpdateMode = DataSourceUpdateMode.Never
+            Next
             txtCellContent.DataBindings.Clear()
             ' The box binds to the grid's current cell, not to the cell under the mouse.
-            ' OnPropertyChanged writes each keystroke straight back into that cell's Value.
-            txtCellContent.DataBindings.Add("Text", CType(TabControl2.SelectedTab.Controls(0), DataGridView).CurrentCell, "Value", True, DataSourceUpdateMode.OnPropertyChanged)
+            ' OnPropertyChanged writes each keystroke straight back into that cell's Value. It is
+            ' set after Add: Mono writes the text it puts in the box back into the cell.
+            txtCellContent.DataBindings.Add("Text", CType(TabControl2.SelectedTab.Controls(0), DataGridView).CurrentCell, "Value", True, DataSourceUpdateMode.Never).DataSourceUpdateMode = DataSourceUpdateMode.OnPropertyChanged
             txtCellContent.ReadOnly = CType(TabControl2.SelectedTab.Controls(0), DataGridView).CurrentCell.ReadOnly
 
         Catch ex As Exception

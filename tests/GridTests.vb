@@ -1,0 +1,67 @@
+Imports System.Reflection
+
+' The main window's grid as a user drives it with the mouse (issue 15): moving over and clicking
+' cells, the cell-content box, Add one row, deleting selected rows, reopening and reloading, import.
+Public Class GridTests
+    Private Const Db As String = "g15_grid"
+
+    ' On the UI thread: the main window with table t (ids 1-5, names one-five) open.
+    Private Shared Function Opened() As frmSelectionPanel
+        Maria.FreshDb(Db, "CREATE TABLE t (id INT PRIMARY KEY, name VARCHAR(30))",
+                      "INSERT INTO t VALUES (1,'one'),(2,'two'),(3,'three'),(4,'four'),(5,'five')")
+        Dim f = Session.MainWindow(Db)
+        Session.OpenTable(f, "t")
+        Return f
+    End Function
+
+    Private Shared Function Grid(f As frmSelectionPanel) As DataGridView
+        Return CType(f.TabControl2.SelectedTab.Controls(0), DataGridView)
+    End Function
+
+    ' The grid's own mouse handler at the middle of a cell (column -1: the row header).
+    Private Shared Sub Mouse(g As DataGridView, handler As String, col As Integer, row As Integer, Optional clicks As Integer = 0)
+        Dim r = g.GetCellDisplayRectangle(col, row, False)
+        Dim e As New MouseEventArgs(If(clicks = 0, MouseButtons.None, MouseButtons.Left), clicks, r.X + r.Width \ 2, r.Y + r.Height \ 2, 0)
+        GetType(DataGridView).GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(g, {e})
+    End Sub
+
+    ' Moves the mouse onto the cell and clicks it.
+    Private Shared Sub Click(g As DataGridView, col As Integer, row As Integer)
+        Mouse(g, "OnMouseMove", col, row)
+        Mouse(g, "OnMouseDown", col, row, 1)
+        Mouse(g, "OnMouseUp", col, row, 1)
+        UI.Pump(50)
+    End Sub
+
+    Private Shared Function Table() As String
+        Return String.Join("|", Maria.Rows(Db, "SELECT id, name FROM t ORDER BY id").Rows.Cast(Of DataRow).Select(Function(r) r(0) & ";" & r(1)))
+    End Function
+
+    Private Const Five As String = "1;one|2;two|3;three|4;four|5;five"
+
+    Private Shared Sub Save(f As frmSelectionPanel)
+        f.btnSave.PerformClick()
+        UI.Pump(100)
+    End Sub
+
+    <Fact>
+    Public Sub Moving_over_and_clicking_cells_changes_nothing_and_the_box_edits_the_current_cell()
+        UI.Run(Sub()
+                   Dim f = Opened()
+                   Dim g = Grid(f)
+                   For Each c In {(1, 1), (0, 2), (1, 2), (1, 3)}
+                       Click(g, c.Item1, c.Item2)
+                   Next
+                   Save(f)
+                   Assert.Equal("Save info|No changes found!", UI.LastMessage())
+                   ' The box takes the current cell when the mouse enters the next cell.
+                   Mouse(g, "OnMouseMove", 0, 0)
+                   Assert.Equal("four", f.txtCellContent.Text)
+                   f.txtCellContent.Text = "FOUR"
+                   Click(g, 0, 0)
+                   Click(g, 1, 4)
+                   Save(f)
+                   Assert.Equal("1;one|2;two|3;three|4;FOUR|5;five", Table())
+               End Sub)
+    End Sub
+End Class
