@@ -474,7 +474,8 @@ Partial Public Class frmSelectionPanel
             ByVal e As System.Windows.Forms.DataGridViewCellValueEventArgs)
 
         ' Values already pushed for a row index are returned as stored. Other rows get a value
-        ' computed on demand.
+        ' computed on demand. Only a grid in virtual mode asks: Mono asks a bound grid too.
+        If Not CType(sender, DataGridView).VirtualMode Then Exit Sub
         If store.ContainsKey(e.RowIndex) Then
             ' Use the existing value in Store. 
             e.Value = store(e.RowIndex)

@@ -377,8 +377,13 @@ Partial Public Class frmSelectionPanel
 
         Try
             ' The navigator's add item is clicked so the new row goes through BindingNavigator1's
-            ' BindingSource. Row numbers are set again afterwards.
+            ' BindingSource. Row numbers are set again afterwards. Mono's AddNew stays on the old
+            ' row and its grid fails when the user leaves a row still pending, so the new row is
+            ' made current, committed and the grid's rows rebuilt (no-ops on Windows but the commit).
             BindingNavigatorAddNewItem.PerformClick()
+            BindingNavigator1.BindingSource.MoveLast()
+            BindingNavigator1.BindingSource.EndEdit()
+            BindingNavigator1.BindingSource.ResetBindings(False)
             setrownumber(CType(TabControl2.SelectedTab.Controls(0), DataGridView))
         Catch ex As Exception
 

@@ -33,6 +33,19 @@ Public Class GridTests
         UI.Pump(50)
     End Sub
 
+    ' Presses a key in the grid as its keyboard handling gets it.
+    Private Shared Sub Key(g As DataGridView, k As Keys)
+        GetType(DataGridView).GetMethod("ProcessDialogKey", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(g, {k})
+        UI.Pump(50)
+    End Sub
+
+    ' Clicks the cell and types the text.
+    Private Shared Sub TypeIn(g As DataGridView, col As Integer, row As Integer, text As String)
+        Click(g, col, row)
+        g.BeginEdit(True)
+        g.EditingControl.Text = text
+    End Sub
+
     Private Shared Function Table() As String
         Return String.Join("|", Maria.Rows(Db, "SELECT id, name FROM t ORDER BY id").Rows.Cast(Of DataRow).Select(Function(r) r(0) & ";" & r(1)))
     End Function
@@ -62,6 +75,23 @@ Public Class GridTests
                    Click(g, 1, 4)
                    Save(f)
                    Assert.Equal("1;one|2;two|3;three|4;FOUR|5;five", Table())
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Add_one_row_shows_an_empty_row_that_is_saved_when_filled()
+        UI.Run(Sub()
+                   Dim f = Opened()
+                   Dim g = Grid(f)
+                   f.AddOneRowToolStripMenuItem.PerformClick()
+                   Assert.Equal(New Point(0, 5), g.CurrentCellAddress)
+                   TypeIn(g, 0, 5, "6")
+                   Key(g, Keys.Tab)
+                   TypeIn(g, 1, 5, "six")
+                   Click(g, 1, 0)
+                   Assert.Equal("one|two|three|four|five|six|", String.Join("|", g.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(1).FormattedValue)))
+                   Save(f)
+                   Assert.Equal(Five & "|6;six", Table())
                End Sub)
     End Sub
 End Class
