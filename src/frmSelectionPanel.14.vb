@@ -85,6 +85,7 @@ Partial Public Class frmSelectionPanel
 
         AddHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).CellMouseEnter, AddressOf CurrentCell_To_TxtContent
         AddHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectionChanged, AddressOf dgv_SelectionChanged
+        AddHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).RowHeaderMouseClick, AddressOf dgv_RowHeaderMouseClick
 
         AddHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).CellValueNeeded, AddressOf dgv_CellValueNeeded
         AddHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).CellValuePushed, AddressOf dgv_CellValuePushed
@@ -367,9 +368,10 @@ Partial Public Class frmSelectionPanel
 
         Try
             ' Removing a row shrinks SelectedRows. Walking from the last index down keeps the
-            ' indices not yet visited valid.
+            ' indices not yet visited valid. The row's data item is deleted, as Rows.Remove does on
+            ' Windows (Mono's Rows.Remove drops grid rows only).
             For i As Integer = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedRows.Count - 1 To 0 Step -1
-                CType(TabControl2.SelectedTab.Controls(0), DataGridView).Rows.Remove(CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedRows(i))
+                CType(CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedRows(i).DataBoundItem, DataRowView).Delete()
             Next
         Catch ex As Exception
         Finally
@@ -378,6 +380,14 @@ Partial Public Class frmSelectionPanel
 
     End Sub
 #End Region
+
+    ' Windows makes the row whose header is clicked the current row; Mono leaves the current row
+    ' where it was. Setting CurrentCell clears the selection, so the selected rows are kept.
+    Private Sub dgv_RowHeaderMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs)
+        Dim selected = CType(sender, DataGridView).SelectedRows.Cast(Of DataGridViewRow).ToArray()
+        CType(sender, DataGridView).CurrentCell = CType(sender, DataGridView)(0, e.RowIndex)
+        Array.ForEach(selected, Sub(r) r.Selected = True)
+    End Sub
 
 #Region "On Mouse Over Helping Cell"
     Private Sub dgv_MouseOver(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)

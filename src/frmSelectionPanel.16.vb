@@ -513,10 +513,10 @@ Partial Public Class frmSelectionPanel
             If CType(TabControl2.SelectedTab.Controls(0), DataGridView).CurrentRow.Selected = True Then
                 ' Walks SelectedRows from the last index down, because each Remove drops that row
                 ' from SelectedRows and shifts the later indexes. Counting up would skip rows or
-                ' run past the end.
+                ' run past the end. The row's data item is deleted, as Rows.Remove does on Windows.
                 For i As Integer = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedRows.Count - 1 To 0 Step -1
 
-                    CType(TabControl2.SelectedTab.Controls(0), DataGridView).Rows.Remove(CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedRows(i))
+                    CType(CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedRows(i).DataBoundItem, DataRowView).Delete()
 
                 Next
             End If

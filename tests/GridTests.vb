@@ -94,4 +94,22 @@ Public Class GridTests
                    Assert.Equal(Five & "|6;six", Table())
                End Sub)
     End Sub
+
+    ' A row header clicked selects that row; another row joins the selection as a Ctrl+click adds it.
+    <Fact>
+    Public Sub Deleting_selected_rows_deletes_exactly_those_rows()
+        UI.Run(Sub()
+                   Dim f = Opened()
+                   Dim g = Grid(f)
+                   Click(g, -1, 1)
+                   f.DeleteOnlySelectedRowToolStripMenuItem.PerformClick()
+                   Click(g, -1, 2)
+                   g.Rows(0).Selected = True
+                   f.RemoveAllSelectedRowsToolStripMenuItem.PerformClick()
+                   Click(g, -1, 1)
+                   f.DeleteAllSelectedRowsToolStripMenuItem.PerformClick()
+                   Save(f)
+                   Assert.Equal("3;three", Table())
+               End Sub)
+    End Sub
 End Class
