@@ -4,7 +4,9 @@ Partial Public Class frmSelectionPanel
 
     Private Sub btnReload_Click(sender As Object, e As EventArgs) Handles btnReload.Click
         Try
-            ' Clear drops all rows, including unsaved edits, but keeps the table definitions.
+            ' Clear drops all rows, including unsaved edits, but keeps the table definitions. Mono's
+            ' grid shows rows filled into its bound table after Clear wrongly: unbound meanwhile.
+            DirectCast(TabControl2.SelectedTab.Controls(0), DataGridView).DataSource = Nothing
             ds.Clear()
             Dim paging As Integer = 50
             ' Keeps only the first 50 rows, starting at record 0, from whatever query adap
@@ -34,6 +36,8 @@ Partial Public Class frmSelectionPanel
             bs.DataSource = dt
             BindingNavigator1.BindingSource = bs
             DirectCast(TabControl2.SelectedTab.Controls(0), DataGridView).DataSource = bs
+            ' As in two_clicks: Mono's grid may bind without its new row after a click into it.
+            If DirectCast(TabControl2.SelectedTab.Controls(0), DataGridView).Rows.Count = bs.Count Then bs.AddNew()
             setrownumber(DirectCast(TabControl2.SelectedTab.Controls(0), DataGridView))
             all_handler()
         Catch ex As Exception

@@ -63,7 +63,6 @@ Public Class DataJobsBTests
 
                    Maria.Exec(Db, "UPDATE items SET name = 'elder' WHERE id = 3")
                    UI.CallPrivate(f, "btnReload_Click", Nothing, EventArgs.Empty)
-                   ' Mono's grid shows one blank row more after the reload (see the report); the bound rows are right.
                    Assert.Equal({"apricot", "elder", "date"}, CType(g.DataSource, BindingSource).Cast(Of DataRowView).Where(Function(r) Not r.IsNew).Select(Function(r) CStr(r("name"))).ToArray())
                End Sub)
     End Sub

@@ -112,4 +112,28 @@ Public Class GridTests
                    Assert.Equal("3;three", Table())
                End Sub)
     End Sub
+
+    Private Shared Function Shown(g As DataGridView) As String
+        Return String.Join("|", g.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).FormattedValue & ";" & r.Cells(1).FormattedValue))
+    End Function
+
+    ' Reloading shows the table's rows once; after a click into the new-row line, opening the
+    ' table again or reloading shows all its 5 rows.
+    <Fact>
+    Public Sub Opening_and_reloading_show_every_row_once()
+        UI.Run(Sub()
+                   Dim f = Opened()
+                   f.btnReload.PerformClick()
+                   Assert.Equal(Five & "|;", Shown(Grid(f)))
+                   Click(Grid(f), 1, 5)
+                   Session.OpenTable(f, "t")
+                   Assert.Equal("1-5 of 5 rows fetched", f.lblAllCount.Text)
+                   Assert.Equal(Five & "|;", Shown(Grid(f)))
+                   Click(Grid(f), 1, 5)
+                   f.btnReload.PerformClick()
+                   Assert.Equal(Five & "|;", Shown(Grid(f)))
+                   Save(f)
+                   Assert.Equal("Save info|No changes found!", UI.LastMessage())
+               End Sub)
+    End Sub
 End Class
