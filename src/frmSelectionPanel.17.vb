@@ -385,6 +385,12 @@ Partial Public Class frmSelectionPanel
             Next
         End If
 
+        ' The rows also go into the current table by column order, so that Save inserts them
+        ' (the grid shows dt, which Save does not read).
+        For Each r As DataRow In dt.Rows
+            ds.Tables(0).Rows.Add(r.ItemArray)
+        Next
+
         ' Return the result
         Return dt
     End Function

@@ -116,8 +116,10 @@ Public Class DataJobsBTests
         File.WriteAllText(txt, "7,se.ven" & vbLf & "8,eight")
         File.WriteAllText(csv, "a.b" & vbLf & "1,5.2")
         MakeDb()
+        ' Import also adds the rows to the open table (issue 15), here one of two text columns.
+        Maria.Exec(Db, "CREATE TABLE pair (a VARCHAR(30), b VARCHAR(30))")
         UI.Run(Sub()
-                   Dim f = Opened()
+                   Dim f = Opened("pair")
                    For Each c In {(False, True, "Button1_Click", txt, "Column0|Column1", "7;se.ven|8;eight"),
                                   (False, False, "Button1_Click", txt, "Column0|Column1", "7,se;ven|8,eight;"),
                                   (True, False, "Button2_Click", csv, "a|b", "1,5;2")}

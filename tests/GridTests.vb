@@ -136,4 +136,30 @@ Public Class GridTests
                    Assert.Equal("Save info|No changes found!", UI.LastMessage())
                End Sub)
     End Sub
+
+    ' Import CSV (with a header) and Import Text (without), answered in their file dialogs, then Save.
+    <Fact>
+    Public Sub Imported_rows_are_saved_into_the_current_table()
+        Dim csv = IO.Path.Combine(IO.Path.GetTempPath(), "g15_import.csv")
+        Dim txt = IO.Path.Combine(IO.Path.GetTempPath(), "g15_import.txt")
+        IO.File.WriteAllText(csv, "id,name" & vbLf & "6,six" & vbLf & "7,seven")
+        IO.File.WriteAllText(txt, "8,eight")
+        UI.Run(Sub()
+                   Dim f = Opened()
+                   Dim ribbon = CType(f.TabData.Parent, TabControl)
+                   Dim main = ribbon.SelectedTab
+                   ribbon.SelectedTab = f.TabData
+                   For Each c In {(True, f.btnImportCSV, csv), (False, f.btnImportText, txt)}
+                       f.cbHeaderImport.Checked = c.Item1
+                       f.cbWithoutHeaderImport.Checked = Not c.Item1
+                       f.cbCommaImport.Checked = True
+                       UI.OnModal = Sub(m) UI.AnswerFileDialog(m, c.Item3)
+                       c.Item2.PerformClick()
+                       UI.OnModal = Nothing
+                   Next
+                   ribbon.SelectedTab = main
+                   Save(f)
+                   Assert.Equal(Five & "|6;six|7;seven|8;eight", Table())
+               End Sub)
+    End Sub
 End Class
