@@ -85,7 +85,6 @@ Partial Public Class frmSelectionPanel
 
         AddHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).CellMouseEnter, AddressOf CurrentCell_To_TxtContent
         AddHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectionChanged, AddressOf dgv_SelectionChanged
-        AddHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).RowHeaderMouseClick, AddressOf dgv_RowHeaderMouseClick
 
         AddHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).CellValueNeeded, AddressOf dgv_CellValueNeeded
         AddHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).CellValuePushed, AddressOf dgv_CellValuePushed
@@ -367,11 +366,12 @@ Partial Public Class frmSelectionPanel
     Private Sub DeleteAllSelectedRowsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteAllSelectedRowsToolStripMenuItem.Click
 
         Try
-            ' Removing a row shrinks SelectedRows. Walking from the last index down keeps the
-            ' indices not yet visited valid. The row's data item is deleted, as Rows.Remove does on
-            ' Windows (Mono's Rows.Remove drops grid rows only).
-            For i As Integer = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedRows.Count - 1 To 0 Step -1
-                CType(CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedRows(i).DataBoundItem, DataRowView).Delete()
+            ' The selected rows are taken first: Mono's grid clears the selection when the current
+            ' row goes. Each row's data item is deleted, as Rows.Remove does on Windows (Mono's
+            ' Rows.Remove drops grid rows only).
+            Dim selected = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedRows.Cast(Of DataGridViewRow).ToArray()
+            For i As Integer = selected.Length - 1 To 0 Step -1
+                CType(selected(i).DataBoundItem, DataRowView).Delete()
             Next
         Catch ex As Exception
         Finally
@@ -380,14 +380,6 @@ Partial Public Class frmSelectionPanel
 
     End Sub
 #End Region
-
-    ' Windows makes the row whose header is clicked the current row; Mono leaves the current row
-    ' where it was. Setting CurrentCell clears the selection, so the selected rows are kept.
-    Private Sub dgv_RowHeaderMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs)
-        Dim selected = CType(sender, DataGridView).SelectedRows.Cast(Of DataGridViewRow).ToArray()
-        CType(sender, DataGridView).CurrentCell = CType(sender, DataGridView)(0, e.RowIndex)
-        Array.ForEach(selected, Sub(r) r.Selected = True)
-    End Sub
 
 #Region "On Mouse Over Helping Cell"
     Private Sub dgv_MouseOver(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)

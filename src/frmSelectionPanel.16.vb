@@ -511,12 +511,12 @@ Partial Public Class frmSelectionPanel
             ' Rows are removed only when the current row is itself selected. A selection that
             ' leaves out the current row removes nothing.
             If CType(TabControl2.SelectedTab.Controls(0), DataGridView).CurrentRow.Selected = True Then
-                ' Walks SelectedRows from the last index down, because each Remove drops that row
-                ' from SelectedRows and shifts the later indexes. Counting up would skip rows or
-                ' run past the end. The row's data item is deleted, as Rows.Remove does on Windows.
-                For i As Integer = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedRows.Count - 1 To 0 Step -1
+                ' The selected rows are taken first: Mono's grid clears the selection when the
+                ' current row goes. Each row's data item is deleted, as Rows.Remove does on Windows.
+                Dim selected = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedRows.Cast(Of DataGridViewRow).ToArray()
+                For i As Integer = selected.Length - 1 To 0 Step -1
 
-                    CType(CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedRows(i).DataBoundItem, DataRowView).Delete()
+                    CType(selected(i).DataBoundItem, DataRowView).Delete()
 
                 Next
             End If

@@ -30,6 +30,7 @@ Public Class GridTests
         Mouse(g, "OnMouseMove", col, row)
         Mouse(g, "OnMouseDown", col, row, 1)
         Mouse(g, "OnMouseUp", col, row, 1)
+        Mouse(g, "OnMouseClick", col, row, 1)
         UI.Pump(50)
     End Sub
 
@@ -101,15 +102,17 @@ Public Class GridTests
         UI.Run(Sub()
                    Dim f = Opened()
                    Dim g = Grid(f)
+                   Click(g, 1, 3)
                    Click(g, -1, 1)
                    f.DeleteOnlySelectedRowToolStripMenuItem.PerformClick()
-                   Click(g, -1, 2)
-                   g.Rows(0).Selected = True
+                   Click(g, 1, 2)
+                   Click(g, -1, 0)
+                   g.Rows(2).Selected = True
                    f.RemoveAllSelectedRowsToolStripMenuItem.PerformClick()
-                   Click(g, -1, 1)
+                   Click(g, -1, 0)
                    f.DeleteAllSelectedRowsToolStripMenuItem.PerformClick()
                    Save(f)
-                   Assert.Equal("3;three", Table())
+                   Assert.Equal("5;five", Table())
                End Sub)
     End Sub
 
