@@ -366,10 +366,12 @@ Partial Public Class frmSelectionPanel
     Private Sub DeleteAllSelectedRowsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteAllSelectedRowsToolStripMenuItem.Click
 
         Try
-            ' Removing a row shrinks SelectedRows. Walking from the last index down keeps the
-            ' indices not yet visited valid.
-            For i As Integer = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedRows.Count - 1 To 0 Step -1
-                CType(TabControl2.SelectedTab.Controls(0), DataGridView).Rows.Remove(CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedRows(i))
+            ' The selected rows are taken first: Mono's grid clears the selection when the current
+            ' row goes. Each row's data item is deleted, as Rows.Remove does on Windows (Mono's
+            ' Rows.Remove drops grid rows only).
+            Dim selected = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedRows.Cast(Of DataGridViewRow).ToArray()
+            For i As Integer = selected.Length - 1 To 0 Step -1
+                CType(selected(i).DataBoundItem, DataRowView).Delete()
             Next
         Catch ex As Exception
         Finally
@@ -401,11 +403,16 @@ Partial Public Class frmSelectionPanel
         Try
 
             ' A property can carry only one binding, so the old "Text" binding must go before a
-            ' new one is added.
+            ' new one is added. Mono keeps a cleared binding writing into its old cell, so it is
+            ' set to Never first.
+            For Each old As Binding In txtCellContent.DataBindings
+                old.DataSourceUpdateMode = DataSourceUpdateMode.Never
+            Next
             txtCellContent.DataBindings.Clear()
             ' The box binds to the grid's current cell, not to the cell under the mouse.
-            ' OnPropertyChanged writes each keystroke straight back into that cell's Value.
-            txtCellContent.DataBindings.Add("Text", CType(TabControl2.SelectedTab.Controls(0), DataGridView).CurrentCell, "Value", True, DataSourceUpdateMode.OnPropertyChanged)
+            ' OnPropertyChanged writes each keystroke straight back into that cell's Value. It is
+            ' set after Add: Mono writes the text it puts in the box back into the cell.
+            txtCellContent.DataBindings.Add("Text", CType(TabControl2.SelectedTab.Controls(0), DataGridView).CurrentCell, "Value", True, DataSourceUpdateMode.Never).DataSourceUpdateMode = DataSourceUpdateMode.OnPropertyChanged
             txtCellContent.ReadOnly = CType(TabControl2.SelectedTab.Controls(0), DataGridView).CurrentCell.ReadOnly
 
         Catch ex As Exception
@@ -469,7 +476,8 @@ Partial Public Class frmSelectionPanel
             ByVal e As System.Windows.Forms.DataGridViewCellValueEventArgs)
 
         ' Values already pushed for a row index are returned as stored. Other rows get a value
-        ' computed on demand.
+        ' computed on demand. Only a grid in virtual mode asks: Mono asks a bound grid too.
+        If Not CType(sender, DataGridView).VirtualMode Then Exit Sub
         If store.ContainsKey(e.RowIndex) Then
             ' Use the existing value in Store. 
             e.Value = store(e.RowIndex)

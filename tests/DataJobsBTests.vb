@@ -63,7 +63,6 @@ Public Class DataJobsBTests
 
                    Maria.Exec(Db, "UPDATE items SET name = 'elder' WHERE id = 3")
                    UI.CallPrivate(f, "btnReload_Click", Nothing, EventArgs.Empty)
-                   ' Mono's grid shows one blank row more after the reload (see the report); the bound rows are right.
                    Assert.Equal({"apricot", "elder", "date"}, CType(g.DataSource, BindingSource).Cast(Of DataRowView).Where(Function(r) Not r.IsNew).Select(Function(r) CStr(r("name"))).ToArray())
                End Sub)
     End Sub
@@ -117,8 +116,10 @@ Public Class DataJobsBTests
         File.WriteAllText(txt, "7,se.ven" & vbLf & "8,eight")
         File.WriteAllText(csv, "a.b" & vbLf & "1,5.2")
         MakeDb()
+        ' Import also adds the rows to the open table (issue 15), here one of two text columns.
+        Maria.Exec(Db, "CREATE TABLE pair (a VARCHAR(30), b VARCHAR(30))")
         UI.Run(Sub()
-                   Dim f = Opened()
+                   Dim f = Opened("pair")
                    For Each c In {(False, True, "Button1_Click", txt, "Column0|Column1", "7;se.ven|8;eight"),
                                   (False, False, "Button1_Click", txt, "Column0|Column1", "7,se;ven|8,eight;"),
                                   (True, False, "Button2_Click", csv, "a|b", "1,5;2")}
