@@ -85,6 +85,7 @@ Partial Public Class frmSelectionPanel
 
         AddHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).CellMouseEnter, AddressOf CurrentCell_To_TxtContent
         AddHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectionChanged, AddressOf dgv_SelectionChanged
+        AddHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).MouseClick, AddressOf dgv_RowHeaderClick
 
         AddHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).CellValueNeeded, AddressOf dgv_CellValueNeeded
         AddHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).CellValuePushed, AddressOf dgv_CellValuePushed
@@ -380,6 +381,16 @@ Partial Public Class frmSelectionPanel
 
     End Sub
 #End Region
+
+    ' A row header click makes that row current, as it does on Windows (Mono's grid leaves the
+    ' current row where it was). Setting CurrentCell clears the selection, so it is kept.
+    Private Sub dgv_RowHeaderClick(sender As Object, e As MouseEventArgs)
+        Dim g = CType(sender, DataGridView), hit = g.HitTest(e.X, e.Y)
+        If hit.Type <> DataGridViewHitTestType.RowHeader OrElse g.Rows(hit.RowIndex).IsNewRow Then Exit Sub
+        Dim selected = g.SelectedRows.Cast(Of DataGridViewRow).ToArray()
+        g.CurrentCell = g(0, hit.RowIndex)
+        Array.ForEach(selected, Sub(r) r.Selected = True)
+    End Sub
 
 #Region "On Mouse Over Helping Cell"
     Private Sub dgv_MouseOver(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)

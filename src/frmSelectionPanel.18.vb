@@ -364,9 +364,7 @@ Partial Public Class frmSelectionPanel
 
         Try
             ' The navigator's delete item is clicked so the removal goes through
-            ' BindingNavigator1's BindingSource. Row numbers are set again afterwards. A row
-            ' selected by its header is made current first, as its click does on Windows (not Mono).
-            If CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedRows.Count > 0 Then BindingNavigator1.BindingSource.Position = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedRows(0).Index
+            ' BindingNavigator1's BindingSource. Row numbers are set again afterwards.
             BindingNavigatorDeleteItem.PerformClick()
             setrownumber(CType(TabControl2.SelectedTab.Controls(0), DataGridView))
         Catch ex As Exception
