@@ -357,7 +357,7 @@ Partial Public Class frmSelectionPanel
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub RemoveRowsToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RemoveRowsToolStripMenuItem.Click
+    Private Sub RemoveRowsToolStripMenuItem_Click(sender As Object, e As EventArgs)
         Try
             ' Adds a row through the navigator's BindingSource, then renumbers so the new row
             ' shows its number.

@@ -373,7 +373,7 @@ Partial Public Class frmSelectionPanel
 
     End Sub
 
-    Private Sub AddOneRowToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AddOneRowToolStripMenuItem.Click
+    Private Sub AddOneRowToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AddOneRowToolStripMenuItem.Click, RemoveRowsToolStripMenuItem.Click
 
         Try
             ' The navigator's add item is clicked so the new row goes through BindingNavigator1's

@@ -84,7 +84,7 @@ Public Class GridTests
         UI.Run(Sub()
                    Dim f = Opened()
                    Dim g = Grid(f)
-                   f.AddOneRowToolStripMenuItem.PerformClick()
+                   f.RemoveRowsToolStripMenuItem.PerformClick()
                    Assert.Equal(New Point(0, 5), g.CurrentCellAddress)
                    TypeIn(g, 0, 5, "6")
                    Key(g, Keys.Tab)
