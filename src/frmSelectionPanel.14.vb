@@ -367,12 +367,13 @@ Partial Public Class frmSelectionPanel
     Private Sub DeleteAllSelectedRowsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DeleteAllSelectedRowsToolStripMenuItem.Click
 
         Try
-            ' The selected rows are taken first: Mono's grid clears the selection when the current
-            ' row goes. Each row's data item is deleted, as Rows.Remove does on Windows (Mono's
-            ' Rows.Remove drops grid rows only).
-            Dim selected = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedRows.Cast(Of DataGridViewRow).ToArray()
-            For i As Integer = selected.Length - 1 To 0 Step -1
-                CType(selected(i).DataBoundItem, DataRowView).Delete()
+            ' The selected rows' data items are taken first: Mono's grid clears the selection when
+            ' the current row goes, and a grid row's item is looked up by its index, which shifts
+            ' as rows go. Each item is deleted, as Rows.Remove does on Windows (Mono's Rows.Remove
+            ' drops grid rows only).
+            Dim selected = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedRows.Cast(Of DataGridViewRow).Select(Function(r) CType(r.DataBoundItem, DataRowView)).ToArray()
+            For Each item In selected
+                item.Delete()
             Next
         Catch ex As Exception
         Finally

@@ -511,14 +511,8 @@ Partial Public Class frmSelectionPanel
             ' Rows are removed only when the current row is itself selected. A selection that
             ' leaves out the current row removes nothing.
             If CType(TabControl2.SelectedTab.Controls(0), DataGridView).CurrentRow.Selected = True Then
-                ' The selected rows are taken first: Mono's grid clears the selection when the
-                ' current row goes. Each row's data item is deleted, as Rows.Remove does on Windows.
-                Dim selected = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedRows.Cast(Of DataGridViewRow).ToArray()
-                For i As Integer = selected.Length - 1 To 0 Step -1
-
-                    CType(selected(i).DataBoundItem, DataRowView).Delete()
-
-                Next
+                ' The same deletion as the grid menu's Delete all selected rows.
+                DeleteAllSelectedRowsToolStripMenuItem_Click(sender, e)
             End If
 
         Catch ex As Exception
