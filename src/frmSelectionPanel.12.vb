@@ -140,12 +140,10 @@ Partial Public Class frmSelectionPanel
         Try
             Select Case TabControl2.SelectedTab.Text
                 Case Else
-                    ' Needs the current row to be selected. Cells(x) indexes columns by the
-                    ' selected-cell count, and an out-of-range index ends the method silently in
-                    ' the Catch.
+                    ' Needs the current row to be selected; every column of each selected row is set.
                     If CType(TabControl2.SelectedTab.Controls(0), DataGridView).CurrentRow.Selected Then
                         If FontDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
-                            For x = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedCells.Count - 1 To 0 Step -1
+                            For x = CType(TabControl2.SelectedTab.Controls(0), DataGridView).Columns.Count - 1 To 0 Step -1
                                 For xy = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedRows.Count - 1 To 0 Step -1
                                     Dim row00 As DataGridViewCell = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedRows(xy).Cells(x)
                                     row00.Style.Font = FontDialog1.Font.Clone
@@ -243,7 +241,7 @@ Partial Public Class frmSelectionPanel
                 Case Else
                     If CType(TabControl2.SelectedTab.Controls(0), DataGridView).CurrentRow.Selected Then
                         If ColorDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
-                            For x = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedCells.Count - 1 To 0 Step -1
+                            For x = CType(TabControl2.SelectedTab.Controls(0), DataGridView).Columns.Count - 1 To 0 Step -1
                                 For xy = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedRows.Count - 1 To 0 Step -1
                                     Dim row00 As DataGridViewCell = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedRows(xy).Cells(x)
                                     row00.Style.BackColor = ColorDialog1.Color
@@ -273,7 +271,7 @@ Partial Public Class frmSelectionPanel
                 Case Else
                     If CType(TabControl2.SelectedTab.Controls(0), DataGridView).CurrentRow.Selected Then
                         If ColorDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
-                            For x = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedCells.Count - 1 To 0 Step -1
+                            For x = CType(TabControl2.SelectedTab.Controls(0), DataGridView).Columns.Count - 1 To 0 Step -1
                                 For xy = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedRows.Count - 1 To 0 Step -1
                                     Dim row00 As DataGridViewCell = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedRows(xy).Cells(x)
                                     row00.Style.ForeColor = ColorDialog1.Color
@@ -591,6 +589,11 @@ Partial Public Class frmSelectionPanel
             ' The builder derives INSERT, UPDATE and DELETE commands from adap's SELECT. Update
             ' and delete need the table to have a primary key or unique column.
             cmdbl = New SqlCommandBuilder(adap)
+            ' A row added with nothing typed into it is not saved: Mono's grid leaves one behind each
+            ' time its new-row line is passed through, where Windows cancels it.
+            For Each r In ds.Tables(0).Select("", "", DataViewRowState.Added)
+                If r.ItemArray.All(Function(v) IsDBNull(v)) Then r.Delete()
+            Next
 
             ' GetChanges returns Nothing when no row was added, edited or deleted, which leads to
             ' the "No changes found" branch.

@@ -86,6 +86,7 @@ Partial Public Class frmSelectionPanel
         AddHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).CellMouseEnter, AddressOf CurrentCell_To_TxtContent
         AddHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectionChanged, AddressOf dgv_SelectionChanged
         AddHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).MouseClick, AddressOf dgv_RowHeaderClick
+        AddHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).CellEndEdit, AddressOf dgv_CommitEdit
 
         AddHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).CellValueNeeded, AddressOf dgv_CellValueNeeded
         AddHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).CellValuePushed, AddressOf dgv_CellValuePushed
@@ -117,13 +118,12 @@ Partial Public Class frmSelectionPanel
 
 #Region "ToolStripComboBox10"
 
-    Private Sub ToolStripComboBox10_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripComboBox10.Click
+    Private Sub ToolStripComboBox10_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripComboBox10.Click, ToolStripComboBox10.SelectedIndexChanged
         Try
             ' The bound is inclusive, so index 2 adds three rows, and index -1 (nothing selected)
-            ' adds none.
+            ' adds none. Each row is added as Add one row adds it.
             For i As Integer = 0 To ToolStripComboBox10.SelectedIndex
-                BindingNavigatorAddNewItem.PerformClick()
-                setrownumber(CType(TabControl2.SelectedTab.Controls(0), DataGridView))
+                AddOneRowToolStripMenuItem_Click(sender, e)
             Next
         Catch ex As Exception
 
@@ -391,6 +391,13 @@ Partial Public Class frmSelectionPanel
         Dim selected = g.SelectedRows.Cast(Of DataGridViewRow).ToArray()
         g.CurrentCell = g(0, hit.RowIndex)
         Array.ForEach(selected, Sub(r) r.Selected = True)
+    End Sub
+
+    ' A cell edit is committed to its row when it ends. Mono's grid otherwise cancels a row typed
+    ' into its new-row line while it moves on after the edit, and fails there.
+    Private Sub dgv_CommitEdit(sender As Object, e As DataGridViewCellEventArgs)
+        Dim bs = TryCast(CType(sender, DataGridView).DataSource, BindingSource)
+        If bs IsNot Nothing Then bs.EndEdit()
     End Sub
 
 #Region "On Mouse Over Helping Cell"

@@ -119,7 +119,7 @@ Partial Public Class frmSelectionPanel
         top1000()
     End Sub
 
-    Private Sub ToolStripComboBox9_Click_1(sender As Object, e As EventArgs) Handles ToolStripComboBox9.Click
+    Private Sub ToolStripComboBox9_Click_1(sender As Object, e As EventArgs) Handles ToolStripComboBox9.Click, ToolStripComboBox9.SelectedIndexChanged
         Dim pos As Integer
         Try
             Dim from = 0
@@ -129,9 +129,8 @@ Partial Public Class frmSelectionPanel
             ' -1 and no row is added.
             For pos = from To till
                 ' New rows go to BindingNavigator1's BindingSource, which the All handlers set to
-                ' the grid they last loaded.
-                BindingNavigatorAddNewItem.PerformClick()
-                setrownumber(TabControl2.SelectedTab.Controls(0))
+                ' the grid they last loaded; each is added as Add one row adds it.
+                AddOneRowToolStripMenuItem_Click(sender, e)
             Next
         Catch ex As Exception
             Exit Sub

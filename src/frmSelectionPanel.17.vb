@@ -386,9 +386,10 @@ Partial Public Class frmSelectionPanel
         End If
 
         ' The rows also go into the current table by column order, so that Save inserts them
-        ' (the grid shows dt, which Save does not read).
+        ' (the grid shows dt, which Save does not read). An empty line, such as the one after a
+        ' final line break, is no row of the table.
         For Each r As DataRow In dt.Rows
-            ds.Tables(0).Rows.Add(r.ItemArray)
+            If r.ItemArray.Any(Function(v) Not IsDBNull(v) AndAlso v <> "") Then ds.Tables(0).Rows.Add(r.ItemArray)
         Next
 
         ' Return the result
@@ -416,6 +417,10 @@ Partial Public Class frmSelectionPanel
             Else
                 MsgBox("Select at least two options", MsgBoxStyle.Exclamation, "Import info")
             End If
+            ' As in two_clicks: once Mono's new-row line was clicked, the grid binds the imported
+            ' rows without one and shows the last row as it, so a pending row is added.
+            Dim g = CType(TabControl2.SelectedTab.Controls(0), DataGridView), t = TryCast(g.DataSource, DataTable)
+            If t IsNot Nothing AndAlso g.Rows.Count = t.Rows.Count Then t.DefaultView.AddNew()
         Catch ex As Exception
             MsgBox("Import cannot be performed" & vbCrLf & _
                    "Cause : " & ex.Message(), MsgBoxStyle.Exclamation, "Import info")
@@ -437,6 +442,10 @@ Partial Public Class frmSelectionPanel
             Else
                 MsgBox("Select at least two options", MsgBoxStyle.Exclamation, "Import info")
             End If
+            ' As in two_clicks: once Mono's new-row line was clicked, the grid binds the imported
+            ' rows without one and shows the last row as it, so a pending row is added.
+            Dim g = CType(TabControl2.SelectedTab.Controls(0), DataGridView), t = TryCast(g.DataSource, DataTable)
+            If t IsNot Nothing AndAlso g.Rows.Count = t.Rows.Count Then t.DefaultView.AddNew()
         Catch ex As Exception
             MsgBox("Import cannot be performed" & vbCrLf & _
                    "Cause : " & ex.Message(), MsgBoxStyle.Exclamation, "Import info")

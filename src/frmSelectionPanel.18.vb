@@ -380,7 +380,9 @@ Partial Public Class frmSelectionPanel
             ' BindingSource. Row numbers are set again afterwards. Mono's AddNew stays on the old
             ' row and its grid fails when the user leaves a row still pending, so the new row is
             ' made current, committed and the grid's rows rebuilt (no-ops on Windows but the commit).
-            BindingNavigatorAddNewItem.PerformClick()
+            ' A row still pending at the end (two_clicks adds one under Mono) is the row added.
+            Dim bs = BindingNavigator1.BindingSource
+            If bs.Count = 0 OrElse Not CType(bs(bs.Count - 1), DataRowView).IsNew Then BindingNavigatorAddNewItem.PerformClick()
             BindingNavigator1.BindingSource.MoveLast()
             BindingNavigator1.BindingSource.EndEdit()
             BindingNavigator1.BindingSource.ResetBindings(False)

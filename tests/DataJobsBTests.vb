@@ -228,7 +228,7 @@ Public Class DataJobsBTests
 
     ' Answers the program's colour or font dialog with its OK button, first picking the given
     ' entries (a font style, a size) in its lists as a user does.
-    Private Shared Sub PressOk(m As Form, ParamArray picks() As String)
+    Friend Shared Sub PressOk(m As Form, ParamArray picks() As String)
         Dim all = New List(Of Control) From {m}
         For i = 0 To Integer.MaxValue
             If i >= all.Count Then Exit For

@@ -1,7 +1,8 @@
 Imports System.Reflection
 
-' The main window's grid as a user drives it with the mouse (issue 15): moving over and clicking
-' cells, the cell-content box, Add one row, deleting selected rows, reopening and reloading, import.
+' The main window's grid as a user drives it with the mouse and keys (issues 15 and 20): moving over
+' and clicking cells, the cell-content box, the new-row line, Add one row and Add N rows, deleting
+' selected rows, reopening and reloading, import, row fonts and colours.
 Public Class GridTests
     Private Const Db As String = "g15_grid"
 
@@ -96,6 +97,46 @@ Public Class GridTests
                End Sub)
     End Sub
 
+    ' A row typed into the new-row line with Tab and Enter is saved; passing through the line adds nothing.
+    <Fact>
+    Public Sub New_row_line_takes_a_typed_row_and_passing_through_it_adds_nothing()
+        UI.Run(Sub()
+                   Dim f = Opened()
+                   Dim g = Grid(f)
+                   TypeIn(g, 0, 5, "6")
+                   Key(g, Keys.Tab)
+                   TypeIn(g, 1, 5, "six")
+                   Key(g, Keys.Enter)
+                   Click(g, 0, g.Rows.Count - 1)
+                   Click(g, 1, 0)
+                   Save(f)
+                   Assert.EndsWith("Updated records: 1", UI.LastMessage())
+                   Assert.Equal(Five & "|6;six", Table())
+               End Sub)
+    End Sub
+
+    ' After a click into the new-row line and reopening the table, Add one row adds one row, and a
+    ' pick of 2 in each Add N rows box (ribbon, grid menu) adds two rows.
+    <Fact>
+    Public Sub Add_one_row_and_Add_N_rows_add_just_those_rows()
+        UI.Run(Sub()
+                   Dim f = Opened()
+                   Click(Grid(f), 1, 5)
+                   Session.OpenTable(f, "t")
+                   Dim g = Grid(f)
+                   f.AddOneRowToolStripMenuItem.PerformClick()
+                   f.ToolStripComboBox9.SelectedIndex = 1
+                   f.ToolStripComboBox10.SelectedIndex = 1
+                   Assert.Equal(Five & "|;|;|;|;|;|;", Shown(g))
+                   For i = 5 To 9
+                       TypeIn(g, 0, i, CStr(i + 1))
+                   Next
+                   Click(g, 1, 0)
+                   Save(f)
+                   Assert.Equal(Five & "|6;|7;|8;|9;|10;", Table())
+               End Sub)
+    End Sub
+
     ' A row header clicked selects that row; another row joins the selection as a Ctrl+click adds it.
     <Fact>
     Public Sub Deleting_selected_rows_deletes_exactly_those_rows()
@@ -113,6 +154,35 @@ Public Class GridTests
                    f.DeleteAllSelectedRowsToolStripMenuItem.PerformClick()
                    Save(f)
                    Assert.Equal("5;five", Table())
+               End Sub)
+    End Sub
+
+    ' Backcolor row, Word color row and Font row, with two rows selected by their headers.
+    <Fact>
+    Public Sub Row_colours_and_font_go_to_every_selected_row()
+        UI.Run(Sub()
+                   Dim f = Opened()
+                   Dim g = Grid(f)
+                   Click(g, -1, 1)
+                   g.Rows(3).Selected = True
+                   UI.OnModal = Sub(m) DataJobsBTests.PressOk(m)
+                   f.ColorDialog1.Color = Color.Red
+                   f.BackcolorRowToolStripMenuItem2.PerformClick()
+                   UI.Pump()
+                   f.ColorDialog1.Color = Color.Blue
+                   f.WordColorRowToolStripMenuItem.PerformClick()
+                   UI.Pump()
+                   f.FontDialog1.Font = New Font("Courier New", 12)
+                   f.ToolStripMenuItem6.PerformClick()
+                   UI.OnModal = Nothing
+                   For Each r In {1, 2, 3}
+                       For Each c As DataGridViewCell In g.Rows(r).Cells
+                           Dim picked = r <> 2
+                           Assert.Equal(picked, c.Style.BackColor.ToArgb = Color.Red.ToArgb)
+                           Assert.Equal(picked, c.Style.ForeColor.ToArgb = Color.Blue.ToArgb)
+                           Assert.Equal(picked, c.Style.Font IsNot Nothing AndAlso CInt(c.Style.Font.Size) = 12)
+                       Next
+                   Next
                End Sub)
     End Sub
 
@@ -140,29 +210,35 @@ Public Class GridTests
                End Sub)
     End Sub
 
-    ' Import CSV (with a header) and Import Text (without), answered in their file dialogs, then Save.
+    ' Import CSV (with a header) and Import Text (without, ending in a line break), answered in their
+    ' file dialogs after a click into the new-row line; the grid shows each file's rows; then Save.
     <Fact>
     Public Sub Imported_rows_are_saved_into_the_current_table()
         Dim csv = IO.Path.Combine(IO.Path.GetTempPath(), "g15_import.csv")
         Dim txt = IO.Path.Combine(IO.Path.GetTempPath(), "g15_import.txt")
         IO.File.WriteAllText(csv, "id,name" & vbLf & "6,six" & vbLf & "7,seven")
-        IO.File.WriteAllText(txt, "8,eight")
+        IO.File.WriteAllText(txt, "8,eight" & vbLf & "9,nine" & vbLf)
         UI.Run(Sub()
                    Dim f = Opened()
+                   Click(Grid(f), 1, 5)
+                   Click(Grid(f), 1, 0)
                    Dim ribbon = CType(f.TabData.Parent, TabControl)
                    Dim main = ribbon.SelectedTab
                    ribbon.SelectedTab = f.TabData
-                   For Each c In {(True, f.btnImportCSV, csv), (False, f.btnImportText, txt)}
+                   ribbon.Focus()
+                   For Each c In {(True, f.btnImportCSV, csv, "6;six|7;seven|"), (False, f.btnImportText, txt, "8;eight|9;nine|")}
                        f.cbHeaderImport.Checked = c.Item1
                        f.cbWithoutHeaderImport.Checked = Not c.Item1
                        f.cbCommaImport.Checked = True
                        UI.OnModal = Sub(m) UI.AnswerFileDialog(m, c.Item3)
                        c.Item2.PerformClick()
                        UI.OnModal = Nothing
+                       Assert.StartsWith(c.Item4, Shown(Grid(f)))
                    Next
+                   Assert.DoesNotContain(UI.Messages, Function(m) m.Contains("cannot be imported"))
                    ribbon.SelectedTab = main
                    Save(f)
-                   Assert.Equal(Five & "|6;six|7;seven|8;eight", Table())
+                   Assert.Equal(Five & "|6;six|7;seven|8;eight|9;nine", Table())
                End Sub)
     End Sub
 End Class
