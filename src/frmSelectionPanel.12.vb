@@ -607,6 +607,10 @@ Partial Public Class frmSelectionPanel
                 ' The update ran against the copy ds2, so ds still marks its rows as changed.
                 ' Without AcceptChanges the next save would send the same rows again.
                 ds.AcceptChanges()
+                ' Mono's grid keeps blank rows of its own after passes through its new-row line, and
+                ' a row typed into them goes astray; its rows are then bound anew.
+                Dim g = CType(TabControl2.SelectedTab.Controls(0), DataGridView)
+                If g.Rows.Count > ds.Tables(0).Rows.Count + 1 Then g.BindingContext = New BindingContext()
 
 
 

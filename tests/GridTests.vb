@@ -97,7 +97,8 @@ Public Class GridTests
                End Sub)
     End Sub
 
-    ' A row typed into the new-row line with Tab and Enter is saved; passing through the line adds nothing.
+    ' A row typed into the new-row line with Tab and Enter is saved, and so is the next one after the
+    ' Save; passing through the line adds nothing.
     <Fact>
     Public Sub New_row_line_takes_a_typed_row_and_passing_through_it_adds_nothing()
         UI.Run(Sub()
@@ -112,6 +113,14 @@ Public Class GridTests
                    Save(f)
                    Assert.EndsWith("Updated records: 1", UI.LastMessage())
                    Assert.Equal(Five & "|6;six", Table())
+                   ' After the Save the next row typed into the line is saved too.
+                   TypeIn(g, 0, 6, "7")
+                   Key(g, Keys.Tab)
+                   TypeIn(g, 1, 6, "seven")
+                   Key(g, Keys.Enter)
+                   Click(g, 1, 0)
+                   Save(f)
+                   Assert.Equal(Five & "|6;six|7;seven", Table())
                End Sub)
     End Sub
 
