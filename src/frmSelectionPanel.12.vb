@@ -706,9 +706,7 @@ Partial Public Class frmSelectionPanel
             bs.DataSource = dt
             BindingNavigator1.BindingSource = bs
             CType(TabControl2.SelectedTab.Controls(0), DataGridView).DataSource = bs
-            ' Once its new-row line was clicked, Mono's grid binds without a new row and shows the
-            ' last data row as one; a pending row is added then, as that click adds one.
-            If CType(TabControl2.SelectedTab.Controls(0), DataGridView).Rows.Count = bs.Count Then bs.AddNew()
+            add_pending_row(CType(TabControl2.SelectedTab.Controls(0), DataGridView))
             setrownumber(CType(TabControl2.SelectedTab.Controls(0), DataGridView))
 
             all_handler()

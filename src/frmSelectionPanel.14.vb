@@ -400,6 +400,14 @@ Partial Public Class frmSelectionPanel
         If bs IsNot Nothing Then bs.EndEdit()
     End Sub
 
+    ' Once its new-row line was clicked, Mono's grid binds without a new row and shows the last
+    ' data row as one; a pending row is added then, as that click adds one. The grid is bound to
+    ' a BindingSource (a table opened or reloaded) or to a DataTable (an import).
+    Private Sub add_pending_row(g As DataGridView)
+        Dim list = TryCast(If(TryCast(g.DataSource, DataTable)?.DefaultView, g.DataSource), ComponentModel.IBindingList)
+        If list IsNot Nothing AndAlso g.Rows.Count = list.Count Then list.AddNew()
+    End Sub
+
 #Region "On Mouse Over Helping Cell"
     Private Sub dgv_MouseOver(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs)
         Try

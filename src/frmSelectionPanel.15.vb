@@ -36,8 +36,7 @@ Partial Public Class frmSelectionPanel
             bs.DataSource = dt
             BindingNavigator1.BindingSource = bs
             DirectCast(TabControl2.SelectedTab.Controls(0), DataGridView).DataSource = bs
-            ' As in two_clicks: Mono's grid may bind without its new row after a click into it.
-            If DirectCast(TabControl2.SelectedTab.Controls(0), DataGridView).Rows.Count = bs.Count Then bs.AddNew()
+            add_pending_row(DirectCast(TabControl2.SelectedTab.Controls(0), DataGridView))
             setrownumber(DirectCast(TabControl2.SelectedTab.Controls(0), DataGridView))
             all_handler()
         Catch ex As Exception

@@ -417,10 +417,7 @@ Partial Public Class frmSelectionPanel
             Else
                 MsgBox("Select at least two options", MsgBoxStyle.Exclamation, "Import info")
             End If
-            ' As in two_clicks: once Mono's new-row line was clicked, the grid binds the imported
-            ' rows without one and shows the last row as it, so a pending row is added.
-            Dim g = CType(TabControl2.SelectedTab.Controls(0), DataGridView), t = TryCast(g.DataSource, DataTable)
-            If t IsNot Nothing AndAlso g.Rows.Count = t.Rows.Count Then t.DefaultView.AddNew()
+            add_pending_row(CType(TabControl2.SelectedTab.Controls(0), DataGridView))
         Catch ex As Exception
             MsgBox("Import cannot be performed" & vbCrLf & _
                    "Cause : " & ex.Message(), MsgBoxStyle.Exclamation, "Import info")
@@ -442,10 +439,7 @@ Partial Public Class frmSelectionPanel
             Else
                 MsgBox("Select at least two options", MsgBoxStyle.Exclamation, "Import info")
             End If
-            ' As in two_clicks: once Mono's new-row line was clicked, the grid binds the imported
-            ' rows without one and shows the last row as it, so a pending row is added.
-            Dim g = CType(TabControl2.SelectedTab.Controls(0), DataGridView), t = TryCast(g.DataSource, DataTable)
-            If t IsNot Nothing AndAlso g.Rows.Count = t.Rows.Count Then t.DefaultView.AddNew()
+            add_pending_row(CType(TabControl2.SelectedTab.Controls(0), DataGridView))
         Catch ex As Exception
             MsgBox("Import cannot be performed" & vbCrLf & _
                    "Cause : " & ex.Message(), MsgBoxStyle.Exclamation, "Import info")

@@ -383,9 +383,9 @@ Partial Public Class frmSelectionPanel
             ' A row still pending at the end (two_clicks adds one under Mono) is the row added.
             Dim bs = BindingNavigator1.BindingSource
             If bs.Count = 0 OrElse Not CType(bs(bs.Count - 1), DataRowView).IsNew Then BindingNavigatorAddNewItem.PerformClick()
-            BindingNavigator1.BindingSource.MoveLast()
-            BindingNavigator1.BindingSource.EndEdit()
-            BindingNavigator1.BindingSource.ResetBindings(False)
+            bs.MoveLast()
+            bs.EndEdit()
+            bs.ResetBindings(False)
             setrownumber(CType(TabControl2.SelectedTab.Controls(0), DataGridView))
         Catch ex As Exception
 

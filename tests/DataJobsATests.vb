@@ -14,10 +14,6 @@ Public Class DataJobsATests
         Return f
     End Function
 
-    Private Shared Function Grid(f As frmSelectionPanel) As DataGridView
-        Return CType(f.TabControl2.SelectedTab.Controls(0), DataGridView)
-    End Function
-
     ' The rows the grid is bound to.
     Private Shared Function Shown(f As frmSelectionPanel) As DataTable
         Return CType(CType(Grid(f).DataSource, BindingSource).DataSource, DataTable)

@@ -18,10 +18,6 @@ Public Class DataJobsBTests
         Return f
     End Function
 
-    Private Shared Function Grid(f As frmSelectionPanel) As DataGridView
-        Return CType(f.TabControl2.SelectedTab.Controls(0), DataGridView)
-    End Function
-
     ' Types into a cell as a user does and leaves the row, which commits it.
     Private Shared Sub TypeIn(g As DataGridView, col As Integer, row As Integer, text As String)
         g.CurrentCell = g(col, row)

@@ -15,10 +15,6 @@ Public Class GridTests
         Return f
     End Function
 
-    Private Shared Function Grid(f As frmSelectionPanel) As DataGridView
-        Return CType(f.TabControl2.SelectedTab.Controls(0), DataGridView)
-    End Function
-
     ' The grid's own mouse handler at the middle of a cell (column -1: the row header).
     Private Shared Sub Mouse(g As DataGridView, handler As String, col As Integer, row As Integer, Optional clicks As Integer = 0)
         Dim r = g.GetCellDisplayRectangle(col, row, False)

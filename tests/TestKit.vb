@@ -192,6 +192,11 @@ Public Module Session
         Return main
     End Function
 
+    ' The grid of the main window's current tab.
+    Public Function Grid(main As frmSelectionPanel) As DataGridView
+        Return CType(main.TabControl2.SelectedTab.Controls(0), DataGridView)
+    End Function
+
     ' On the UI thread: refreshes the main window's tree with its button and opens the table as a
     ' double click on its node does.
     Public Sub OpenTable(main As frmSelectionPanel, table As String)
