@@ -495,10 +495,9 @@ Partial Public Class frmSelectionPanel
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub Done(sender As Object, e As WebBrowserDocumentCompletedEventArgs)
-        ' Acts on the selected tab, not on the page holding the sender, so the tab in front when
-        ' loading completes is the one renamed.
-        TabControl2.SelectedTab.Text = "Webpage"
-        txtCellContent.Text = CType(TabControl2.SelectedTab.Controls(0), WebBrowser).Url.ToString
+        ' Acts on the page holding the sender, which need not be the tab in front.
+        CType(sender, WebBrowser).Parent.Text = "Webpage"
+        txtCellContent.Text = CType(sender, WebBrowser).Url.ToString
     End Sub
 
 #End Region
@@ -514,10 +513,9 @@ Partial Public Class frmSelectionPanel
         Try
 
             Dim strBuffer As String = Clipboard.GetText.Trim()
-            ' The String passed to Split converts to its first character, the carriage return, so
-            ' every line after the first keeps a leading line feed. The TrimStart below removes
-            ' it, along with any leading spaces or tabs in each pasted value.
-            Dim rowTextArray() As String = strBuffer.Split(Environment.NewLine)
+            ' Lines end in LF or CR LF; the CR is dropped from each line below. The TrimStart below
+            ' removes any leading spaces or tabs in each pasted value.
+            Dim rowTextArray() As String = strBuffer.Split(vbLf)
             Dim currentRow As Integer
             Dim currentCol As Integer
             Dim c3 As Integer
@@ -531,14 +529,21 @@ Partial Public Class frmSelectionPanel
             ' Grows the grid so the pasted block fits from the current row down. For example, with
             ' 10 rows, current row 7 and 5 pasted lines, 3 rows remain, so 2 rows are added. Any
             ' exception from here on is reported as a format message.
-            If rowTextArray.Length > CType(TabControl2.SelectedTab.Controls(0), DataGridView).Rows.Count - currentRow Then
+            If CType(TabControl2.SelectedTab.Controls(0), DataGridView).DataSource Is Nothing AndAlso rowTextArray.Length > CType(TabControl2.SelectedTab.Controls(0), DataGridView).Rows.Count - currentRow Then
                 CType(TabControl2.SelectedTab.Controls(0), DataGridView).Rows.Add(rowTextArray.Length - (CType(TabControl2.SelectedTab.Controls(0), DataGridView).Rows.Count - currentRow))
+            End If
+            ' A bound grid gets them from its data source, each as Add one row adds it; its new-row
+            ' line holds no row.
+            If CType(TabControl2.SelectedTab.Controls(0), DataGridView).DataSource IsNot Nothing Then
+                For n = CType(TabControl2.SelectedTab.Controls(0), DataGridView).Rows.Count - If(CType(TabControl2.SelectedTab.Controls(0), DataGridView).AllowUserToAddRows, 1, 0) - currentRow To rowTextArray.Length - 1
+                    AddOneRowToolStripMenuItem_Click(Nothing, EventArgs.Empty)
+                Next
             End If
             For r3 = 0 To rowTextArray.Length - 1
                 ' Blank lines are skipped and do not advance currentRow, so they leave no empty
                 ' row in the grid.
                 If rowTextArray(r3) <> "" Then
-                    itemTextArray = rowTextArray(r3).Split(Microsoft.VisualBasic.ChrW(9))
+                    itemTextArray = rowTextArray(r3).TrimEnd(ControlChars.Cr).Split(Microsoft.VisualBasic.ChrW(9))
                     c2 = currentCol
                     For c3 = 0 To itemTextArray.Length - 1
 
@@ -652,8 +657,8 @@ Partial Public Class frmSelectionPanel
             adap = New SqlDataAdapter(query, con)
             ds = New DataSet
             con.Open()
-            ' cboRowPage.Text must hold an integer. If it does not, Convert throws, the empty
-            ' Catch swallows it, and nothing loads.
+            ' cboRowPage.Text must hold an integer. If it does not, Convert throws, the Catch
+            ' reports it, and nothing loads.
             Dim br = Convert.ToInt32(cboRowPage.Text)
 
             ' Loads only the first br rows into the table that gets bound and saved. The second
@@ -737,6 +742,8 @@ Partial Public Class frmSelectionPanel
             txtColRow.Text = "C1R1"
 
         Catch ex As Exception
+            con.Close()
+            MsgBox("The table cannot be loaded" & vbCrLf & "Cause : " & ex.Message, MsgBoxStyle.Exclamation, "Table info")
         Finally
 
         End Try

@@ -44,6 +44,7 @@ Partial Public Class frmSelectionPanel
         ' whose first control is anything else throws InvalidCastException.
         If CType(TabControl2.SelectedTab.Controls(0), DataGridView).CurrentCell.Selected = True Then
             CType(TabControl2.SelectedTab.Controls(0), DataGridView).ContextMenuStrip = ContenuData
+            RemoveHandler ContenuData.ItemClicked, AddressOf contextmenu_click
             AddHandler ContenuData.ItemClicked, New ToolStripItemClickedEventHandler(AddressOf contextmenu_click)
         End If
     End Sub
@@ -114,16 +115,15 @@ Partial Public Class frmSelectionPanel
     'Récupérer les données du presse-papier
     Private Function ClipBoardValues(ByVal clipboardValue As String) As Dictionary(Of Integer, Dictionary(Of Integer, String))
         Dim copyValues As New Dictionary(Of Integer, Dictionary(Of Integer, String))
-        ' Only LF separates rows and only Tab separates cells. For "a<Tab>b<LF>c" the result is
-        ' {0:{0:"a",1:"b"}, 1:{0:"c"}}. A trailing LF adds one more row holding a single empty
-        ' string.
-        Dim splitValues As String() = clipboardValue.Split(New Char() {vbLf})
+        ' LF or CR LF separates rows and Tab separates cells. For "a<Tab>b<LF>c" the result is
+        ' {0:{0:"a",1:"b"}, 1:{0:"c"}}. A final line break adds no row.
+        Dim splitValues As String() = clipboardValue.TrimEnd(ControlChars.Cr, ControlChars.Lf).Split(New Char() {vbLf})
         Dim i As Integer
         Dim values As String()
         Dim j As Integer
         For i = 0 To splitValues.Length - 1
             copyValues(i) = New Dictionary(Of Integer, String)
-            values = splitValues(i).Split(New Char() {vbTab})
+            values = splitValues(i).TrimEnd(ControlChars.Cr).Split(New Char() {vbTab})
             If values.Length = 0 Then
                 copyValues(i)(0) = String.Empty
             Else

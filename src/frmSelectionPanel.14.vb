@@ -69,28 +69,40 @@ Partial Public Class frmSelectionPanel
 
 #Region "All_handlers"
     ''' <summary>
-    ''' Handlers attach to whichever grid is on the selected tab at the time of the call. AddHandler
-    ''' keeps no record of earlier subscriptions, so each call adds one more invocation of every
-    ''' handler listed here.
+    ''' Handlers attach to whichever grid is on the selected tab at the time of the call. Each is
+    ''' removed first, so a grid (or the tab control) holds one subscription however often this
+    ''' runs.
     ''' </summary>
     Private Sub all_handler()
+        RemoveHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).CellPainting, AddressOf dgv_CellPainting
         AddHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).CellPainting, AddressOf dgv_CellPainting
 
+        RemoveHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).CellMouseClick, AddressOf MenuCell_Click
         AddHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).CellMouseClick, AddressOf MenuCell_Click
 
         ' This one goes on the tab control itself, not on the grid.
+        RemoveHandler TabControl2.MouseDown, AddressOf cTabControl2_Mousedown
         AddHandler TabControl2.MouseDown, AddressOf cTabControl2_Mousedown
 
+        RemoveHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).DataError, AddressOf dgv_DataError
         AddHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).DataError, AddressOf dgv_DataError
 
+        RemoveHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).CellMouseEnter, AddressOf CurrentCell_To_TxtContent
         AddHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).CellMouseEnter, AddressOf CurrentCell_To_TxtContent
+        RemoveHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectionChanged, AddressOf dgv_SelectionChanged
         AddHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectionChanged, AddressOf dgv_SelectionChanged
+        RemoveHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).MouseClick, AddressOf dgv_RowHeaderClick
         AddHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).MouseClick, AddressOf dgv_RowHeaderClick
+        RemoveHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).CellEndEdit, AddressOf dgv_CommitEdit
         AddHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).CellEndEdit, AddressOf dgv_CommitEdit
 
+        RemoveHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).CellValueNeeded, AddressOf dgv_CellValueNeeded
         AddHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).CellValueNeeded, AddressOf dgv_CellValueNeeded
+        RemoveHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).CellValuePushed, AddressOf dgv_CellValuePushed
         AddHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).CellValuePushed, AddressOf dgv_CellValuePushed
+        RemoveHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).NewRowNeeded, AddressOf dgv_NewRowNeeded
         AddHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).NewRowNeeded, AddressOf dgv_NewRowNeeded
+        RemoveHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).RowsAdded, AddressOf dgv_RowsAdded
         AddHandler CType(TabControl2.SelectedTab.Controls(0), DataGridView).RowsAdded, AddressOf dgv_RowsAdded
 
     End Sub
@@ -247,13 +259,13 @@ Partial Public Class frmSelectionPanel
                 '' format all header cell
                 app.Cells(2, colIndex).Font.Size = 12
                 app.Cells(2, colIndex).Font.Bold = True
-                app.Cells(2, colIndex).Borders.Color = Color.Blue
+                app.Cells(2, colIndex).Borders.Color = ColorTranslator.ToOle(Color.Blue)
 
                 '' merge test data
-                app.Cells(1, 15).Font.Color = Color.Chocolate
+                app.Cells(1, 15).Font.Color = ColorTranslator.ToOle(Color.Chocolate)
                 app.Cells(1, 15).Font.Bold = True
                 app.Cells(1, 15).Font.Size = 20
-                app.Cells(1, 15).MergeArea = "ELRANEX SQL - Export"
+                app.Cells(1, 15).MergeArea.Value = "ELRANEX SQL - Export"
             Next
 
             For Each dr As DataRow In dtTable.Rows
@@ -288,8 +300,9 @@ Partial Public Class frmSelectionPanel
             wb.Close(True, Type.Missing, Type.Missing)
             app.Quit()
 
+            releaseObject(ws)
             releaseObject(wb)
-            releaseObject(wb)
+            releaseObject(app)
             GC.Collect()
 
             MsgBox("The current table " & txttableshow.Text & " has successfully been exported to " & savedlg.FileName, MsgBoxStyle.Information, "Export info")
@@ -532,8 +545,9 @@ Partial Public Class frmSelectionPanel
     Private Sub dgv_CellValuePushed(ByVal sender As Object, _
             ByVal e As System.Windows.Forms.DataGridViewCellValueEventArgs)
 
-        ' CInt throws if the pushed value cannot be converted to an integer.
-        store.Add(e.RowIndex, CInt(e.Value))
+        ' CInt throws if the pushed value cannot be converted to an integer. A row pushed again
+        ' replaces its value.
+        store(e.RowIndex) = CInt(e.Value)
 
     End Sub
 

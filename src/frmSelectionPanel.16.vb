@@ -44,6 +44,7 @@ Partial Public Class frmSelectionPanel
             all_handler()
             con.Close()
         Catch ex As Exception
+            con.Close()
             ' Any failure ends the handler without a message. This includes a selected tab whose
             ' first control is not a DataGridView.
             Exit Sub
@@ -78,6 +79,7 @@ Partial Public Class frmSelectionPanel
             all_handler()
             con.Close()
         Catch ex As Exception
+            con.Close()
             Exit Sub
         End Try
     End Sub
@@ -109,6 +111,7 @@ Partial Public Class frmSelectionPanel
             all_handler()
             con.Close()
         Catch ex As Exception
+            con.Close()
             Exit Sub
         End Try
     End Sub
@@ -387,8 +390,8 @@ Partial Public Class frmSelectionPanel
     End Sub
 
     Private Sub txtFindMenu_Click(sender As Object, e As EventArgs) Handles txtFindMenu.Click
-        ' Takes the current cell's value as the find text, so a current cell is required.
-        txtFindMenu.Text = CType(TabControl2.SelectedTab.Controls(0), DataGridView).CurrentCell.Value
+        ' Takes the current cell's value as the find text; no current cell or a null value gives none.
+        txtFindMenu.Text = CType(TabControl2.SelectedTab.Controls(0), DataGridView).CurrentCell?.Value?.ToString
     End Sub
 
     Private Sub ToolStripMenuItem7_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItem7.Click

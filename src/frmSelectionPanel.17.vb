@@ -323,10 +323,11 @@ Partial Public Class frmSelectionPanel
         ' The whole file is read in one go. StreamReader detects a byte order mark and otherwise
         ' reads UTF-8.
         Dim Contents = Sr.ReadToEnd()
+        Sr.Close()
         Dim lines() As String
         ' Splitting on Environment.NewLine (CR LF on Windows) means a file with bare LF endings is
-        ' read as one single line. A trailing line break produces a final empty line, which
-        ' becomes a row with one empty cell.
+        ' read as one single line. A final line break ends the last line and adds no empty line.
+        If Contents.EndsWith(Environment.NewLine) Then Contents = Contents.Remove(Contents.Length - Environment.NewLine.Length)
         lines = Contents.Split(New String() {Environment.NewLine}, StringSplitOptions.None)
 
         If lines.Count = -1 Then
@@ -386,8 +387,7 @@ Partial Public Class frmSelectionPanel
         End If
 
         ' The rows also go into the current table by column order, so that Save inserts them
-        ' (the grid shows dt, which Save does not read). An empty line, such as the one after a
-        ' final line break, is no row of the table.
+        ' (the grid shows dt, which Save does not read). An empty line is no row of the table.
         For Each r As DataRow In dt.Rows
             If r.ItemArray.Any(Function(v) Not IsDBNull(v) AndAlso v <> "") Then ds.Tables(0).Rows.Add(r.ItemArray)
         Next
@@ -522,11 +522,11 @@ Partial Public Class frmSelectionPanel
         ' Any exception is swallowed. Changes made before the failure stay applied, so the layout
         ' can be left partly resized.
         Try
-            ' The first matching branch wins, and the tab's first control is cast to DataGridView
-            ' before any WebBrowser branch is tested. When TabControl1 is visible, it is moved and
+            ' The first matching branch wins; a browser tab's control is no grid, so the WebBrowser
+            ' branches follow. When TabControl1 is visible, it is moved and
             ' sized to match TabControl2. Otherwise TabControl2 is placed at y = 179, and pnlCount
             ' and the Tsql buttons are adjusted instead.
-            If DirectCast(TabControl2.SelectedTab.Controls(0), DataGridView).Visible = True AndAlso TabControl1.Visible = True Then
+            If TryCast(TabControl2.SelectedTab.Controls(0), DataGridView)?.Visible = True AndAlso TabControl1.Visible = True Then
                 TabControl2.Width = TabControl2.Width + 205
                 TabControl2.Location = New Point(30, TabControl2.Location.Y)
                 TabControl1.Location = New Point(30, TabControl1.Location.Y)
@@ -542,7 +542,7 @@ Partial Public Class frmSelectionPanel
                 ToolStripButton2.Visible = True
                 Panel4.Visible = False
                 TreeView1.Visible = False
-            ElseIf DirectCast(TabControl2.SelectedTab.Controls(0), DataGridView).Visible = True Then
+            ElseIf TryCast(TabControl2.SelectedTab.Controls(0), DataGridView)?.Visible = True Then
                 TabControl2.Width = TabControl2.Width + 205
                 ' Unlike the first branch, this one places TabControl2 at the fixed y of 179
                 ' instead of keeping its current y.
@@ -571,7 +571,7 @@ Partial Public Class frmSelectionPanel
                 Panel4.Visible = False
                 TreeView1.Visible = False
                 ToolStripButton2.Visible = True
-            ElseIf DirectCast(TabControl2.SelectedTab.Controls(1), WebBrowser).Visible = True Then
+            ElseIf DirectCast(TabControl2.SelectedTab.Controls(0), WebBrowser).Visible = True Then
                 TabControl2.Width = TabControl2.Width + 205
                 TabControl2.Location = New Point(30, 179)
                 DirectCast(TabControl2.SelectedTab.Controls(0), WebBrowser).Width = TabControl2.Width - 10

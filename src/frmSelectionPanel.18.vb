@@ -17,9 +17,9 @@ Partial Public Class frmSelectionPanel
     Private Sub close_panel_left()
 
         Try
-            ' Every condition casts Controls(0) of the selected tab. If that control is of another
-            ' type, the cast throws and the empty Catch ends the method with no layout change.
-            If CType(TabControl2.SelectedTab.Controls(0), DataGridView).Visible = True And TabControl1.Visible = True Then
+            ' The grid conditions take a browser tab's control as no grid, so the browser branches
+            ' follow.
+            If TryCast(TabControl2.SelectedTab.Controls(0), DataGridView)?.Visible = True And TabControl1.Visible = True Then
                 ' Code to make the change in the main form
                 TabControl2.Width -= 205
                 TabControl2.Location = New System.Drawing.Point(240, TabControl2.Location.Y) ' New location
@@ -36,7 +36,7 @@ Partial Public Class frmSelectionPanel
                 ToolStripButton2.Visible = False
                 Panel4.Visible = True
                 TreeView1.Visible = True
-            ElseIf CType(TabControl2.SelectedTab.Controls(0), DataGridView).Visible = True Then
+            ElseIf TryCast(TabControl2.SelectedTab.Controls(0), DataGridView)?.Visible = True Then
                 ' Code to make the change in the main form
                 TabControl2.Width -= 205
                 ' Without TabControl1 shown, the Y position is fixed at 183 rather than kept, and
@@ -67,7 +67,7 @@ Partial Public Class frmSelectionPanel
                 ToolStripButton2.Visible = False
                 Panel4.Visible = True
                 TreeView1.Visible = True
-            ElseIf CType(TabControl2.SelectedTab.Controls(1), WebBrowser).Visible = True Then
+            ElseIf CType(TabControl2.SelectedTab.Controls(0), WebBrowser).Visible = True Then
                 ' Code to make the change in the main form
                 TabControl2.Width -= 205
                 TabControl2.Location = New System.Drawing.Point(240, 183) ' New location
@@ -627,7 +627,7 @@ Partial Public Class frmSelectionPanel
                 txtColRow.Text = "C1R1"
 
             Catch EX As Exception
-
+                con.Close()
             End Try
 
         ElseIf rbForColumn.Checked = True Then
@@ -681,7 +681,7 @@ Partial Public Class frmSelectionPanel
                 txtColRow.Text = "C1R1"
 
             Catch EX As Exception
-
+                con.Close()
             End Try
         End If
 

@@ -212,15 +212,15 @@ Partial Public Class frmSelectionPanel
                             ' column 0 lands in cell (3, 1). A cell whose Value is Nothing throws
                             ' here, and the export ends in the Catch below.
                             oSheet.Cells(inti + 3, intj + 1) = CType(TabControl2.SelectedTab.Controls(0), DataGridView).Item(intj, inti).Value.ToString
-                            oSheet.Cells(1, 15).Font.Color = Color.Chocolate
+                            oSheet.Cells(1, 15).Font.Color = ColorTranslator.ToOle(Color.Chocolate)
                             oSheet.Cells(1, 15).Font.Bold = True
                             oSheet.Cells(1, 15).Font.Size = 20
-                            oSheet.Cells(1, 15).MergeArea = "ELRANEX SQL - Export"
-                            oSheet.Cells(2, intk).Font.Color = Color.Yellow
+                            oSheet.Cells(1, 15).MergeArea.Value = "ELRANEX SQL - Export"
+                            oSheet.Cells(2, intk).Font.Color = ColorTranslator.ToOle(Color.Yellow)
                             oSheet.Cells(2, intk).Font.Bold = True
                             oSheet.Cells(2, intk).Font.Size = 12
                             oSheet.Cells(2, intk).Style = "NewStyle"
-                            oSheet.Cells(2, intk).Borders.Color = Color.GreenYellow
+                            oSheet.Cells(2, intk).Borders.Color = ColorTranslator.ToOle(Color.GreenYellow)
 
                         Next
                     Next

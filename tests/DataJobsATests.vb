@@ -71,6 +71,11 @@ Public Class DataJobsATests
                    Assert.Equal(21, Grid(f).Rows(0).Cells("id").Value)
                    f.BindingNavigatorMoveLastItem.PerformClick()
                    Assert.Equal(40, CType(Grid(f).DataSource, BindingSource).Current("id"))
+                   ' A table dropped since the tree was filled: opening it says why nothing loads.
+                   Maria.Exec("ja_jobs", "DROP TABLE ja_dups")
+                   f.TreeView1.SelectedNode = f.TreeView1.Nodes(0).Nodes(0).Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "ja_dups")
+                   UI.CallPrivate(f, "two_clicks")
+                   Assert.StartsWith("Table info|The table cannot be loaded", UI.LastMessage())
                End Sub)
     End Sub
 

@@ -59,7 +59,7 @@ Public Class DataJobsBTests
 
                    Maria.Exec(Db, "UPDATE items SET name = 'elder' WHERE id = 3")
                    UI.CallPrivate(f, "btnReload_Click", Nothing, EventArgs.Empty)
-                   Assert.Equal({"apricot", "elder", "date"}, CType(g.DataSource, BindingSource).Cast(Of DataRowView).Where(Function(r) Not r.IsNew).Select(Function(r) CStr(r("name"))).ToArray())
+                   Assert.Equal({"apricot", "elder", "date"}, CType(g.DataSource, BindingSource).Cast(Of DataRowView).Where(Function(r) Not r.IsNew).Select(Function(r) r("name").ToString).ToArray())
                End Sub)
     End Sub
 
@@ -219,6 +219,17 @@ Public Class DataJobsBTests
                    g.Sort(g.Columns("qty"), ComponentModel.ListSortDirection.Descending)
                    f.ClearAllFilterToolStripMenuItem.PerformClick()
                    Assert.Equal({10, 20, 30}, g.Rows.Cast(Of DataGridViewRow).Take(3).Select(Function(r) CInt(r.Cells(2).Value)).ToArray())
+                   ' Lines copied from a spreadsheet end in CR LF: in the table opened again, the menu's
+                   ' Paste puts one a row, and Ctrl+V at the last row adds the rows the lines need.
+                   Session.OpenTable(f, "items")
+                   g = Grid(f)
+                   Clipboard.SetText("kiwi" & vbCrLf & "lime" & vbCrLf)
+                   g.CurrentCell = g(1, 0)
+                   UI.CallPrivate(f, "contextmenu_click", f.ContenuData, New ToolStripItemClickedEventArgs(f.cmsPaste))
+                   Assert.Equal({"kiwi", "lime", "cherry"}, g.Rows.Cast(Of DataGridViewRow).Take(3).Select(Function(r) CStr(r.Cells(1).Value)).ToArray())
+                   g.CurrentCell = g(1, 2)
+                   UI.CallPrivate(f, "frmCustomerDetails_KeyDown", f, New KeyEventArgs(Keys.Control Or Keys.V))
+                   Assert.Equal({"kiwi", "lime", "kiwi", "lime"}, CType(g.DataSource, BindingSource).Cast(Of DataRowView).Select(Function(r) r("name").ToString).ToArray())
                End Sub)
     End Sub
 

@@ -238,7 +238,7 @@ Public Class GridTests
                        UI.OnModal = Sub(m) UI.AnswerFileDialog(m, c.Item3)
                        c.Item2.PerformClick()
                        UI.OnModal = Nothing
-                       Assert.StartsWith(c.Item4, Shown(Grid(f)))
+                       Assert.Equal(c.Item4 & ";", Shown(Grid(f)))
                    Next
                    Assert.DoesNotContain(UI.Messages, Function(m) m.Contains("cannot be imported"))
                    ribbon.SelectedTab = main

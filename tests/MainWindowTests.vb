@@ -1,4 +1,5 @@
-' The main window: the tree search box, the Top-100 column view of StatusStrip1 and the colour menu.
+' The main window: the tree search box, the Top-100 column view of StatusStrip1, the side panel, the
+' find box and the colour menu.
 Public Class MainWindowTests
     Private Shared Sub MakeDb()
         Dim values = String.Join(",", Enumerable.Range(1, 150).Select(Function(i) "(" & i & ",'n" & i & "')"))
@@ -42,6 +43,27 @@ Public Class MainWindowTests
                    Dim grid = CType(f.TabControl2.SelectedTab.Controls(0), DataGridView)
                    Assert.Equal(100, CType(grid.DataSource, BindingSource).Count)
                    Assert.Equal("label", grid.Columns.Cast(Of DataGridViewColumn).Single().Name)
+               End Sub)
+    End Sub
+
+    ' The side-panel buttons over a web page tab (F1), and the grid menu's find box over an
+    ' empty table, which has no current cell.
+    <Fact>
+    Public Sub Side_panel_buttons_work_over_a_web_page_and_the_find_box_over_an_empty_table()
+        MakeDb()
+        UI.Run(Sub()
+                   Dim f = Session.MainWindow("p3_main")
+                   UI.CallPrivate(f, "frmCustomerDetails_KeyDown", f, New KeyEventArgs(Keys.F1))
+                   Assert.IsType(Of WebBrowser)(f.TabControl2.SelectedTab.Controls(0))
+                   f.ToolStripButton1.PerformClick()
+                   Assert.False(f.TreeView1.Visible)
+                   f.ToolStripButton2.PerformClick()
+                   Assert.True(f.TreeView1.Visible)
+                   f.TabControl2.SelectedIndex = 0
+                   Session.OpenTable(f, "alpha")
+                   Assert.Null(CType(f.TabControl2.SelectedTab.Controls(0), DataGridView).CurrentCell)
+                   f.txtFindMenu.PerformClick()
+                   Assert.Equal("", f.txtFindMenu.Text)
                End Sub)
     End Sub
 

@@ -37,30 +37,28 @@ Public Class Range
         End Set
     End Property
 
-    ' Assigning a value to a cell's merge area writes it to the cell.
-    Public Property MergeArea As Object
+    ' The merged range the cell belongs to: the cell itself (no cells are merged here).
+    Public ReadOnly Property MergeArea As Range
         Get
             Return Me
         End Get
-        Set(v As Object)
-            Value = v
-        End Set
     End Property
 
     Public Sub AutoFit()
     End Sub
 End Class
 
+' Colours are OLE colour numbers, as COM takes them.
 Public Class Font
     Public Property Size As Object
     Public Property Bold As Object
-    Public Property Color As Object
+    Public Property Color As Integer
 End Class
 
 Public Class Borders
-    Public Property Color As Object
+    Public Property Color As Integer
 End Class
 
 Public Class Interior
-    Public Property Color As Object
+    Public Property Color As Integer
 End Class
