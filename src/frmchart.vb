@@ -37,7 +37,7 @@ Public Class frmchart
         Try
             Dim pathFile As String = "My settings\Cfg\NORVEDEX_Cnn.ini" 'directory and file name
             ' The relative path resolves against the current working directory. A missing file
-            ' throws, and the outer Catch ends Load with the column combos left empty.
+            ' throws, and the outer Catch shows the cause and ends Load with the column combos left empty.
             Using sw As New StreamReader(pathFile) 'open file
                 Dim str As String = "" 'string for save the content from file ini
                 str = sw.ReadToEnd()
@@ -130,6 +130,7 @@ Public Class frmchart
             ds = New DataSet
             adap = New SqlClient.SqlDataAdapter(strQuery, con)
             adap.Fill(ds, "CustomTable") 'sentence sql
+            con.Close()
             dt = ds.Tables(0)
             'add values in combos
             For Each dr As DataRow In dt.Rows
@@ -140,7 +141,8 @@ Public Class frmchart
             'custom chart
             Call custom_chart()
         Catch ex As Exception
-
+            If con IsNot Nothing Then con.Close()
+            MsgBox("Error loading chart columns" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Information, "Error Chart info")
         End Try
     End Sub
     Private Sub Esc_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
@@ -201,6 +203,7 @@ Public Class frmchart
             adap = New SqlClient.SqlDataAdapter(str, con)
             ds = New DataSet
             adap.Fill(ds)
+            con.Close()
 
             Dim dt As DataTable
             dt = ds.Tables(0)
@@ -236,6 +239,7 @@ Public Class frmchart
             adap = New SqlClient.SqlDataAdapter(str, con)
             ds = New DataSet
             adap.Fill(ds)
+            con.Close()
 
             Dim dt As DataTable
             dt = ds.Tables(0)
@@ -345,6 +349,7 @@ Public Class frmchart
             adap = New SqlClient.SqlDataAdapter(str, con)
             ds = New DataSet
             adap.Fill(ds)
+            con.Close()
 
             ' configure Chart 
             Dim series As Charting.Series = Chart1.Series("Series1")
@@ -379,6 +384,7 @@ Public Class frmchart
             adap = New SqlClient.SqlDataAdapter(str, con)
             ds = New DataSet
             adap.Fill(ds)
+            con.Close()
 
             ' configure Chart 
             Dim series As Charting.Series = Chart1.Series("Series1")
@@ -414,6 +420,7 @@ Public Class frmchart
             adap = New SqlClient.SqlDataAdapter(str, con)
             ds = New DataSet
             adap.Fill(ds)
+            con.Close()
 
             ' configure Chart 
             Dim series As Charting.Series = Chart1.Series("Series1")
@@ -447,6 +454,7 @@ Public Class frmchart
             adap = New SqlClient.SqlDataAdapter(str, con)
             ds = New DataSet
             adap.Fill(ds)
+            con.Close()
 
 
             ' configure Chart 
@@ -482,6 +490,7 @@ Public Class frmchart
             adap = New SqlClient.SqlDataAdapter(str, con)
             ds = New DataSet
             adap.Fill(ds)
+            con.Close()
             ' configure Chart 
             Dim series As Charting.Series = Chart1.Series("Series1")
             Chart1.Series(series.Name).XValueMember = ComboBox1.SelectedItem.ToString
@@ -549,6 +558,7 @@ Public Class frmchart
             adap = New SqlClient.SqlDataAdapter(str, con)
             ds = New DataSet
             adap.Fill(ds)
+            con.Close()
 
             ' configure Chart 
             Dim series As Charting.Series = Chart1.Series("Series1")
@@ -616,6 +626,7 @@ Public Class frmchart
             adap = New SqlClient.SqlDataAdapter(str, con)
             ds = New DataSet
             adap.Fill(ds)
+            con.Close()
 
             ' configure Chart 
             Dim series As Charting.Series = Chart1.Series("Series1")
@@ -779,7 +790,7 @@ Public Class frmchart
                 xlRange = xlsheet.Range("a1", "d5")
 
 
-                excelChart.SetSourceData(Chart1, System.Reflection.Missing.Value)
+                excelChart.SetSourceData(xlRange, System.Reflection.Missing.Value)
                 excelChart.ChartType = Excel.XlChartType.xlColumnClustered
 
                 xlsheet.SaveAs(save_dialog.FileName)
@@ -861,7 +872,7 @@ Public Class frmchart
             ch.AxisY.MajorGrid.Enabled = False 'no show lines de divisions
             ' The "0" format shows Y axis labels as whole numbers.
             ch.AxisY.LabelStyle.Format = "0"  ''change format for no use single number 
-            ch.AxisY.Interval = 0.2  'set interval 
+            ch.AxisY.Interval = 0  'automatic interval
             'area custom end
             'add Title
             Dim title As Charting.Title

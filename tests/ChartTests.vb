@@ -111,4 +111,33 @@ Public Class ChartTests
                    Assert.Equal("ELRANEX SQL Chart", seen.Document.DocumentName)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub Every_chart_type_closes_its_connection_over_all_rows_and_the_top_n()
+        UI.Run(Sub()
+                   Dim f = ChartWindow("sales")
+                   Dim con = GetType(frmchart).GetField("con", System.Reflection.BindingFlags.Instance Or System.Reflection.BindingFlags.NonPublic)
+                   For Each onlyTop In {False, True}
+                       f.RadioButton5.Checked = onlyTop
+                       f.RadioButton4.Checked = Not onlyTop
+                       f.cbotop.SelectedItem = "10"
+                       For Each k In {1, 2, 3, 4, 5, 6, 0}
+                           f.ComboBox3.SelectedIndex = k
+                           Assert.Equal(k & " " & ConnectionState.Closed.ToString, k & " " & CType(con.GetValue(f), SqlClient.SqlConnection).State.ToString)
+                       Next
+                   Next
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub A_missing_table_setting_is_reported_when_the_chart_window_opens()
+        IO.File.Delete(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "My settings", "Cfg", "NORVEDEX_Table1.ini"))
+        UI.Run(Sub()
+                   Dim main = Session.MainWindow("ch_chart")
+                   Dim shown = UI.Messages.Count
+                   main.OpenChartToolStripMenuItem.PerformClick()
+                   UI.Pump(300)
+                   Assert.Contains(UI.Messages.Skip(shown), Function(m) m.StartsWith("Error Chart info|Error loading chart columns"))
+               End Sub)
+    End Sub
 End Class

@@ -13,7 +13,7 @@ End Class
 Public Class Chart
     Public Property ChartType As XlChartType
 
-    Public Sub SetSourceData(Source As Object, Optional PlotBy As Object = Nothing)
+    Public Sub SetSourceData(Source As Range, Optional PlotBy As Object = Nothing)
     End Sub
 End Class
 
