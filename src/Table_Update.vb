@@ -193,7 +193,7 @@ Public Class table_update
             Next child
 
         Catch ex As Exception
-
+            MsgBox("Error refreshing columns" + vbNewLine + "Cause : " + ex.Message, MsgBoxStyle.Exclamation, "New table info")
         End Try
 
     End Sub

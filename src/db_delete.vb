@@ -22,7 +22,7 @@ Public Class db_delete
             myreader = cmd.ExecuteReader
             Dim imgList As New ImageList
             ' The icon path is relative to the working directory, so a missing file throws and the
-            ' Catch swallows it without a message.
+            ' Catch closes the connection and shows the cause.
             imgList.Images.Add("Server", New Icon("My settings\db16.ico"))
             TreeView1.ImageList = imgList
             Me.Controls.Add(TreeView1)
@@ -43,6 +43,8 @@ Public Class db_delete
                 index += 1
             Next
         Catch ex As Exception
+            If con IsNot Nothing Then con.Close()
+            MsgBox("Error refreshing databases" + vbNewLine + "Cause : " + ex.Message, vbExclamation, "Delete database info")
         End Try
     End Sub
     Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click

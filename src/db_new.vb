@@ -113,6 +113,7 @@ Public Class db_new
                 txtdatabase.Clear()
             End If
         Catch ex As Exception
+            If con IsNot Nothing Then con.Close()
             MsgBox("Error adding database" & vbNewLine & "Cause :" & ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Create database info")
             txtdatabase.Clear()
         End Try
@@ -165,6 +166,7 @@ Public Class db_new
             MsgBox("SQL statement was executed", MsgBoxStyle.OkOnly + MsgBoxStyle.Information, "Execute info")
             con.Close()
         Catch ex As Exception
+            If con IsNot Nothing Then con.Close()
             txtresult.Clear()
             MsgBox("Error executing SQL statement" & vbNewLine & "Cause : " & ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Exclamation, "Execute info")
             ' Only errors are written to the Results tab.

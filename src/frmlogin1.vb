@@ -787,8 +787,6 @@ Public Class frmlogin1
                     Dim servers() As String = {openFileDialog1.FileName.ToString, "localhost", "local", ".\MSSQLSERVER", "127.0.0.1\SQLEXPRESS", "<Browse for more...>"}
 
                     cboServer.DataSource = servers.ToArray
-
-                    Me.Close()
                 End If
             End If
         Catch ex As Exception

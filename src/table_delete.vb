@@ -21,7 +21,7 @@ Public Class table_delete
             Dim cmd As New SqlCommand(strEx, con)
             Dim rd As SqlDataReader = cmd.ExecuteReader()
             Dim imageList1 As New ImageList
-            ' The icon file must exist. Otherwise the exception is swallowed before the tree is
+            ' The icon file must exist. Otherwise the exception is shown before the tree is
             ' cleared, so the old list stays.
             imageList1.Images.Add("Server", New System.Drawing.Icon("My settings\db16.ico"))
             TreeView1.ImageList = imageList1
@@ -41,6 +41,8 @@ Public Class table_delete
                 i = i + 1
             Next
         Catch ex As Exception
+            If con IsNot Nothing Then con.Close()
+            MsgBox("Error refreshing tables" & vbNewLine & "Cause : " & ex.Message, vbExclamation, "Delete table info")
         End Try
     End Sub
     ''' <summary>
