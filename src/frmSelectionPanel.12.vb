@@ -742,7 +742,7 @@ Partial Public Class frmSelectionPanel
             txtColRow.Text = "C1R1"
 
         Catch ex As Exception
-            con.Close()
+            If con IsNot Nothing Then con.Close()
             MsgBox("The table cannot be loaded" & vbCrLf & "Cause : " & ex.Message, MsgBoxStyle.Exclamation, "Table info")
         Finally
 

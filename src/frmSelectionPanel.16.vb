@@ -44,7 +44,7 @@ Partial Public Class frmSelectionPanel
             all_handler()
             con.Close()
         Catch ex As Exception
-            con.Close()
+            If con IsNot Nothing Then con.Close()
             ' Any failure ends the handler without a message. This includes a selected tab whose
             ' first control is not a DataGridView.
             Exit Sub
@@ -79,7 +79,7 @@ Partial Public Class frmSelectionPanel
             all_handler()
             con.Close()
         Catch ex As Exception
-            con.Close()
+            If con IsNot Nothing Then con.Close()
             Exit Sub
         End Try
     End Sub
@@ -111,7 +111,7 @@ Partial Public Class frmSelectionPanel
             all_handler()
             con.Close()
         Catch ex As Exception
-            con.Close()
+            If con IsNot Nothing Then con.Close()
             Exit Sub
         End Try
     End Sub

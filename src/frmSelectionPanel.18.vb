@@ -627,7 +627,7 @@ Partial Public Class frmSelectionPanel
                 txtColRow.Text = "C1R1"
 
             Catch EX As Exception
-                con.Close()
+                If con IsNot Nothing Then con.Close()
             End Try
 
         ElseIf rbForColumn.Checked = True Then
@@ -681,7 +681,7 @@ Partial Public Class frmSelectionPanel
                 txtColRow.Text = "C1R1"
 
             Catch EX As Exception
-                con.Close()
+                If con IsNot Nothing Then con.Close()
             End Try
         End If
 
