@@ -31,6 +31,7 @@ Partial Public Class frmSelectionPanel
                     Me.txthidecustom.Text = customquery2.ToString
                     Exit Sub
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                     Exit Sub
                 End Try
@@ -61,6 +62,7 @@ Partial Public Class frmSelectionPanel
                     Me.txthidecustom.Text = customquery4.ToString
                     Exit Sub
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                     Exit Sub
                 End Try
@@ -91,6 +93,7 @@ Partial Public Class frmSelectionPanel
                     Me.txthidecustom.Text = customquery6.ToString
                     Exit Sub
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                     Exit Sub
                 End Try
@@ -120,6 +123,7 @@ Partial Public Class frmSelectionPanel
                     Me.txthidecustom.Text = customquery15.ToString
                     Exit Sub
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                     Exit Sub
                 End Try
@@ -150,6 +154,7 @@ Partial Public Class frmSelectionPanel
                     Me.txthidecustom.Text = customquery17.ToString
                     Exit Sub
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
 
                 End Try

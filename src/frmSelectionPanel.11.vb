@@ -5,7 +5,7 @@ Partial Public Class frmSelectionPanel
 
     ''' <summary>
     ''' Runs AVG over the column chosen in ToolStripComboBox14 and shows the single result row in
-    ''' the selected tab's grid. Any failure is swallowed without a message.
+    ''' the selected tab's grid. Any failure is reported in a message.
     ''' </summary>
     Private Sub avg()
         Dim id As Integer
@@ -42,7 +42,7 @@ Partial Public Class frmSelectionPanel
 
             dt = ds.Tables(0)
             ' The selected tab's first control must be a DataGridView; any other control makes
-            ' this cast throw into the empty catch.
+            ' this cast throw into the catch.
             CType(TabControl2.SelectedTab.Controls(0), DataGridView).DataSource = dt
 
             bsource = New BindingSource()
@@ -56,6 +56,8 @@ Partial Public Class frmSelectionPanel
             setrownumber((TabControl2.SelectedTab.Controls(0)))
 
         Catch ex As Exception
+            con.Close()
+            MsgBox("Average cannot be calculated" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Average info")
         End Try
 
     End Sub
@@ -95,6 +97,8 @@ Partial Public Class frmSelectionPanel
             setrownumber((TabControl2.SelectedTab.Controls(0)))
 
         Catch ex As Exception
+            con.Close()
+            MsgBox("Sum cannot be calculated" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Sum info")
         End Try
 
     End Sub
@@ -130,6 +134,8 @@ Partial Public Class frmSelectionPanel
             setrownumber((TabControl2.SelectedTab.Controls(0)))
 
         Catch ex As Exception
+            con.Close()
+            MsgBox("Maximum cannot be found" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Max info")
         End Try
     End Sub
 
@@ -163,6 +169,8 @@ Partial Public Class frmSelectionPanel
             setrownumber((TabControl2.SelectedTab.Controls(0)))
 
         Catch ex As Exception
+            con.Close()
+            MsgBox("Minimum cannot be found" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Min info")
         End Try
     End Sub
 
@@ -196,6 +204,8 @@ Partial Public Class frmSelectionPanel
             con.Close()
 
         Catch ex As Exception
+            con.Close()
+            MsgBox("Top 250 rows cannot be loaded" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Top 250 info")
         End Try
     End Sub
 
@@ -229,6 +239,8 @@ Partial Public Class frmSelectionPanel
 
 
         Catch ex As Exception
+            con.Close()
+            MsgBox("Top 50 values cannot be loaded" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Top 50 info")
         End Try
     End Sub
 
@@ -256,6 +268,8 @@ Partial Public Class frmSelectionPanel
             all_handler()
 
         Catch ex As Exception
+            con.Close()
+            MsgBox("Top 100 values cannot be loaded" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Top 100 info")
         End Try
     End Sub
 
@@ -283,6 +297,8 @@ Partial Public Class frmSelectionPanel
             all_handler()
 
         Catch ex As Exception
+            con.Close()
+            MsgBox("Top 250 values cannot be loaded" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Top 250 info")
         End Try
     End Sub
 
@@ -311,6 +327,8 @@ Partial Public Class frmSelectionPanel
 
 
         Catch ex As Exception
+            con.Close()
+            MsgBox("Top 1000 values cannot be loaded" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Top 1000 info")
         End Try
     End Sub
 

@@ -616,7 +616,7 @@ Partial Public Class frmSelectionPanel
                 txtvalor.Clear()
             ElseIf txthidesearch.Text = "uniqueidentifier" AndAlso CBool(cbotop.Text) Then
                 Call refresh1()
-                Call st()
+                Call stcbo()
                 txtvalor.Clear()
             ElseIf txthidesearch.Text = "bit" AndAlso CBool(cbotop.Text) Then
                 Call refresh1()

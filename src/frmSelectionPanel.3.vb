@@ -260,6 +260,7 @@ Partial Public Class frmSelectionPanel
             txtColRow.Text = "C" & "1" & "R" & "1"
 
         Catch ex As Exception
+            con.Close()
 
         End Try
 

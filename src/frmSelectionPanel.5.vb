@@ -14,6 +14,7 @@ Partial Public Class frmSelectionPanel
             Dim table As DataTable
             Dim row As DataRow
             adap.Fill(ds, "CustomTable")
+            con.Close()
             table = ds.Tables(0)
 
             ToolStripComboBox12.Items.Clear()
@@ -43,6 +44,7 @@ Partial Public Class frmSelectionPanel
             Next
 
         Catch ex As Exception
+            con.Close()
         End Try
     End Sub
     Private Sub datatype()

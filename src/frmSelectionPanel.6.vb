@@ -67,6 +67,7 @@ Partial Public Class frmSelectionPanel
                     txthidecustom.Text = query.ToString()
 
                 Catch ex As Exception
+                    con.Close()
                     ' A failure while opening, querying or binding is reported with the exception
                     ' text. The grid and label keep whatever values were set before the failure.
                     MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
@@ -100,6 +101,7 @@ Partial Public Class frmSelectionPanel
                     txthidecustom.Text = query.ToString()
 
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
 
@@ -113,7 +115,7 @@ Partial Public Class frmSelectionPanel
 
                     ds = New System.Data.DataSet()
                     da.Fill(ds, "CustomTable")
-                    lblAllCount.Text = (1 & " - " & ds.Tables(0).Rows.Count & " of " & (ds.Tables(0).Rows.Count))
+                    lblAllCount.Text = (1 & " - " & ds.Tables(0).Rows.Count & " of " & (ds.Tables(0).Rows.Count) & " rows fetched")
                     ' UPDATE THE DATAGRID WITH DATASET RECORDS.
                     con.Close()
                     Dim dt As DataTable = ds.Tables(0)
@@ -130,6 +132,7 @@ Partial Public Class frmSelectionPanel
                     txthidecustom.Text = query.ToString()
 
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
 
@@ -161,6 +164,7 @@ Partial Public Class frmSelectionPanel
                     txthidecustom.Text = query.ToString()
 
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
 
@@ -191,6 +195,7 @@ Partial Public Class frmSelectionPanel
                     txthidecustom.Text = query.ToString()
 
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
 
@@ -219,6 +224,7 @@ Partial Public Class frmSelectionPanel
                     all_handler()
                     txthidecustom.Text = query.ToString()
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
             End If

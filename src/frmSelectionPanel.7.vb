@@ -28,6 +28,7 @@ Partial Public Class frmSelectionPanel
                     all_handler()
                     txthidecustom.Text = sql.ToString
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, vbExclamation, "Advanced Search info")
                 End Try
             ElseIf ComboBox2.SelectedItem.ToString = "Contains" Then
@@ -50,6 +51,7 @@ Partial Public Class frmSelectionPanel
                     all_handler()
                     txthidecustom.Text = sql.ToString
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, vbExclamation, "Advanced Search info")
                 End Try
             ElseIf ComboBox2.SelectedItem.ToString = "Equals" Then
@@ -72,6 +74,7 @@ Partial Public Class frmSelectionPanel
                     all_handler()
                     txthidecustom.Text = sql.ToString
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, vbExclamation, "Advanced Search info")
                 End Try
             ElseIf ComboBox2.SelectedItem.ToString = "Do not Equal" Then
@@ -94,6 +97,7 @@ Partial Public Class frmSelectionPanel
                     all_handler()
                     txthidecustom.Text = sql.ToString
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, vbExclamation, "Advanced Search info")
                 End Try
             ElseIf ComboBox2.SelectedItem.ToString = "Does not Contain" Then
@@ -116,6 +120,7 @@ Partial Public Class frmSelectionPanel
                     all_handler()
                     txthidecustom.Text = sql.ToString
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, vbExclamation, "Advanced Search info")
                 End Try
             ElseIf ComboBox2.SelectedItem.ToString = "Does not Begin with" Then
@@ -138,6 +143,7 @@ Partial Public Class frmSelectionPanel
                     all_handler()
                     txthidecustom.Text = sql.ToString
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, vbExclamation, "Advanced Search info")
                 End Try
             ElseIf ComboBox2.SelectedItem.ToString = "Does not end with" Then
@@ -160,6 +166,7 @@ Partial Public Class frmSelectionPanel
                     all_handler()
                     txthidecustom.Text = sql.ToString
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, vbExclamation, "Advanced Search info")
                 End Try
             ElseIf ComboBox2.SelectedItem.ToString = "End with" Then
@@ -182,6 +189,7 @@ Partial Public Class frmSelectionPanel
                     all_handler()
                     txthidecustom.Text = sql.ToString
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, vbExclamation, "Advanced Search info")
                 End Try
             End If
@@ -214,6 +222,7 @@ Partial Public Class frmSelectionPanel
                 all_handler()
                 txthidecustom.Text = sql.ToString
             Catch ex As Exception
+                con.Close()
                 MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, vbExclamation, "Advanced Search info")
             End Try
         ElseIf ComboBox2.SelectedItem.ToString = "No checked" Then
@@ -236,6 +245,7 @@ Partial Public Class frmSelectionPanel
                 all_handler()
                 txthidecustom.Text = sql.ToString
             Catch ex As Exception
+                con.Close()
                 MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, vbExclamation, "Advanced Search info")
             End Try
 

@@ -28,6 +28,7 @@ Partial Public Class frmSelectionPanel
                     all_handler()
                     txthidecustom.Text = cstmtb.ToString
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
             ElseIf ComboBox2.SelectedItem.ToString = "Contains" Then
@@ -50,13 +51,14 @@ Partial Public Class frmSelectionPanel
                     all_handler()
                     txthidecustom.Text = cstmtb.ToString
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
             ElseIf ComboBox2.SelectedItem.ToString = "Equals" Then
                 Try
                     con = New SqlConnection(txthidecnn.Text)
                     con.Open()
-                    cstmtb = "SELECT TOP " + cbotop.SelectedItem.ToString + " *  FROM " + txthidetable.Text + "where[" + ComboBox1.SelectedItem.ToString.Replace("]", "]]") + "]like '" + txtvalor.Text.Replace("'", "''") + "'"
+                    cstmtb = "SELECT TOP " + cbotop.SelectedItem.ToString + " *  FROM " + txthidetable.Text + "where[" + ComboBox1.SelectedItem.ToString.Replace("]", "]]") + "]= '" + txtvalor.Text.Replace("'", "''") + "'"
                     da = New SqlDataAdapter(cstmtb, con)
                     ds = New DataSet
                     da.Fill(ds, "CustomTable")
@@ -71,6 +73,7 @@ Partial Public Class frmSelectionPanel
                     setrownumber(CType(TabControl2.SelectedTab.Controls(0), DataGridView))
                     txthidecustom.Text = cstmtb.ToString
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
             ElseIf ComboBox2.SelectedItem.ToString = "Do not Equal" Then
@@ -92,6 +95,7 @@ Partial Public Class frmSelectionPanel
                     setrownumber(CType(TabControl2.SelectedTab.Controls(0), DataGridView))
                     txthidecustom.Text = cstmtb.ToString
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
             ElseIf ComboBox2.SelectedItem.ToString = "Does not Contain" Then
@@ -113,6 +117,7 @@ Partial Public Class frmSelectionPanel
                     setrownumber(CType(TabControl2.SelectedTab.Controls(0), DataGridView))
                     txthidecustom.Text = cstmtb.ToString
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
             ElseIf ComboBox2.SelectedItem.ToString = "Does not Begin with" Then
@@ -135,6 +140,7 @@ Partial Public Class frmSelectionPanel
                     all_handler()
                     txthidecustom.Text = cstmtb.ToString
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
             ElseIf ComboBox2.SelectedItem.ToString = "Does not end with" Then
@@ -157,6 +163,7 @@ Partial Public Class frmSelectionPanel
                     all_handler()
                     txthidecustom.Text = cstmtb.ToString
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
             ElseIf ComboBox2.SelectedItem.ToString = "End with" Then
@@ -179,6 +186,7 @@ Partial Public Class frmSelectionPanel
                     all_handler()
                     txthidecustom.Text = cstmtb.ToString
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
             End If

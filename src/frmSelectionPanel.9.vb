@@ -30,6 +30,7 @@ Partial Public Class frmSelectionPanel
                     all_handler()
                     txthidecustom.Text = query.ToString
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" & ControlChars.NewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
             ElseIf ComboBox2.SelectedItem.ToString = "Today To (x)" Then
@@ -52,6 +53,7 @@ Partial Public Class frmSelectionPanel
                     all_handler()
                     txthidecustom.Text = query.ToString
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" & ControlChars.NewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
             ElseIf ComboBox2.SelectedItem.ToString = "From (x) To Today" Then
@@ -74,6 +76,7 @@ Partial Public Class frmSelectionPanel
                     all_handler()
                     txthidecustom.Text = query.ToString
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" & ControlChars.NewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
             ElseIf ComboBox2.SelectedItem.ToString = "From the End To (x)" Then
@@ -96,6 +99,7 @@ Partial Public Class frmSelectionPanel
                     all_handler()
                     txthidecustom.Text = query.ToString
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" & ControlChars.NewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
             ElseIf ComboBox2.SelectedItem.ToString = "From (x) To the End" Then
@@ -118,6 +122,7 @@ Partial Public Class frmSelectionPanel
                     all_handler()
                     txthidecustom.Text = query.ToString
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" & ControlChars.NewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
             End If

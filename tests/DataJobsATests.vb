@@ -19,6 +19,11 @@ Public Class DataJobsATests
         Return CType(CType(Grid(f).DataSource, BindingSource).DataSource, DataTable)
     End Function
 
+    ' The state of the connection the main window last opened.
+    Private Shared Function ConState(f As frmSelectionPanel) As ConnectionState
+        Return CType(GetType(frmSelectionPanel).GetField("con", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), SqlClient.SqlConnection).State
+    End Function
+
     ' Picks column, operator and value as a user does, "All" or "Only 50", and presses Search.
     Private Shared Function Filter(f As frmSelectionPanel, col As String, op As String, value As String, top As Boolean) As DataTable
         f.ComboBox1.SelectedItem = col
@@ -95,15 +100,18 @@ Public Class DataJobsATests
                End Sub)
     End Sub
 
-    ' The picker holds 2024/03/01 (id 60), the time box 10:00:00 (id 60); today lies after every date.
+    ' The picker holds 2024/03/01 (id 60), the time box 10:00:00 (id 60); today lies after every date;
+    ' every uid holds a "-".
     <Fact>
     Public Sub Date_time_and_bit_filters_take_their_ranges_and_states()
         Dim cases = {({"made", "Today", "", 0, 0}), ({"made", "Today To (x)", "", 0, 0}), ({"made", "From (x) To Today", "", 61, 60}),
                      ({"made", "From the End To (x)", "", 60, 1}), ({"made", "From (x) To the End", "", 61, 60}),
                      ({"at", "From the End To (x)", "10:00:00", 60, 1}), ({"at", "From (x) To the End", "10:00:00", 61, 60}),
-                     ({"active", "Checked", "", 40, 3}), ({"active", "No checked", "", 80, 1})}
+                     ({"active", "Checked", "", 40, 3}), ({"active", "No checked", "", 80, 1}), ({"uid", "Contains", "-", 120, 1})}
         UI.Run(Sub()
                    Dim f = MainOnGoods()
+                   Maria.Exec("ja_jobs", "ALTER TABLE ja_goods ADD uid UUID DEFAULT UUID()")
+                   Session.OpenTable(f, "ja_goods")
                    For Each c In cases
                        For Each top In If(c(0) = "active", {False}, {False, True})
                            Dim rows = Filter(f, c(0), c(1), c(2), top)
@@ -144,6 +152,21 @@ Public Class DataJobsATests
                    Assert.Equal("item99", Shown(f).Rows(0)(0))
                    f.ToolStripComboBox11.SelectedItem = "made"
                    Assert.Equal(New Date(2024, 1, 2), Shown(f).Rows(0)(0))
+                   UI.CallPrivate(f, "Fill_AllCombos")
+                   Assert.Equal(ConnectionState.Closed, ConState(f))
+                   ' A quick query that fails says so and closes its connection.
+                   Maria.Exec("ja_jobs", "ALTER TABLE ja_goods DROP COLUMN at")
+                   For Each combo In {f.ToolStripComboBox14, f.ToolStripComboBox12, f.ToolStripComboBox13, f.ToolStripComboBox11,
+                                      f.ToolStripComboBox5, f.ToolStripComboBox6, f.ToolStripComboBox7, f.ToolStripComboBox8}
+                       Dim seen = UI.Messages.Count
+                       combo.SelectedItem = "at"
+                       Assert.True(UI.Messages.Count = seen + 1 AndAlso UI.LastMessage().Contains("cannot be"), combo.Name)
+                       Assert.Equal(ConnectionState.Closed, ConState(f))
+                   Next
+                   Maria.Exec("ja_jobs", "DROP TABLE ja_goods")
+                   f.Top250ToolStripMenuItem.PerformClick()
+                   Assert.StartsWith("Top 250 info|", UI.LastMessage())
+                   Assert.Equal(ConnectionState.Closed, ConState(f))
                End Sub)
     End Sub
 
