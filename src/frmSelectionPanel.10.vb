@@ -31,7 +31,7 @@ Partial Public Class frmSelectionPanel
                     Me.txthidecustom.Text = customquery2.ToString
                     Exit Sub
                 Catch ex As Exception
-                    con.Close()
+                    If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                     Exit Sub
                 End Try
@@ -62,7 +62,7 @@ Partial Public Class frmSelectionPanel
                     Me.txthidecustom.Text = customquery4.ToString
                     Exit Sub
                 Catch ex As Exception
-                    con.Close()
+                    If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                     Exit Sub
                 End Try
@@ -93,7 +93,7 @@ Partial Public Class frmSelectionPanel
                     Me.txthidecustom.Text = customquery6.ToString
                     Exit Sub
                 Catch ex As Exception
-                    con.Close()
+                    If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                     Exit Sub
                 End Try
@@ -123,7 +123,7 @@ Partial Public Class frmSelectionPanel
                     Me.txthidecustom.Text = customquery15.ToString
                     Exit Sub
                 Catch ex As Exception
-                    con.Close()
+                    If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                     Exit Sub
                 End Try
@@ -154,7 +154,7 @@ Partial Public Class frmSelectionPanel
                     Me.txthidecustom.Text = customquery17.ToString
                     Exit Sub
                 Catch ex As Exception
-                    con.Close()
+                    If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
 
                 End Try

@@ -56,7 +56,7 @@ Partial Public Class frmSelectionPanel
             setrownumber((TabControl2.SelectedTab.Controls(0)))
 
         Catch ex As Exception
-            con.Close()
+            If con IsNot Nothing Then con.Close()
             MsgBox("Average cannot be calculated" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Average info")
         End Try
 
@@ -97,7 +97,7 @@ Partial Public Class frmSelectionPanel
             setrownumber((TabControl2.SelectedTab.Controls(0)))
 
         Catch ex As Exception
-            con.Close()
+            If con IsNot Nothing Then con.Close()
             MsgBox("Sum cannot be calculated" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Sum info")
         End Try
 
@@ -134,7 +134,7 @@ Partial Public Class frmSelectionPanel
             setrownumber((TabControl2.SelectedTab.Controls(0)))
 
         Catch ex As Exception
-            con.Close()
+            If con IsNot Nothing Then con.Close()
             MsgBox("Maximum cannot be found" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Max info")
         End Try
     End Sub
@@ -169,7 +169,7 @@ Partial Public Class frmSelectionPanel
             setrownumber((TabControl2.SelectedTab.Controls(0)))
 
         Catch ex As Exception
-            con.Close()
+            If con IsNot Nothing Then con.Close()
             MsgBox("Minimum cannot be found" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Min info")
         End Try
     End Sub
@@ -204,7 +204,7 @@ Partial Public Class frmSelectionPanel
             con.Close()
 
         Catch ex As Exception
-            con.Close()
+            If con IsNot Nothing Then con.Close()
             MsgBox("Top 250 rows cannot be loaded" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Top 250 info")
         End Try
     End Sub
@@ -239,7 +239,7 @@ Partial Public Class frmSelectionPanel
 
 
         Catch ex As Exception
-            con.Close()
+            If con IsNot Nothing Then con.Close()
             MsgBox("Top 50 values cannot be loaded" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Top 50 info")
         End Try
     End Sub
@@ -268,7 +268,7 @@ Partial Public Class frmSelectionPanel
             all_handler()
 
         Catch ex As Exception
-            con.Close()
+            If con IsNot Nothing Then con.Close()
             MsgBox("Top 100 values cannot be loaded" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Top 100 info")
         End Try
     End Sub
@@ -297,7 +297,7 @@ Partial Public Class frmSelectionPanel
             all_handler()
 
         Catch ex As Exception
-            con.Close()
+            If con IsNot Nothing Then con.Close()
             MsgBox("Top 250 values cannot be loaded" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Top 250 info")
         End Try
     End Sub
@@ -327,7 +327,7 @@ Partial Public Class frmSelectionPanel
 
 
         Catch ex As Exception
-            con.Close()
+            If con IsNot Nothing Then con.Close()
             MsgBox("Top 1000 values cannot be loaded" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Top 1000 info")
         End Try
     End Sub

@@ -260,7 +260,7 @@ Partial Public Class frmSelectionPanel
             txtColRow.Text = "C" & "1" & "R" & "1"
 
         Catch ex As Exception
-            con.Close()
+            If con IsNot Nothing Then con.Close()
 
         End Try
 

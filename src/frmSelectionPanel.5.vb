@@ -44,7 +44,7 @@ Partial Public Class frmSelectionPanel
             Next
 
         Catch ex As Exception
-            con.Close()
+            If con IsNot Nothing Then con.Close()
         End Try
     End Sub
     Private Sub datatype()

@@ -67,7 +67,7 @@ Partial Public Class frmSelectionPanel
                     txthidecustom.Text = query.ToString()
 
                 Catch ex As Exception
-                    con.Close()
+                    If con IsNot Nothing Then con.Close()
                     ' A failure while opening, querying or binding is reported with the exception
                     ' text. The grid and label keep whatever values were set before the failure.
                     MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
@@ -101,7 +101,7 @@ Partial Public Class frmSelectionPanel
                     txthidecustom.Text = query.ToString()
 
                 Catch ex As Exception
-                    con.Close()
+                    If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
 
@@ -132,7 +132,7 @@ Partial Public Class frmSelectionPanel
                     txthidecustom.Text = query.ToString()
 
                 Catch ex As Exception
-                    con.Close()
+                    If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
 
@@ -164,7 +164,7 @@ Partial Public Class frmSelectionPanel
                     txthidecustom.Text = query.ToString()
 
                 Catch ex As Exception
-                    con.Close()
+                    If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
 
@@ -195,7 +195,7 @@ Partial Public Class frmSelectionPanel
                     txthidecustom.Text = query.ToString()
 
                 Catch ex As Exception
-                    con.Close()
+                    If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
 
@@ -224,7 +224,7 @@ Partial Public Class frmSelectionPanel
                     all_handler()
                     txthidecustom.Text = query.ToString()
                 Catch ex As Exception
-                    con.Close()
+                    If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
             End If

@@ -28,7 +28,7 @@ Partial Public Class frmSelectionPanel
                     all_handler()
                     txthidecustom.Text = sql.ToString
                 Catch ex As Exception
-                    con.Close()
+                    If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, vbExclamation, "Advanced Search info")
                 End Try
             ElseIf ComboBox2.SelectedItem.ToString = "Contains" Then
@@ -51,14 +51,14 @@ Partial Public Class frmSelectionPanel
                     all_handler()
                     txthidecustom.Text = sql.ToString
                 Catch ex As Exception
-                    con.Close()
+                    If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, vbExclamation, "Advanced Search info")
                 End Try
             ElseIf ComboBox2.SelectedItem.ToString = "Equals" Then
                 Try
                     con = New SqlConnection(txthidecnn.Text)
                     con.Open()
-                    Dim sql As String = "SELECT * FROM " & txthidetable.Text & "where[" + ComboBox1.SelectedItem.ToString.Replace("]", "]]") + "]like '" & txtvalor.Text.Replace("'", "''") & "'"
+                    Dim sql As String = "SELECT * FROM " & txthidetable.Text & "where[" + ComboBox1.SelectedItem.ToString.Replace("]", "]]") + "]= '" & txtvalor.Text.Replace("'", "''") & "'"
                     Dim da As New SqlDataAdapter(sql, con)
                     ds = New DataSet
                     da.Fill(ds, "CustomTable")
@@ -74,7 +74,7 @@ Partial Public Class frmSelectionPanel
                     all_handler()
                     txthidecustom.Text = sql.ToString
                 Catch ex As Exception
-                    con.Close()
+                    If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, vbExclamation, "Advanced Search info")
                 End Try
             ElseIf ComboBox2.SelectedItem.ToString = "Do not Equal" Then
@@ -97,7 +97,7 @@ Partial Public Class frmSelectionPanel
                     all_handler()
                     txthidecustom.Text = sql.ToString
                 Catch ex As Exception
-                    con.Close()
+                    If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, vbExclamation, "Advanced Search info")
                 End Try
             ElseIf ComboBox2.SelectedItem.ToString = "Does not Contain" Then
@@ -120,7 +120,7 @@ Partial Public Class frmSelectionPanel
                     all_handler()
                     txthidecustom.Text = sql.ToString
                 Catch ex As Exception
-                    con.Close()
+                    If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, vbExclamation, "Advanced Search info")
                 End Try
             ElseIf ComboBox2.SelectedItem.ToString = "Does not Begin with" Then
@@ -143,7 +143,7 @@ Partial Public Class frmSelectionPanel
                     all_handler()
                     txthidecustom.Text = sql.ToString
                 Catch ex As Exception
-                    con.Close()
+                    If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, vbExclamation, "Advanced Search info")
                 End Try
             ElseIf ComboBox2.SelectedItem.ToString = "Does not end with" Then
@@ -166,7 +166,7 @@ Partial Public Class frmSelectionPanel
                     all_handler()
                     txthidecustom.Text = sql.ToString
                 Catch ex As Exception
-                    con.Close()
+                    If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, vbExclamation, "Advanced Search info")
                 End Try
             ElseIf ComboBox2.SelectedItem.ToString = "End with" Then
@@ -189,7 +189,7 @@ Partial Public Class frmSelectionPanel
                     all_handler()
                     txthidecustom.Text = sql.ToString
                 Catch ex As Exception
-                    con.Close()
+                    If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, vbExclamation, "Advanced Search info")
                 End Try
             End If
@@ -222,7 +222,7 @@ Partial Public Class frmSelectionPanel
                 all_handler()
                 txthidecustom.Text = sql.ToString
             Catch ex As Exception
-                con.Close()
+                If con IsNot Nothing Then con.Close()
                 MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, vbExclamation, "Advanced Search info")
             End Try
         ElseIf ComboBox2.SelectedItem.ToString = "No checked" Then
@@ -245,7 +245,7 @@ Partial Public Class frmSelectionPanel
                 all_handler()
                 txthidecustom.Text = sql.ToString
             Catch ex As Exception
-                con.Close()
+                If con IsNot Nothing Then con.Close()
                 MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, vbExclamation, "Advanced Search info")
             End Try
 

@@ -28,7 +28,7 @@ Partial Public Class frmSelectionPanel
                     all_handler()
                     txthidecustom.Text = cstmtb.ToString
                 Catch ex As Exception
-                    con.Close()
+                    If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
             ElseIf ComboBox2.SelectedItem.ToString = "Contains" Then
@@ -51,7 +51,7 @@ Partial Public Class frmSelectionPanel
                     all_handler()
                     txthidecustom.Text = cstmtb.ToString
                 Catch ex As Exception
-                    con.Close()
+                    If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
             ElseIf ComboBox2.SelectedItem.ToString = "Equals" Then
@@ -73,7 +73,7 @@ Partial Public Class frmSelectionPanel
                     setrownumber(CType(TabControl2.SelectedTab.Controls(0), DataGridView))
                     txthidecustom.Text = cstmtb.ToString
                 Catch ex As Exception
-                    con.Close()
+                    If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
             ElseIf ComboBox2.SelectedItem.ToString = "Do not Equal" Then
@@ -95,7 +95,7 @@ Partial Public Class frmSelectionPanel
                     setrownumber(CType(TabControl2.SelectedTab.Controls(0), DataGridView))
                     txthidecustom.Text = cstmtb.ToString
                 Catch ex As Exception
-                    con.Close()
+                    If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
             ElseIf ComboBox2.SelectedItem.ToString = "Does not Contain" Then
@@ -117,7 +117,7 @@ Partial Public Class frmSelectionPanel
                     setrownumber(CType(TabControl2.SelectedTab.Controls(0), DataGridView))
                     txthidecustom.Text = cstmtb.ToString
                 Catch ex As Exception
-                    con.Close()
+                    If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
             ElseIf ComboBox2.SelectedItem.ToString = "Does not Begin with" Then
@@ -140,7 +140,7 @@ Partial Public Class frmSelectionPanel
                     all_handler()
                     txthidecustom.Text = cstmtb.ToString
                 Catch ex As Exception
-                    con.Close()
+                    If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
             ElseIf ComboBox2.SelectedItem.ToString = "Does not end with" Then
@@ -163,7 +163,7 @@ Partial Public Class frmSelectionPanel
                     all_handler()
                     txthidecustom.Text = cstmtb.ToString
                 Catch ex As Exception
-                    con.Close()
+                    If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
             ElseIf ComboBox2.SelectedItem.ToString = "End with" Then
@@ -186,7 +186,7 @@ Partial Public Class frmSelectionPanel
                     all_handler()
                     txthidecustom.Text = cstmtb.ToString
                 Catch ex As Exception
-                    con.Close()
+                    If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
             End If

@@ -30,7 +30,7 @@ Partial Public Class frmSelectionPanel
                     all_handler()
                     txthidecustom.Text = query.ToString
                 Catch ex As Exception
-                    con.Close()
+                    If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" & ControlChars.NewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
             ElseIf ComboBox2.SelectedItem.ToString = "Today To (x)" Then
@@ -53,7 +53,7 @@ Partial Public Class frmSelectionPanel
                     all_handler()
                     txthidecustom.Text = query.ToString
                 Catch ex As Exception
-                    con.Close()
+                    If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" & ControlChars.NewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
             ElseIf ComboBox2.SelectedItem.ToString = "From (x) To Today" Then
@@ -76,7 +76,7 @@ Partial Public Class frmSelectionPanel
                     all_handler()
                     txthidecustom.Text = query.ToString
                 Catch ex As Exception
-                    con.Close()
+                    If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" & ControlChars.NewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
             ElseIf ComboBox2.SelectedItem.ToString = "From the End To (x)" Then
@@ -99,7 +99,7 @@ Partial Public Class frmSelectionPanel
                     all_handler()
                     txthidecustom.Text = query.ToString
                 Catch ex As Exception
-                    con.Close()
+                    If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" & ControlChars.NewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
             ElseIf ComboBox2.SelectedItem.ToString = "From (x) To the End" Then
@@ -122,7 +122,7 @@ Partial Public Class frmSelectionPanel
                     all_handler()
                     txthidecustom.Text = query.ToString
                 Catch ex As Exception
-                    con.Close()
+                    If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" & ControlChars.NewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
             End If
