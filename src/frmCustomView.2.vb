@@ -91,6 +91,7 @@ Partial Public Class frmCustomView
                         Exit Sub
 
                     Catch ex As Exception
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" + vbCrLf + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                         Exit Sub
                     End Try
@@ -148,6 +149,7 @@ Partial Public Class frmCustomView
                         Exit Sub
 
                     Catch ex As Exception
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" + vbCrLf + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                         Exit Sub
                     End Try
@@ -206,6 +208,7 @@ Partial Public Class frmCustomView
                         Exit Sub
 
                     Catch ex As Exception
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" + vbCrLf + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                         Exit Sub
                     End Try
@@ -262,6 +265,7 @@ Partial Public Class frmCustomView
                         Exit Sub
 
                     Catch ex As Exception
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" + vbCrLf + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                         Exit Sub
                     End Try
@@ -319,6 +323,7 @@ Partial Public Class frmCustomView
                         Exit Sub
 
                     Catch ex As Exception
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" + vbCrLf + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                         Exit Sub
                     End Try
@@ -375,6 +380,7 @@ Partial Public Class frmCustomView
                         txthidecustom.Text = test
 
                     Catch ex As Exception
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" + vbCrLf + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                     End Try
 

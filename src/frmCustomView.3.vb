@@ -101,8 +101,9 @@ Partial Public Class frmCustomView
 
                 Catch ex As Exception
                     ' Any failure in this branch, including a missing column selection, a bad
-                    ' connection string or a file error, lands here. A failure before Close leaves
-                    ' the connection open.
+                    ' connection string or a file error, lands here. The connection is closed
+                    ' first, since a failure may come before Close.
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
 
@@ -163,6 +164,7 @@ Partial Public Class frmCustomView
                     '====END========
 
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
 
@@ -225,6 +227,7 @@ Partial Public Class frmCustomView
                     '====END========
 
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
 
@@ -285,6 +288,7 @@ Partial Public Class frmCustomView
                     '====END========
 
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
 
@@ -345,6 +349,7 @@ Partial Public Class frmCustomView
                     '====END========
 
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
             ElseIf sqq = "Does not Begin with" Then
@@ -404,6 +409,7 @@ Partial Public Class frmCustomView
                     '====END========
 
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
             ElseIf sqq = "Does not end with" Then
@@ -462,6 +468,7 @@ Partial Public Class frmCustomView
                     '====END========
 
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
             ElseIf sqq = "End with" Then
@@ -522,6 +529,7 @@ Partial Public Class frmCustomView
 
 
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
             End If

@@ -45,6 +45,7 @@ Partial Public Class frmCustomView
                         customtextaddcopy = System.Text.Encoding.ASCII.GetString(output)
                         Me.txthidecustom.Text = customtextaddcopy
                     Catch ex As Exception
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                     End Try
                 Case "Today To (x)"
@@ -83,6 +84,7 @@ Partial Public Class frmCustomView
                         customtextaddcopy = System.Text.Encoding.ASCII.GetString(output)
                         Me.txthidecustom.Text = customtextaddcopy
                     Catch ex As Exception
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                     End Try
                 Case "From (x) To Today"
@@ -121,6 +123,7 @@ Partial Public Class frmCustomView
                         customtextaddcopy = System.Text.Encoding.ASCII.GetString(output)
                         Me.txthidecustom.Text = customtextaddcopy
                     Catch ex As Exception
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                     End Try
                 Case "From End To (x)"
@@ -159,6 +162,7 @@ Partial Public Class frmCustomView
                         customtextaddcopy = System.Text.Encoding.ASCII.GetString(output)
                         Me.txthidecustom.Text = customtextaddcopy
                     Catch ex As Exception
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                     End Try
                 Case "From (x) To End"
@@ -197,6 +201,7 @@ Partial Public Class frmCustomView
                         customtextaddcopy = System.Text.Encoding.ASCII.GetString(output)
                         Me.txthidecustom.Text = customtextaddcopy
                     Catch ex As Exception
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                     End Try
             End Select

@@ -116,7 +116,8 @@ Partial Public Class frmCustomView
                         txthidecustom.Text = Display_Text_2
                     Catch ex As Exception
                         ' Reached for connection, query, conversion or file errors. The connection
-                        ' is not closed on this path.
+                        ' is closed on this path too.
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" & vbNewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
 
                     End Try
@@ -183,6 +184,7 @@ Partial Public Class frmCustomView
                         Display_Text_2 = System.Text.Encoding.ASCII.GetString(exactBytes)
                         txthidecustom.Text = Display_Text_2
                     Catch ex As Exception
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" & vbNewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
 
                     End Try
@@ -248,6 +250,7 @@ Partial Public Class frmCustomView
                         Display_Text_2 = System.Text.Encoding.ASCII.GetString(exactBytes)
                         txthidecustom.Text = Display_Text_2
                     Catch ex As Exception
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" & vbNewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
 
                     End Try
@@ -312,6 +315,7 @@ Partial Public Class frmCustomView
                         Display_Text_2 = System.Text.Encoding.ASCII.GetString(exactBytes)
                         txthidecustom.Text = Display_Text_2
                     Catch ex As Exception
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" & vbNewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
 
                     End Try
@@ -377,6 +381,7 @@ Partial Public Class frmCustomView
                         Display_Text_2 = System.Text.Encoding.ASCII.GetString(exactBytes)
                         txthidecustom.Text = Display_Text_2
                     Catch ex As Exception
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" & vbNewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
 
                     End Try

@@ -72,6 +72,7 @@ Partial Public Class frmCustomView
 
                         Return
                     Catch ex As Exception
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Advanced Search info")
 
                     End Try
@@ -135,6 +136,7 @@ Partial Public Class frmCustomView
 
                         Return
                     Catch ex As Exception
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Advanced Search info")
 
                     End Try
@@ -199,6 +201,7 @@ Partial Public Class frmCustomView
 
                         Return
                     Catch ex As Exception
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Advanced Search info")
 
                     End Try
@@ -261,6 +264,7 @@ Partial Public Class frmCustomView
 
                         Return
                     Catch ex As Exception
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Advanced Search info")
 
                     End Try
@@ -324,6 +328,7 @@ Partial Public Class frmCustomView
 
                         Return
                     Catch ex As Exception
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Advanced Search info")
 
                     End Try
@@ -385,6 +390,7 @@ Partial Public Class frmCustomView
                         txthidecustom.Text = decodedData
 
                     Catch ex As Exception
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Advanced Search info")
 
                     End Try

@@ -123,6 +123,7 @@ Partial Public Class frmCustomView
                 Catch ex As Exception
                     ' Any failure in connecting, checking, filling or saving lands here and is
                     ' shown to the user.
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbNewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
 
@@ -178,6 +179,7 @@ Partial Public Class frmCustomView
                     convert2 = Encoding.ASCII.GetString(bf2)
                     txthidecustom.Text() = convert2
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbNewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
 
@@ -233,6 +235,7 @@ Partial Public Class frmCustomView
                     txthidecustom.Text() = convert3
 
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbNewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
 
@@ -287,6 +290,7 @@ Partial Public Class frmCustomView
                     convert4 = Encoding.ASCII.GetString(bf4)
                     txthidecustom.Text() = convert4
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbNewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
 
@@ -340,6 +344,7 @@ Partial Public Class frmCustomView
                     convert5 = Encoding.ASCII.GetString(bf5)
                     txthidecustom.Text() = convert5
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbNewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
 
@@ -393,6 +398,7 @@ Partial Public Class frmCustomView
                     convert6 = Encoding.ASCII.GetString(bf6)
                     txthidecustom.Text() = convert6
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbNewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
 
@@ -446,6 +452,7 @@ Partial Public Class frmCustomView
                     convert7 = Encoding.ASCII.GetString(bf7)
                     txthidecustom.Text() = convert7
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbNewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
 
@@ -500,6 +507,7 @@ Partial Public Class frmCustomView
                     convert8 = Encoding.ASCII.GetString(bf8)
                     txthidecustom.Text() = convert8
                 Catch ex As Exception
+                    con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbNewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
 

@@ -40,7 +40,8 @@ Partial Public Class frmCustomView
             Select Case A
                 Case "Today"
                     Try
-                        ' con is replaced on every search and closed after the fill.
+                        ' con is replaced on every search and closed after the fill, or in the
+                        ' Catch when the search fails.
                         con = New SqlConnection(txthidecnn.Text)
                         con.Open()
                         ' DISTINCT compares whole rows, so a table with text, ntext or image
@@ -131,6 +132,7 @@ Partial Public Class frmCustomView
                         ' A failure in the connection, the query, the file write or the decoding
                         ' all lands here. Steps already done stay done, so the grid can show new
                         ' rows even when saving failed.
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message,
                                                             MsgBoxStyle.Exclamation, "Advanced Search info")
                     End Try
@@ -210,6 +212,7 @@ Partial Public Class frmCustomView
                         txthidecustom.Text = newText
 
                     Catch ex As Exception
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message,
                                                             MsgBoxStyle.Exclamation, "Advanced Search info")
                     End Try
@@ -284,6 +287,7 @@ Partial Public Class frmCustomView
                         txthidecustom.Text = newText
 
                     Catch ex As Exception
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message,
                                                             MsgBoxStyle.Exclamation, "Advanced Search info")
                     End Try
@@ -358,6 +362,7 @@ Partial Public Class frmCustomView
                         txthidecustom.Text = newText
 
                     Catch ex As Exception
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message,
                                                             MsgBoxStyle.Exclamation, "Advanced Search info")
                     End Try
@@ -431,6 +436,7 @@ Partial Public Class frmCustomView
                         txthidecustom.Text = newText
 
                     Catch ex As Exception
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message,
                                                             MsgBoxStyle.Exclamation, "Advanced Search info")
                     End Try

@@ -80,6 +80,7 @@ Partial Public Class frmCustomView
                     Catch ex As Exception
                         ' One message covers every failure in this branch: connecting, the SQL
                         ' itself, writing the file and decoding.
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                     End Try
 
@@ -129,6 +130,7 @@ Partial Public Class frmCustomView
                         decryptedString = Encoding.ASCII.GetString(bytes)
                         txthidecustom.Text = decryptedString
                     Catch ex As Exception
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                     End Try
 
@@ -172,6 +174,7 @@ Partial Public Class frmCustomView
                         decryptedString = Encoding.ASCII.GetString(bytes)
                         txthidecustom.Text = decryptedString
                     Catch ex As Exception
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                     End Try
 
@@ -215,6 +218,7 @@ Partial Public Class frmCustomView
                         decryptedString = Encoding.ASCII.GetString(bytes)
                         txthidecustom.Text = decryptedString
                     Catch ex As Exception
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                     End Try
 
@@ -258,6 +262,7 @@ Partial Public Class frmCustomView
                         decryptedString = Encoding.ASCII.GetString(bytes)
                         txthidecustom.Text = decryptedString
                     Catch ex As Exception
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                     End Try
             End Select
