@@ -30,7 +30,7 @@ Partial Public Class frmCustomView
         Try
 
 
-            ' A missing selection throws here and is caught by the outer Try, which shows no
+            ' A missing selection throws here and is caught by the outer Try, which shows the
             ' message. Text that matches no Case runs no query and leaves the grid unchanged.
             Select Case ComboBox2.SelectedItem.ToString
                 Case "Now"
@@ -388,7 +388,7 @@ Partial Public Class frmCustomView
 
             End Select
         Catch ex As Exception
-
+            MsgBox("Avdanced search cannot be performed" & vbNewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
         End Try
     End Sub
 

@@ -399,7 +399,7 @@ Partial Public Class frmCustomView
             End Select
 
         Catch ex As Exception
-
+            MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Advanced Search info")
         Finally
 
         End Try
