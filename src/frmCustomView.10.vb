@@ -209,14 +209,15 @@ Partial Public Class frmCustomView
     Private Sub btnSaveView_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveView.Click
         Try
             If txtnameview.Text <> "" Then
-                ' The saves below run on the UI thread, so Timer2 first ticks after both files are
-                ' written. With an empty name nothing is saved and the timer never starts.
-                Timer2.Start()
+                ' Timer2 starts only once both files are written, so a failed write leaves the
+                ' current view as it was. With an empty name nothing is saved and the timer
+                ' never starts.
                 Call save_view()
                 Call save_settings()
+                Timer2.Start()
             End If
         Catch ex As Exception
-
+            MsgBox("View cannot be saved" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Save View info")
         End Try
     End Sub
 #End Region
@@ -290,25 +291,30 @@ Partial Public Class frmCustomView
 
 #Region " Combo_Custom "
     Private Sub cbo()
-        con = New SqlClient.SqlConnection(txthidecnn.Text)
-        Dim sqlstr As String
-        ' Only user tables (xtype 'u') are matched, and column names come back sorted.
-        sqlstr = "select syscolumns.name as [Column] from sysobjects, syscolumns where(sysobjects.id = syscolumns.id)and   sysobjects.xtype = 'u'and   sysobjects.name = @tablename order by syscolumns.name"
-        con.Open()
-        ds = New DataSet
-        adap = New SqlClient.SqlDataAdapter(sqlstr, con)
-        ' Strips surrounding quotes and spaces, so " 'Orders' " is looked up as Orders.
-        adap.SelectCommand.Parameters.AddWithValue("@tablename", txthidetable1.Text.Trim("'"c, " "c))
-        adap.Fill(ds)
-        con.Close()
-        Dim tb As DataTable
-        tb = ds.Tables(0)
-        ' Items are appended without clearing, so a second call lists every column twice.
-        For Each row As DataRow In tb.Rows
-            ComboBox1.Items.Add(row(0))
-        Next
-        ' The searches fill ds and show ds.Tables(0), so the column list must not stay in it.
-        ds.Tables.Remove(tb)
+        Try
+            con = New SqlClient.SqlConnection(txthidecnn.Text)
+            Dim sqlstr As String
+            ' Only user tables (xtype 'u') are matched, and column names come back sorted.
+            sqlstr = "select syscolumns.name as [Column] from sysobjects, syscolumns where(sysobjects.id = syscolumns.id)and   sysobjects.xtype = 'u'and   sysobjects.name = @tablename order by syscolumns.name"
+            con.Open()
+            ds = New DataSet
+            adap = New SqlClient.SqlDataAdapter(sqlstr, con)
+            ' Strips surrounding quotes and spaces, so " 'Orders' " is looked up as Orders.
+            adap.SelectCommand.Parameters.AddWithValue("@tablename", txthidetable1.Text.Trim("'"c, " "c))
+            adap.Fill(ds)
+            con.Close()
+            Dim tb As DataTable
+            tb = ds.Tables(0)
+            ' Items are appended without clearing, so a second call lists every column twice.
+            For Each row As DataRow In tb.Rows
+                ComboBox1.Items.Add(row(0))
+            Next
+            ' The searches fill ds and show ds.Tables(0), so the column list must not stay in it.
+            ds.Tables.Remove(tb)
+        Catch ex As Exception
+            If con IsNot Nothing Then con.Close()
+            MsgBox("Columns cannot be loaded" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Custom View info")
+        End Try
     End Sub
 #End Region
 

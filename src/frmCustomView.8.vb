@@ -47,17 +47,16 @@ Partial Public Class frmCustomView
                         ' DISTINCT compares whole rows, so a table with text, ntext or image
                         ' columns fails here and the message box shows the server error. The
                         ' cbotop item is placed after TOP as it is, so it must be a row count SQL
-                        ' Server accepts. Convert(date, getdate()) drops the time of day. Against
-                        ' a datetime column, today's date compares as midnight, so only rows
-                        ' stamped exactly at midnight are equal to it.
+                        ' Server accepts. Both sides go through Convert(date, ...), which drops the
+                        ' time of day, so every row stamped today matches, not only midnight.
                         Dim strSQL = "SELECT " _
                                      & "DISTINCT TOP " _
                                      & cbotop.SelectedItem.ToString() _
                                       & " * FROM " _
                                       & QuoteTableName(txthidetable.Text) _
-                                    & " where [" _
+                                    & " where Convert(date, [" _
                                      & QuoteIdentifierPart(ComboBox1.SelectedItem.ToString()) _
-                                     & "]= Convert(date, getdate())"
+                                     & "])= Convert(date, getdate())"
                         Dim da As New SqlDataAdapter(strSQL, con)
                         ' Clear removes rows only, and ds must already exist. Columns added to
                         ' Customtable by an earlier fill stay, so after switching tables the grid
@@ -89,9 +88,9 @@ Partial Public Class frmCustomView
                                                                             & cbotop.SelectedItem.ToString() _
                                                                             & " * FROM " _
                                                                             & QuoteTableName(txthidetable.Text) _
-                                                                            & " where [" _
+                                                                            & " where Convert(date, [" _
                                                                             & QuoteIdentifierPart(ComboBox1.SelectedItem.ToString()) _
-                                                     & "]= Convert(date, getdate())")
+                                                     & "])= Convert(date, getdate())")
                         ' Each byte becomes 8 binary digits followed by a space, so "SE" gives
                         ' "01010011 01000101 ".
                         For Each b In encodedBytes

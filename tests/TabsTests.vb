@@ -105,4 +105,55 @@ Public Class TabsTests
                    cv.Close()
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub Today_search_in_the_custom_view_finds_rows_stamped_during_the_day()
+        Maria.FreshDb(Db, "CREATE TABLE visits (id INT PRIMARY KEY, at DATETIME)", "INSERT INTO visits VALUES (1, CURDATE() + INTERVAL 10 HOUR), (2, CURDATE() - INTERVAL 14 HOUR)")
+        UI.Run(Sub()
+                   Dim main = Session.MainWindow(Db)
+                   Session.OpenTable(main, "visits")
+                   Dim cv = OpenCustomView(main.ToolStripMenuItem9)
+                   cv.RadioButton2.Checked = True
+                   cv.ComboBox1.SelectedItem = "at"
+                   cv.ComboBox2.SelectedItem = "Today"
+                   cv.btnAvSearch.PerformClick()
+                   Assert.Equal({1}, cv.dgv1.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CInt(r.Cells("id").Value)))
+                   cv.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Save_view_that_cannot_be_written_says_so_and_keeps_the_current_view()
+        MakeDb()
+        UI.Run(Sub()
+                   Dim cv = OpenCustomView(MainWithStock().ToolStripMenuItem9)
+                   Dim before = cv.txtcurrentname.Text
+                   Directory.Move("My settings/Custom", "My settings/Custom.away")
+                   Try
+                       cv.btnOK.PerformClick()
+                       cv.txtnameview.Text = "lost"
+                       cv.btnSaveView.PerformClick()
+                       UI.Pump(1500)
+                   Finally
+                       Directory.Move("My settings/Custom.away", "My settings/Custom")
+                   End Try
+                   Assert.Equal(before, cv.txtcurrentname.Text)
+                   Assert.StartsWith("Save View info|", UI.LastMessage())
+                   cv.Close()
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Custom_view_that_cannot_reach_the_server_says_so()
+        MakeDb()
+        UI.Run(Sub()
+                   MainWithStock().ToolStripMenuItem9.PerformClick()
+                   Dim cv = Application.OpenForms.OfType(Of frmCustomView).Last()
+                   ' The server is gone before the column list is read (no server listens on port 9).
+                   cv.txthidecnn.Text = "Data Source=127.0.0.1,9;User ID=sa;Password=x;Connect Timeout=3"
+                   UI.Pump(2000)
+                   Assert.StartsWith("Custom View info|", UI.LastMessage())
+                   cv.Close()
+               End Sub)
+    End Sub
 End Class
