@@ -30,7 +30,7 @@ Partial Public Class frmCustomView
         Try
 
 
-            ' A missing selection throws here and is caught by the outer Try, which shows no
+            ' A missing selection throws here and is caught by the outer Try, which shows the
             ' message. Text that matches no Case runs no query and leaves the grid unchanged.
             Select Case ComboBox2.SelectedItem.ToString
                 Case "Now"
@@ -116,7 +116,8 @@ Partial Public Class frmCustomView
                         txthidecustom.Text = Display_Text_2
                     Catch ex As Exception
                         ' Reached for connection, query, conversion or file errors. The connection
-                        ' is not closed on this path.
+                        ' is closed on this path too.
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" & vbNewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
 
                     End Try
@@ -183,6 +184,7 @@ Partial Public Class frmCustomView
                         Display_Text_2 = System.Text.Encoding.ASCII.GetString(exactBytes)
                         txthidecustom.Text = Display_Text_2
                     Catch ex As Exception
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" & vbNewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
 
                     End Try
@@ -248,6 +250,7 @@ Partial Public Class frmCustomView
                         Display_Text_2 = System.Text.Encoding.ASCII.GetString(exactBytes)
                         txthidecustom.Text = Display_Text_2
                     Catch ex As Exception
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" & vbNewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
 
                     End Try
@@ -312,6 +315,7 @@ Partial Public Class frmCustomView
                         Display_Text_2 = System.Text.Encoding.ASCII.GetString(exactBytes)
                         txthidecustom.Text = Display_Text_2
                     Catch ex As Exception
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" & vbNewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
 
                     End Try
@@ -377,13 +381,14 @@ Partial Public Class frmCustomView
                         Display_Text_2 = System.Text.Encoding.ASCII.GetString(exactBytes)
                         txthidecustom.Text = Display_Text_2
                     Catch ex As Exception
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" & vbNewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
 
                     End Try
 
             End Select
         Catch ex As Exception
-
+            MsgBox("Avdanced search cannot be performed" & vbNewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
         End Try
     End Sub
 

@@ -40,23 +40,23 @@ Partial Public Class frmCustomView
             Select Case A
                 Case "Today"
                     Try
-                        ' con is replaced on every search and closed after the fill.
+                        ' con is replaced on every search and closed after the fill, or in the
+                        ' Catch when the search fails.
                         con = New SqlConnection(txthidecnn.Text)
                         con.Open()
                         ' DISTINCT compares whole rows, so a table with text, ntext or image
                         ' columns fails here and the message box shows the server error. The
                         ' cbotop item is placed after TOP as it is, so it must be a row count SQL
-                        ' Server accepts. Convert(date, getdate()) drops the time of day. Against
-                        ' a datetime column, today's date compares as midnight, so only rows
-                        ' stamped exactly at midnight are equal to it.
+                        ' Server accepts. Both sides go through Convert(date, ...), which drops the
+                        ' time of day, so every row stamped today matches, not only midnight.
                         Dim strSQL = "SELECT " _
                                      & "DISTINCT TOP " _
                                      & cbotop.SelectedItem.ToString() _
                                       & " * FROM " _
                                       & QuoteTableName(txthidetable.Text) _
-                                    & " where [" _
+                                    & " where Convert(date, [" _
                                      & QuoteIdentifierPart(ComboBox1.SelectedItem.ToString()) _
-                                     & "]= Convert(date, getdate())"
+                                     & "])= Convert(date, getdate())"
                         Dim da As New SqlDataAdapter(strSQL, con)
                         ' Clear removes rows only, and ds must already exist. Columns added to
                         ' Customtable by an earlier fill stay, so after switching tables the grid
@@ -88,9 +88,9 @@ Partial Public Class frmCustomView
                                                                             & cbotop.SelectedItem.ToString() _
                                                                             & " * FROM " _
                                                                             & QuoteTableName(txthidetable.Text) _
-                                                                            & " where [" _
+                                                                            & " where Convert(date, [" _
                                                                             & QuoteIdentifierPart(ComboBox1.SelectedItem.ToString()) _
-                                                     & "]= Convert(date, getdate())")
+                                                     & "])= Convert(date, getdate())")
                         ' Each byte becomes 8 binary digits followed by a space, so "SE" gives
                         ' "01010011 01000101 ".
                         For Each b In encodedBytes
@@ -131,6 +131,7 @@ Partial Public Class frmCustomView
                         ' A failure in the connection, the query, the file write or the decoding
                         ' all lands here. Steps already done stay done, so the grid can show new
                         ' rows even when saving failed.
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message,
                                                             MsgBoxStyle.Exclamation, "Advanced Search info")
                     End Try
@@ -210,6 +211,7 @@ Partial Public Class frmCustomView
                         txthidecustom.Text = newText
 
                     Catch ex As Exception
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message,
                                                             MsgBoxStyle.Exclamation, "Advanced Search info")
                     End Try
@@ -284,6 +286,7 @@ Partial Public Class frmCustomView
                         txthidecustom.Text = newText
 
                     Catch ex As Exception
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message,
                                                             MsgBoxStyle.Exclamation, "Advanced Search info")
                     End Try
@@ -358,6 +361,7 @@ Partial Public Class frmCustomView
                         txthidecustom.Text = newText
 
                     Catch ex As Exception
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message,
                                                             MsgBoxStyle.Exclamation, "Advanced Search info")
                     End Try
@@ -431,6 +435,7 @@ Partial Public Class frmCustomView
                         txthidecustom.Text = newText
 
                     Catch ex As Exception
+                        con.Close()
                         MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message,
                                                             MsgBoxStyle.Exclamation, "Advanced Search info")
                     End Try
