@@ -13,7 +13,7 @@ Partial Public Class frmCustomView
                     Try
                         con = New SqlConnection(Me.txthidecnn.Text)
                         con.Open()
-                        Dim tableselect As String = "SELECT DISTINCT * FROM " & txthidetable.Text & " where [" & ComboBox1.SelectedItem.ToString & "]= Convert(date, getdate())"
+                        Dim tableselect As String = "SELECT DISTINCT * FROM " & txthidetable.Text & " where Convert(date, [" & ComboBox1.SelectedItem.ToString & "])= Convert(date, getdate())"
                         Dim da As New SqlDataAdapter(tableselect, con)
                         ds.Clear()
                         da.Fill(ds, "Customtable")
@@ -26,7 +26,7 @@ Partial Public Class frmCustomView
                         Dim abc As String = Nothing
                         Dim binascii As StringBuilder = New StringBuilder()
                         Dim ascii As Encoding = Encoding.ASCII
-                        For Each b As Byte In ascii.GetBytes("SELECT DISTINCT * FROM " & txthidetable.Text & " where [" & ComboBox1.SelectedItem.ToString & "]= Convert(date, getdate())")
+                        For Each b As Byte In ascii.GetBytes("SELECT DISTINCT * FROM " & txthidetable.Text & " where Convert(date, [" & ComboBox1.SelectedItem.ToString & "])= Convert(date, getdate())")
                             binascii.Append(Convert.ToString(b, 2).PadLeft(8, "0"))
                             binascii.Append(" ")
                         Next

@@ -14,7 +14,7 @@ Partial Public Class frmSelectionPanel
                 Try
                     con = New SqlConnection(txthidecnn.Text)
                     con.Open()
-                    Dim query As String = "SELECT * FROM " + txthidetable.Text + "where [" & ComboBox1.SelectedItem.ToString.Replace("]", "]]") & "]= Convert(date, getdate())"
+                    Dim query As String = "SELECT * FROM " + txthidetable.Text + "where Convert(date, [" & ComboBox1.SelectedItem.ToString.Replace("]", "]]") & "])= Convert(date, getdate())"
                     Dim dAdapter As New SqlDataAdapter(query, con)
                     ds = New DataSet
                     dAdapter.Fill(ds, "CustomTable")
@@ -139,7 +139,7 @@ Partial Public Class frmSelectionPanel
                 Try
                     con = New SqlConnection(txthidecnn.Text)
                     con.Open()
-                    Dim query As String = "SELECT TOP " + cbotop.SelectedItem.ToString + " *  FROM " + txthidetable.Text + "where [" & ComboBox1.SelectedItem.ToString.Replace("]", "]]") & "]= Convert(date, getdate())"
+                    Dim query As String = "SELECT TOP " + cbotop.SelectedItem.ToString + " *  FROM " + txthidetable.Text + "where Convert(date, [" & ComboBox1.SelectedItem.ToString.Replace("]", "]]") & "])= Convert(date, getdate())"
                     Dim dAdapter As New SqlDataAdapter(query, con)
                     ds = New DataSet
                     dAdapter.Fill(ds, "CustomTable")
