@@ -1,6 +1,6 @@
 Imports System.Reflection
 
-' The main window's grid as a user drives it with the mouse and keys (issues 15 and 20): moving over
+' The main window's grid as a user drives it with the mouse and keys: moving over
 ' and clicking cells, the cell-content box, the new-row line, Add one row and Add N rows, deleting
 ' selected rows, reopening and reloading, import, row fonts and colours.
 Public Class GridTests
@@ -170,7 +170,7 @@ Public Class GridTests
                    Dim g = Grid(f)
                    Click(g, -1, 1)
                    g.Rows(3).Selected = True
-                   UI.OnModal = Sub(m) DataJobsBTests.PressOk(m)
+                   UI.OnModal = Sub(m) EditAndImportTests.PressOk(m)
                    f.ColorDialog1.Color = Color.Red
                    f.BackcolorRowToolStripMenuItem2.PerformClick()
                    UI.Pump()

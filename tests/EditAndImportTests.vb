@@ -1,8 +1,8 @@
 Imports System.IO
 
-' The main window's data jobs 6-10 (issue 11): editing and saving, copy/paste/search/replace,
+' The main window: editing and saving, copy/paste/search/replace,
 ' text export and import, sign-out and change of server or database, row templates and colours.
-Public Class DataJobsBTests
+Public Class EditAndImportTests
     Private Const Db As String = "jb_jobs"
 
     Private Shared Sub MakeDb()
@@ -112,7 +112,7 @@ Public Class DataJobsBTests
         File.WriteAllText(txt, "7,se.ven" & vbLf & "8,eight")
         File.WriteAllText(csv, "a.b" & vbLf & "1,5.2")
         MakeDb()
-        ' Import also adds the rows to the open table (issue 15), here one of two text columns.
+        ' Import also adds the rows to the open table, here one of two text columns.
         Maria.Exec(Db, "CREATE TABLE pair (a VARCHAR(30), b VARCHAR(30))")
         UI.Run(Sub()
                    Dim f = Opened("pair")

@@ -1,6 +1,6 @@
-' The main window's data jobs 1-5: start, loading and paging a table, the advanced filter,
+' The main window: start, loading and paging a table, the advanced filter,
 ' the status strips' column views and aggregates, and removing duplicates.
-Public Class DataJobsATests
+Public Class LoadAndFilterTests
     ' ja_goods: 120 rows; qty = id mod 10, price = id + 0.50, made = 2024-01-01 + id days,
     ' at = id * 10 minutes, active for every third id.
     Private Shared Function MainOnGoods() As frmSelectionPanel
