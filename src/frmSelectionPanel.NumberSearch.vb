@@ -96,7 +96,7 @@ Partial Public Class frmSelectionPanel
                     DirectCast(TabControl2.SelectedTab.Controls(0), DataGridView).DataSource = bsource
                     setrownumber(DirectCast(TabControl2.SelectedTab.Controls(0), DataGridView))
                     all_handler()
-                    txthidecustom.Text = cmd.ToString
+                    txthidecustom.Text = cmd
                 Catch ex As Exception
                     MsgBox("Avdanced search cannot be performed" & vbNewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
@@ -121,7 +121,7 @@ Partial Public Class frmSelectionPanel
                     setrownumber(DirectCast(TabControl2.SelectedTab.Controls(0), DataGridView))
 
                     all_handler()
-                    txthidecustom.Text = cmd.ToString
+                    txthidecustom.Text = cmd
                 Catch ex As Exception
                     MsgBox("Avdanced search cannot be performed" & vbNewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
@@ -145,7 +145,7 @@ Partial Public Class frmSelectionPanel
                     setrownumber(DirectCast(TabControl2.SelectedTab.Controls(0), DataGridView))
 
                     all_handler()
-                    txthidecustom.Text = cmd.ToString
+                    txthidecustom.Text = cmd
                 Catch ex As Exception
                     MsgBox("Avdanced search cannot be performed" & vbNewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
@@ -170,7 +170,7 @@ Partial Public Class frmSelectionPanel
                     setrownumber(DirectCast(TabControl2.SelectedTab.Controls(0), DataGridView))
 
                     all_handler()
-                    txthidecustom.Text = cmd.ToString
+                    txthidecustom.Text = cmd
                 Catch ex As Exception
                     MsgBox("Avdanced search cannot be performed" & vbNewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
@@ -195,7 +195,7 @@ Partial Public Class frmSelectionPanel
                     setrownumber(DirectCast(TabControl2.SelectedTab.Controls(0), DataGridView))
 
                     all_handler()
-                    txthidecustom.Text = cmd.ToString
+                    txthidecustom.Text = cmd
                 Catch ex As Exception
                     MsgBox("Avdanced search cannot be performed" & vbNewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
@@ -219,7 +219,7 @@ Partial Public Class frmSelectionPanel
                     DirectCast(TabControl2.SelectedTab.Controls(0), DataGridView).DataSource = bsource
                     setrownumber(DirectCast(TabControl2.SelectedTab.Controls(0), DataGridView))
                     all_handler()
-                    txthidecustom.Text = cmd.ToString
+                    txthidecustom.Text = cmd
                 Catch ex As Exception
                     MsgBox("Avdanced search cannot be performed" & vbNewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try

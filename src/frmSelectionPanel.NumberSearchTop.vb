@@ -10,8 +10,9 @@ Partial Public Class frmSelectionPanel
     ''' <summary>
     ''' Runs one filtered query against the table in txthidetable and shows the rows in the grid on
     ''' the selected tab. The six branches differ only in the comparison operator. ComboBox2,
-    ''' ComboBox1 and cbotop must each have a selected item. Otherwise SelectedItem is Nothing, and
-    ''' the resulting exception is caught by the outer Catch with no message shown.
+    ''' ComboBox1 and cbotop must each have a selected item. Otherwise SelectedItem is Nothing; for
+    ''' ComboBox2 the resulting exception is caught by the outer Catch with no message shown, for
+    ''' the other two by the inner Catch, which shows the message box.
     ''' </summary>
     Private Sub opcbo()
 
@@ -47,16 +48,16 @@ Partial Public Class frmSelectionPanel
                     Dim dt As DataTable = ds.Tables(0)
                     ' This requires the first control on the selected tab to be a DataGridView. If
                     ' it is not, DirectCast throws and the inner Catch shows the message box.
-                    Dim _with1 As TabPage = CType(TabControl2.SelectedTab, TabPage)
+                    Dim page As TabPage = TabControl2.SelectedTab
                     Dim bs As New BindingSource()
-                    DirectCast(_with1.Controls(0), DataGridView).DataSource = dt
+                    DirectCast(page.Controls(0), DataGridView).DataSource = dt
                     bs.DataSource = dt
 
                     ' The navigator and the grid share this BindingSource, so moving through the
                     ' navigator moves the grid's current row. The grid is first bound to the table
                     ' and then rebound here to the same source.
                     BindingNavigator1.BindingSource = bs
-                    DirectCast(_with1.Controls(0), DataGridView).DataSource = bs
+                    DirectCast(page.Controls(0), DataGridView).DataSource = bs
 
                     ' The row numbers are set only after the grid is bound to the new source, so
                     ' they match the rows now shown.
@@ -64,7 +65,7 @@ Partial Public Class frmSelectionPanel
                     all_handler()
                     ' This stores the exact SQL text that produced the grid, so it can be run
                     ' again later without rebuilding it from the controls.
-                    txthidecustom.Text = query.ToString()
+                    txthidecustom.Text = query
 
                 Catch ex As Exception
                     If con IsNot Nothing Then con.Close()
@@ -88,17 +89,17 @@ Partial Public Class frmSelectionPanel
                     ' UPDATE THE DATAGRID WITH DATASET RECORDS.
                     con.Close()
                     Dim dt As DataTable = ds.Tables(0)
-                    Dim _with2 As TabPage = CType(TabControl2.SelectedTab, TabPage)
+                    Dim page As TabPage = TabControl2.SelectedTab
                     Dim bs As New BindingSource()
-                    DirectCast(_with2.Controls(0), DataGridView).DataSource = dt
+                    DirectCast(page.Controls(0), DataGridView).DataSource = dt
                     bs.DataSource = dt
 
                     BindingNavigator1.BindingSource = bs
-                    DirectCast(_with2.Controls(0), DataGridView).DataSource = bs
+                    DirectCast(page.Controls(0), DataGridView).DataSource = bs
 
                     setrownumber(CType(TabControl2.SelectedTab.Controls(0), DataGridView))
                     all_handler()
-                    txthidecustom.Text = query.ToString()
+                    txthidecustom.Text = query
 
                 Catch ex As Exception
                     If con IsNot Nothing Then con.Close()
@@ -119,17 +120,17 @@ Partial Public Class frmSelectionPanel
                     ' UPDATE THE DATAGRID WITH DATASET RECORDS.
                     con.Close()
                     Dim dt As DataTable = ds.Tables(0)
-                    Dim _with3 As TabPage = CType(TabControl2.SelectedTab, TabPage)
+                    Dim page As TabPage = TabControl2.SelectedTab
                     Dim bs As New BindingSource()
-                    DirectCast(_with3.Controls(0), DataGridView).DataSource = dt
+                    DirectCast(page.Controls(0), DataGridView).DataSource = dt
                     bs.DataSource = dt
 
                     BindingNavigator1.BindingSource = bs
-                    DirectCast(_with3.Controls(0), DataGridView).DataSource = bs
+                    DirectCast(page.Controls(0), DataGridView).DataSource = bs
 
                     setrownumber(CType(TabControl2.SelectedTab.Controls(0), DataGridView))
                     all_handler()
-                    txthidecustom.Text = query.ToString()
+                    txthidecustom.Text = query
 
                 Catch ex As Exception
                     If con IsNot Nothing Then con.Close()
@@ -151,17 +152,17 @@ Partial Public Class frmSelectionPanel
                     con.Close()
 
                     Dim dt As DataTable = ds.Tables(0)
-                    Dim _with4 As TabPage = CType(TabControl2.SelectedTab, TabPage)
+                    Dim page As TabPage = TabControl2.SelectedTab
                     Dim bs As New BindingSource()
-                    DirectCast(_with4.Controls(0), DataGridView).DataSource = dt
+                    DirectCast(page.Controls(0), DataGridView).DataSource = dt
                     bs.DataSource = dt
 
                     BindingNavigator1.BindingSource = bs
-                    DirectCast(_with4.Controls(0), DataGridView).DataSource = bs
+                    DirectCast(page.Controls(0), DataGridView).DataSource = bs
 
                     setrownumber(CType(TabControl2.SelectedTab.Controls(0), DataGridView))
                     all_handler()
-                    txthidecustom.Text = query.ToString()
+                    txthidecustom.Text = query
 
                 Catch ex As Exception
                     If con IsNot Nothing Then con.Close()
@@ -182,17 +183,17 @@ Partial Public Class frmSelectionPanel
                     ' UPDATE THE DATAGRID WITH DATASET RECORDS.
                     con.Close()
                     Dim dt As DataTable = ds.Tables(0)
-                    Dim _with5 As TabPage = CType(TabControl2.SelectedTab, TabPage)
+                    Dim page As TabPage = TabControl2.SelectedTab
                     Dim bs As New BindingSource()
-                    DirectCast(_with5.Controls(0), DataGridView).DataSource = dt
+                    DirectCast(page.Controls(0), DataGridView).DataSource = dt
                     bs.DataSource = dt
 
                     BindingNavigator1.BindingSource = bs
-                    DirectCast(_with5.Controls(0), DataGridView).DataSource = bs
+                    DirectCast(page.Controls(0), DataGridView).DataSource = bs
 
                     setrownumber(CType(TabControl2.SelectedTab.Controls(0), DataGridView))
                     all_handler()
-                    txthidecustom.Text = query.ToString()
+                    txthidecustom.Text = query
 
                 Catch ex As Exception
                     If con IsNot Nothing Then con.Close()
@@ -212,17 +213,17 @@ Partial Public Class frmSelectionPanel
                     ' UPDATE THE DATAGRID WITH DATASET RECORDS.
                     con.Close()
                     Dim dt As DataTable = ds.Tables(0)
-                    Dim _with6 As TabPage = CType(TabControl2.SelectedTab, TabPage)
+                    Dim page As TabPage = TabControl2.SelectedTab
                     Dim bs As New BindingSource()
-                    DirectCast(_with6.Controls(0), DataGridView).DataSource = dt
+                    DirectCast(page.Controls(0), DataGridView).DataSource = dt
                     bs.DataSource = dt
 
                     BindingNavigator1.BindingSource = bs
-                    DirectCast(_with6.Controls(0), DataGridView).DataSource = bs
+                    DirectCast(page.Controls(0), DataGridView).DataSource = bs
 
                     setrownumber(CType(TabControl2.SelectedTab.Controls(0), DataGridView))
                     all_handler()
-                    txthidecustom.Text = query.ToString()
+                    txthidecustom.Text = query
                 Catch ex As Exception
                     If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")

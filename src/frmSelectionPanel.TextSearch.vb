@@ -26,7 +26,7 @@ Partial Public Class frmSelectionPanel
                     DirectCast(TabControl2.SelectedTab().Controls(0), DataGridView).DataSource = bs ' This is line which matters (showing the bindingsource on the datagridview)
                     setrownumber(DirectCast(TabControl2.SelectedTab().Controls(0), DataGridView))
                     all_handler()
-                    txthidecustom.Text = sql.ToString
+                    txthidecustom.Text = sql
                 Catch ex As Exception
                     If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, vbExclamation, "Advanced Search info")
@@ -49,7 +49,7 @@ Partial Public Class frmSelectionPanel
                     DirectCast(TabControl2.SelectedTab().Controls(0), DataGridView).DataSource = bs ' This is line which matters (showing the bindingsource on the datagridview)
                     setrownumber(DirectCast(TabControl2.SelectedTab().Controls(0), DataGridView))
                     all_handler()
-                    txthidecustom.Text = sql.ToString
+                    txthidecustom.Text = sql
                 Catch ex As Exception
                     If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, vbExclamation, "Advanced Search info")
@@ -72,7 +72,7 @@ Partial Public Class frmSelectionPanel
                     DirectCast(TabControl2.SelectedTab().Controls(0), DataGridView).DataSource = bs ' This is line which matters (showing the bindingsource on the datagridview)
                     setrownumber(DirectCast(TabControl2.SelectedTab().Controls(0), DataGridView))
                     all_handler()
-                    txthidecustom.Text = sql.ToString
+                    txthidecustom.Text = sql
                 Catch ex As Exception
                     If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, vbExclamation, "Advanced Search info")
@@ -95,7 +95,7 @@ Partial Public Class frmSelectionPanel
                     DirectCast(TabControl2.SelectedTab().Controls(0), DataGridView).DataSource = bs ' This is line which matters (showing the bindingsource on the datagridview)
                     setrownumber(DirectCast(TabControl2.SelectedTab().Controls(0), DataGridView))
                     all_handler()
-                    txthidecustom.Text = sql.ToString
+                    txthidecustom.Text = sql
                 Catch ex As Exception
                     If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, vbExclamation, "Advanced Search info")
@@ -118,7 +118,7 @@ Partial Public Class frmSelectionPanel
                     DirectCast(TabControl2.SelectedTab().Controls(0), DataGridView).DataSource = bs ' This is line which matters (showing the bindingsource on the datagridview)
                     setrownumber(DirectCast(TabControl2.SelectedTab().Controls(0), DataGridView))
                     all_handler()
-                    txthidecustom.Text = sql.ToString
+                    txthidecustom.Text = sql
                 Catch ex As Exception
                     If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, vbExclamation, "Advanced Search info")
@@ -141,7 +141,7 @@ Partial Public Class frmSelectionPanel
                     DirectCast(TabControl2.SelectedTab().Controls(0), DataGridView).DataSource = bs ' This is line which matters (showing the bindingsource on the datagridview)
                     setrownumber(DirectCast(TabControl2.SelectedTab().Controls(0), DataGridView))
                     all_handler()
-                    txthidecustom.Text = sql.ToString
+                    txthidecustom.Text = sql
                 Catch ex As Exception
                     If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, vbExclamation, "Advanced Search info")
@@ -164,7 +164,7 @@ Partial Public Class frmSelectionPanel
                     DirectCast(TabControl2.SelectedTab().Controls(0), DataGridView).DataSource = bs ' This is line which matters (showing the bindingsource on the datagridview)
                     setrownumber(DirectCast(TabControl2.SelectedTab().Controls(0), DataGridView))
                     all_handler()
-                    txthidecustom.Text = sql.ToString
+                    txthidecustom.Text = sql
                 Catch ex As Exception
                     If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, vbExclamation, "Advanced Search info")
@@ -187,7 +187,7 @@ Partial Public Class frmSelectionPanel
                     DirectCast(TabControl2.SelectedTab().Controls(0), DataGridView).DataSource = bs ' This is line which matters (showing the bindingsource on the datagridview)
                     setrownumber(DirectCast(TabControl2.SelectedTab().Controls(0), DataGridView))
                     all_handler()
-                    txthidecustom.Text = sql.ToString
+                    txthidecustom.Text = sql
                 Catch ex As Exception
                     If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, vbExclamation, "Advanced Search info")
@@ -220,7 +220,7 @@ Partial Public Class frmSelectionPanel
                 DirectCast(TabControl2.SelectedTab().Controls(0), DataGridView).DataSource = bs ' This is line which matters (showing the bindingsource on the datagridview)
                 setrownumber(DirectCast(TabControl2.SelectedTab().Controls(0), DataGridView))
                 all_handler()
-                txthidecustom.Text = sql.ToString
+                txthidecustom.Text = sql
             Catch ex As Exception
                 If con IsNot Nothing Then con.Close()
                 MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, vbExclamation, "Advanced Search info")
@@ -243,7 +243,7 @@ Partial Public Class frmSelectionPanel
                 DirectCast(TabControl2.SelectedTab().Controls(0), DataGridView).DataSource = bs ' This is line which matters (showing the bindingsource on the datagridview)
                 setrownumber(DirectCast(TabControl2.SelectedTab().Controls(0), DataGridView))
                 all_handler()
-                txthidecustom.Text = sql.ToString
+                txthidecustom.Text = sql
             Catch ex As Exception
                 If con IsNot Nothing Then con.Close()
                 MsgBox("Avdanced search cannot be performed" & vbCrLf & "Cause :" & ex.Message, vbExclamation, "Advanced Search info")
