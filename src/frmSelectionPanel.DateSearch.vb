@@ -28,7 +28,7 @@ Partial Public Class frmSelectionPanel
                     CType(TabControl2.SelectedTab.Controls(0), DataGridView).DataSource = bSource
                     setrownumber(CType(TabControl2.SelectedTab.Controls(0), DataGridView))
                     all_handler()
-                    txthidecustom.Text = query.ToString
+                    txthidecustom.Text = query
                 Catch ex As Exception
                     If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" & ControlChars.NewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
@@ -51,7 +51,7 @@ Partial Public Class frmSelectionPanel
                     CType(TabControl2.SelectedTab.Controls(0), DataGridView).DataSource = bSource
                     setrownumber(CType(TabControl2.SelectedTab.Controls(0), DataGridView))
                     all_handler()
-                    txthidecustom.Text = query.ToString
+                    txthidecustom.Text = query
                 Catch ex As Exception
                     If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" & ControlChars.NewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
@@ -74,7 +74,7 @@ Partial Public Class frmSelectionPanel
                     CType(TabControl2.SelectedTab.Controls(0), DataGridView).DataSource = bSource
                     setrownumber(CType(TabControl2.SelectedTab.Controls(0), DataGridView))
                     all_handler()
-                    txthidecustom.Text = query.ToString
+                    txthidecustom.Text = query
                 Catch ex As Exception
                     If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" & ControlChars.NewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
@@ -97,7 +97,7 @@ Partial Public Class frmSelectionPanel
                     CType(TabControl2.SelectedTab.Controls(0), DataGridView).DataSource = bSource
                     setrownumber(CType(TabControl2.SelectedTab.Controls(0), DataGridView))
                     all_handler()
-                    txthidecustom.Text = query.ToString
+                    txthidecustom.Text = query
                 Catch ex As Exception
                     If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" & ControlChars.NewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
@@ -120,7 +120,7 @@ Partial Public Class frmSelectionPanel
                     CType(TabControl2.SelectedTab.Controls(0), DataGridView).DataSource = bSource
                     setrownumber(CType(TabControl2.SelectedTab.Controls(0), DataGridView))
                     all_handler()
-                    txthidecustom.Text = query.ToString
+                    txthidecustom.Text = query
                 Catch ex As Exception
                     If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" & ControlChars.NewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
@@ -153,7 +153,7 @@ Partial Public Class frmSelectionPanel
                     CType(TabControl2.SelectedTab.Controls(0), DataGridView).DataSource = bSource
                     setrownumber(CType(TabControl2.SelectedTab.Controls(0), DataGridView))
                     all_handler()
-                    txthidecustom.Text = query.ToString
+                    txthidecustom.Text = query
                 Catch ex As Exception
                     MsgBox("Avdanced search cannot be performed" & ControlChars.NewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
@@ -175,7 +175,7 @@ Partial Public Class frmSelectionPanel
                     CType(TabControl2.SelectedTab.Controls(0), DataGridView).DataSource = bSource
                     setrownumber(CType(TabControl2.SelectedTab.Controls(0), DataGridView))
                     all_handler()
-                    txthidecustom.Text = query.ToString
+                    txthidecustom.Text = query
                 Catch ex As Exception
                     MsgBox("Avdanced search cannot be performed" & ControlChars.NewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
@@ -197,7 +197,7 @@ Partial Public Class frmSelectionPanel
                     CType(TabControl2.SelectedTab.Controls(0), DataGridView).DataSource = bSource
                     setrownumber(CType(TabControl2.SelectedTab.Controls(0), DataGridView))
                     all_handler()
-                    txthidecustom.Text = query.ToString
+                    txthidecustom.Text = query
                 Catch ex As Exception
                     MsgBox("Avdanced search cannot be performed" & ControlChars.NewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
@@ -219,7 +219,7 @@ Partial Public Class frmSelectionPanel
                     CType(TabControl2.SelectedTab.Controls(0), DataGridView).DataSource = bSource
                     setrownumber(CType(TabControl2.SelectedTab.Controls(0), DataGridView))
                     all_handler()
-                    txthidecustom.Text = query.ToString
+                    txthidecustom.Text = query
                 Catch ex As Exception
                     MsgBox("Avdanced search cannot be performed" & ControlChars.NewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
@@ -241,7 +241,7 @@ Partial Public Class frmSelectionPanel
                     CType(TabControl2.SelectedTab.Controls(0), DataGridView).DataSource = bSource
                     setrownumber(CType(TabControl2.SelectedTab.Controls(0), DataGridView))
                     all_handler()
-                    txthidecustom.Text = query.ToString
+                    txthidecustom.Text = query
                 Catch ex As Exception
                     MsgBox("Avdanced search cannot be performed" & ControlChars.NewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try

@@ -6,14 +6,14 @@ Partial Public Class frmSelectionPanel
         Dim da As SqlDataAdapter
         Dim dt As DataTable
         Dim bs As BindingSource
-        Dim cstmtb As String
+        Dim query As String
         Try
             If ComboBox2.SelectedItem.ToString = "Begins with" Then
                 Try
                     con = New SqlConnection(txthidecnn.Text)
                     con.Open()
-                    cstmtb = "SELECT TOP " + cbotop.SelectedItem.ToString + " *  FROM " + txthidetable.Text + "where[" + ComboBox1.SelectedItem.ToString.Replace("]", "]]") + "]like '" + txtvalor.Text.Replace("'", "''") + "%'"
-                    da = New SqlDataAdapter(cstmtb, con)
+                    query = "SELECT TOP " + cbotop.SelectedItem.ToString + " *  FROM " + txthidetable.Text + "where[" + ComboBox1.SelectedItem.ToString.Replace("]", "]]") + "]like '" + txtvalor.Text.Replace("'", "''") + "%'"
+                    da = New SqlDataAdapter(query, con)
                     ds = New DataSet
                     da.Fill(ds, "CustomTable")
                     lblAllCount.Text = 1 & " - " & ds.Tables(0).Rows.Count & " of " & ds.Tables(0).Rows.Count
@@ -26,7 +26,7 @@ Partial Public Class frmSelectionPanel
                     CType(TabControl2.SelectedTab.Controls(0), DataGridView).DataSource = bs
                     setrownumber(CType(TabControl2.SelectedTab.Controls(0), DataGridView))
                     all_handler()
-                    txthidecustom.Text = cstmtb.ToString
+                    txthidecustom.Text = query
                 Catch ex As Exception
                     If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
@@ -35,8 +35,8 @@ Partial Public Class frmSelectionPanel
                 Try
                     con = New SqlConnection(txthidecnn.Text)
                     con.Open()
-                    cstmtb = "SELECT TOP " + cbotop.SelectedItem.ToString + " *  FROM " + txthidetable.Text + "where[" + ComboBox1.SelectedItem.ToString.Replace("]", "]]") + "]like '%" + txtvalor.Text.Replace("'", "''") + "%'"
-                    da = New SqlDataAdapter(cstmtb, con)
+                    query = "SELECT TOP " + cbotop.SelectedItem.ToString + " *  FROM " + txthidetable.Text + "where[" + ComboBox1.SelectedItem.ToString.Replace("]", "]]") + "]like '%" + txtvalor.Text.Replace("'", "''") + "%'"
+                    da = New SqlDataAdapter(query, con)
                     ds = New DataSet
                     da.Fill(ds, "CustomTable")
                     lblAllCount.Text = 1 & " - " & ds.Tables(0).Rows.Count & " of " & ds.Tables(0).Rows.Count & " rows fetched"
@@ -49,7 +49,7 @@ Partial Public Class frmSelectionPanel
                     CType(TabControl2.SelectedTab.Controls(0), DataGridView).DataSource = bs
                     setrownumber(CType(TabControl2.SelectedTab.Controls(0), DataGridView))
                     all_handler()
-                    txthidecustom.Text = cstmtb.ToString
+                    txthidecustom.Text = query
                 Catch ex As Exception
                     If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
@@ -58,8 +58,8 @@ Partial Public Class frmSelectionPanel
                 Try
                     con = New SqlConnection(txthidecnn.Text)
                     con.Open()
-                    cstmtb = "SELECT TOP " + cbotop.SelectedItem.ToString + " *  FROM " + txthidetable.Text + "where[" + ComboBox1.SelectedItem.ToString.Replace("]", "]]") + "]= '" + txtvalor.Text.Replace("'", "''") + "'"
-                    da = New SqlDataAdapter(cstmtb, con)
+                    query = "SELECT TOP " + cbotop.SelectedItem.ToString + " *  FROM " + txthidetable.Text + "where[" + ComboBox1.SelectedItem.ToString.Replace("]", "]]") + "]= '" + txtvalor.Text.Replace("'", "''") + "'"
+                    da = New SqlDataAdapter(query, con)
                     ds = New DataSet
                     da.Fill(ds, "CustomTable")
                     lblAllCount.Text = 1 & " - " & ds.Tables(0).Rows.Count & " of " & ds.Tables(0).Rows.Count & " rows fetched"
@@ -71,7 +71,7 @@ Partial Public Class frmSelectionPanel
                     BindingNavigator1.BindingSource = bs
                     CType(TabControl2.SelectedTab.Controls(0), DataGridView).DataSource = bs
                     setrownumber(CType(TabControl2.SelectedTab.Controls(0), DataGridView))
-                    txthidecustom.Text = cstmtb.ToString
+                    txthidecustom.Text = query
                 Catch ex As Exception
                     If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
@@ -80,8 +80,8 @@ Partial Public Class frmSelectionPanel
                 Try
                     con = New SqlConnection(txthidecnn.Text)
                     con.Open()
-                    cstmtb = "SELECT TOP " + cbotop.SelectedItem.ToString + " *  FROM " + txthidetable.Text + "where[" + ComboBox1.SelectedItem.ToString.Replace("]", "]]") + "]<> '" + txtvalor.Text.Replace("'", "''") + "'"
-                    da = New SqlDataAdapter(cstmtb, con)
+                    query = "SELECT TOP " + cbotop.SelectedItem.ToString + " *  FROM " + txthidetable.Text + "where[" + ComboBox1.SelectedItem.ToString.Replace("]", "]]") + "]<> '" + txtvalor.Text.Replace("'", "''") + "'"
+                    da = New SqlDataAdapter(query, con)
                     ds = New DataSet
                     da.Fill(ds, "CustomTable")
                     lblAllCount.Text = 1 & " - " & ds.Tables(0).Rows.Count & " of " & ds.Tables(0).Rows.Count & " rows fetched"
@@ -93,7 +93,7 @@ Partial Public Class frmSelectionPanel
                     BindingNavigator1.BindingSource = bs
                     CType(TabControl2.SelectedTab.Controls(0), DataGridView).DataSource = bs
                     setrownumber(CType(TabControl2.SelectedTab.Controls(0), DataGridView))
-                    txthidecustom.Text = cstmtb.ToString
+                    txthidecustom.Text = query
                 Catch ex As Exception
                     If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
@@ -102,8 +102,8 @@ Partial Public Class frmSelectionPanel
                 Try
                     con = New SqlConnection(txthidecnn.Text)
                     con.Open()
-                    cstmtb = "SELECT TOP " + cbotop.SelectedItem.ToString + " *  FROM " + txthidetable.Text + "where[" + ComboBox1.SelectedItem.ToString.Replace("]", "]]") + "]not like '%" + txtvalor.Text.Replace("'", "''") + "%'"
-                    da = New SqlDataAdapter(cstmtb, con)
+                    query = "SELECT TOP " + cbotop.SelectedItem.ToString + " *  FROM " + txthidetable.Text + "where[" + ComboBox1.SelectedItem.ToString.Replace("]", "]]") + "]not like '%" + txtvalor.Text.Replace("'", "''") + "%'"
+                    da = New SqlDataAdapter(query, con)
                     ds = New DataSet
                     da.Fill(ds, "CustomTable")
                     lblAllCount.Text = 1 & " - " & ds.Tables(0).Rows.Count & " of " & ds.Tables(0).Rows.Count & " rows fetched"
@@ -115,7 +115,7 @@ Partial Public Class frmSelectionPanel
                     BindingNavigator1.BindingSource = bs
                     CType(TabControl2.SelectedTab.Controls(0), DataGridView).DataSource = bs
                     setrownumber(CType(TabControl2.SelectedTab.Controls(0), DataGridView))
-                    txthidecustom.Text = cstmtb.ToString
+                    txthidecustom.Text = query
                 Catch ex As Exception
                     If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
@@ -124,8 +124,8 @@ Partial Public Class frmSelectionPanel
                 Try
                     con = New SqlConnection(txthidecnn.Text)
                     con.Open()
-                    cstmtb = "SELECT TOP " + cbotop.SelectedItem.ToString + " *  FROM " + txthidetable.Text + "where[" + ComboBox1.SelectedItem.ToString.Replace("]", "]]") + "]not like '" + txtvalor.Text.Replace("'", "''") + "%'"
-                    da = New SqlDataAdapter(cstmtb, con)
+                    query = "SELECT TOP " + cbotop.SelectedItem.ToString + " *  FROM " + txthidetable.Text + "where[" + ComboBox1.SelectedItem.ToString.Replace("]", "]]") + "]not like '" + txtvalor.Text.Replace("'", "''") + "%'"
+                    da = New SqlDataAdapter(query, con)
                     ds = New DataSet
                     da.Fill(ds, "CustomTable")
                     lblAllCount.Text = 1 & " - " & ds.Tables(0).Rows.Count & " of " & ds.Tables(0).Rows.Count & " rows fetched"
@@ -138,7 +138,7 @@ Partial Public Class frmSelectionPanel
                     CType(TabControl2.SelectedTab.Controls(0), DataGridView).DataSource = bs
                     setrownumber(CType(TabControl2.SelectedTab.Controls(0), DataGridView))
                     all_handler()
-                    txthidecustom.Text = cstmtb.ToString
+                    txthidecustom.Text = query
                 Catch ex As Exception
                     If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
@@ -147,8 +147,8 @@ Partial Public Class frmSelectionPanel
                 Try
                     con = New SqlConnection(txthidecnn.Text)
                     con.Open()
-                    cstmtb = "SELECT TOP " + cbotop.SelectedItem.ToString + " *  FROM " + txthidetable.Text + "where[" + ComboBox1.SelectedItem.ToString.Replace("]", "]]") + "]not like '%" + txtvalor.Text.Replace("'", "''") + "'"
-                    da = New SqlDataAdapter(cstmtb, con)
+                    query = "SELECT TOP " + cbotop.SelectedItem.ToString + " *  FROM " + txthidetable.Text + "where[" + ComboBox1.SelectedItem.ToString.Replace("]", "]]") + "]not like '%" + txtvalor.Text.Replace("'", "''") + "'"
+                    da = New SqlDataAdapter(query, con)
                     ds = New DataSet
                     da.Fill(ds, "CustomTable")
                     lblAllCount.Text = 1 & " - " & ds.Tables(0).Rows.Count & " of " & ds.Tables(0).Rows.Count & " rows fetched"
@@ -161,7 +161,7 @@ Partial Public Class frmSelectionPanel
                     CType(TabControl2.SelectedTab.Controls(0), DataGridView).DataSource = bs
                     setrownumber(CType(TabControl2.SelectedTab.Controls(0), DataGridView))
                     all_handler()
-                    txthidecustom.Text = cstmtb.ToString
+                    txthidecustom.Text = query
                 Catch ex As Exception
                     If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
@@ -170,8 +170,8 @@ Partial Public Class frmSelectionPanel
                 Try
                     con = New SqlConnection(txthidecnn.Text)
                     con.Open()
-                    cstmtb = "SELECT TOP " + cbotop.SelectedItem.ToString + " *  FROM " + txthidetable.Text + "where[" + ComboBox1.SelectedItem.ToString.Replace("]", "]]") + "]like '%" + txtvalor.Text.Replace("'", "''") + "'"
-                    da = New SqlDataAdapter(cstmtb, con)
+                    query = "SELECT TOP " + cbotop.SelectedItem.ToString + " *  FROM " + txthidetable.Text + "where[" + ComboBox1.SelectedItem.ToString.Replace("]", "]]") + "]like '%" + txtvalor.Text.Replace("'", "''") + "'"
+                    da = New SqlDataAdapter(query, con)
                     ds = New DataSet
                     da.Fill(ds, "CustomTable")
                     lblAllCount.Text = 1 & " - " & ds.Tables(0).Rows.Count & " of " & ds.Tables(0).Rows.Count & " rows fetched"
@@ -184,7 +184,7 @@ Partial Public Class frmSelectionPanel
                     CType(TabControl2.SelectedTab.Controls(0), DataGridView).DataSource = bs
                     setrownumber(CType(TabControl2.SelectedTab.Controls(0), DataGridView))
                     all_handler()
-                    txthidecustom.Text = cstmtb.ToString
+                    txthidecustom.Text = query
                 Catch ex As Exception
                     If con IsNot Nothing Then con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")

@@ -28,7 +28,7 @@ Partial Public Class frmSelectionPanel
                     grid.DataSource = bs
                     Call setrownumber(grid)
                     Call all_handler()
-                    Me.txthidecustom.Text = customquery2.ToString
+                    Me.txthidecustom.Text = customquery2
                     Exit Sub
                 Catch ex As Exception
                     If con IsNot Nothing Then con.Close()
@@ -59,7 +59,7 @@ Partial Public Class frmSelectionPanel
                     grid.DataSource = bs
                     Call setrownumber(grid)
                     Call all_handler()
-                    Me.txthidecustom.Text = customquery4.ToString
+                    Me.txthidecustom.Text = customquery4
                     Exit Sub
                 Catch ex As Exception
                     If con IsNot Nothing Then con.Close()
@@ -90,7 +90,7 @@ Partial Public Class frmSelectionPanel
                     grid.DataSource = bs
                     Call setrownumber(grid)
                     Call all_handler()
-                    Me.txthidecustom.Text = customquery6.ToString
+                    Me.txthidecustom.Text = customquery6
                     Exit Sub
                 Catch ex As Exception
                     If con IsNot Nothing Then con.Close()
@@ -120,7 +120,7 @@ Partial Public Class frmSelectionPanel
                     grid.DataSource = bs
                     Call setrownumber(grid)
                     Call all_handler()
-                    Me.txthidecustom.Text = customquery15.ToString
+                    Me.txthidecustom.Text = customquery15
                     Exit Sub
                 Catch ex As Exception
                     If con IsNot Nothing Then con.Close()
@@ -151,7 +151,7 @@ Partial Public Class frmSelectionPanel
                     grid.DataSource = bs
                     Call setrownumber(grid)
                     Call all_handler()
-                    Me.txthidecustom.Text = customquery17.ToString
+                    Me.txthidecustom.Text = customquery17
                     Exit Sub
                 Catch ex As Exception
                     If con IsNot Nothing Then con.Close()
@@ -188,7 +188,7 @@ Partial Public Class frmSelectionPanel
                     grid.DataSource = bs
                     Call setrownumber(grid)
                     Call all_handler()
-                    Me.txthidecustom.Text = customquery2.ToString
+                    Me.txthidecustom.Text = customquery2
                     Exit Sub
                 Catch ex As Exception
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
@@ -218,7 +218,7 @@ Partial Public Class frmSelectionPanel
                     grid.DataSource = bs
                     Call setrownumber(grid)
                     Call all_handler()
-                    Me.txthidecustom.Text = customquery4.ToString
+                    Me.txthidecustom.Text = customquery4
                     Exit Sub
                 Catch ex As Exception
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
@@ -248,7 +248,7 @@ Partial Public Class frmSelectionPanel
                     grid.DataSource = bs
                     Call setrownumber(grid)
                     Call all_handler()
-                    Me.txthidecustom.Text = customquery6.ToString
+                    Me.txthidecustom.Text = customquery6
                     Exit Sub
                 Catch ex As Exception
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
@@ -278,7 +278,7 @@ Partial Public Class frmSelectionPanel
                     grid.DataSource = bs
                     Call setrownumber(grid)
                     Call all_handler()
-                    Me.txthidecustom.Text = customquery15.ToString
+                    Me.txthidecustom.Text = customquery15
                     Exit Sub
                 Catch ex As Exception
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
@@ -309,7 +309,7 @@ Partial Public Class frmSelectionPanel
                     grid.DataSource = bs
                     Call setrownumber(grid)
                     Call all_handler()
-                    Me.txthidecustom.Text = customquery17.ToString
+                    Me.txthidecustom.Text = customquery17
                 Catch ex As Exception
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
 
