@@ -8,16 +8,16 @@ Partial Public Class frmSelectionPanel
     ''' the selected tab's grid. Any failure is reported in a message.
     ''' </summary>
     Private Sub avg()
-        Dim id As Integer
+        Dim result As Integer
         Dim dt As DataTable
         Dim bsource As BindingSource
         Dim query As String
         Dim tab As String
         tab = TabControl2.SelectedTab.Text
         Try
-            ' con, cmd, adap and ds are form-level fields. Every quick query replaces them, so
-            ' they hold only the last query's objects.
-            con = New SqlConnection(txthidecnn.Text.ToString)
+            ' con, cmd, adap and ds are form-level fields. Every quick query replaces those it
+            ' uses, so they hold only the last query's objects.
+            con = New SqlConnection(txthidecnn.Text)
             ' Closing brackets in the column name are doubled so it stays one quoted identifier,
             ' e.g. a]b becomes [a]]b]. The table text is inserted as it stands and must already be
             ' valid after FROM.
@@ -29,7 +29,7 @@ Partial Public Class frmSelectionPanel
             ' throws when it is NULL (empty table or all-NULL column) or does not fit in Int32.
             ' The catch then skips every later step, so the grid and label keep their previous
             ' contents.
-            id = Convert.ToInt32(cmd.ExecuteScalar())
+            result = Convert.ToInt32(cmd.ExecuteScalar())
             ds = New DataSet
             ' The connection is already open, so Fill uses it and leaves it open; Close below
             ' shuts it.
@@ -66,21 +66,21 @@ Partial Public Class frmSelectionPanel
     ''' Same flow as avg, using SUM on ToolStripComboBox12's column.
     ''' </summary>
     Private Sub sum()
-        Dim id As Integer
+        Dim result As Integer
         Dim dt As DataTable
         Dim bsource As BindingSource
         Dim query As String
         Dim tab As String
         tab = TabControl2.SelectedTab.Text
         Try
-            con = New SqlConnection(txthidecnn.Text.ToString)
+            con = New SqlConnection(txthidecnn.Text)
             query = "Select SUM ([" & ToolStripComboBox12.SelectedItem.ToString.Replace("]", "]]") & "]) from " & txthidetable.Text
             con.Open()
             cmd = New SqlCommand(query, con)
             adap = New SqlDataAdapter(cmd)
             ' A sum above 2,147,483,647 or below Int32's minimum throws here, before the grid is
             ' touched.
-            id = Convert.ToInt32(cmd.ExecuteScalar())
+            result = Convert.ToInt32(cmd.ExecuteScalar())
             ds = New DataSet
             adap.Fill(ds, "CustomTable")
             lblAllCount.Text = "1" & " - " & ds.Tables(0).Rows.Count & " of " & ds.Tables(0).Rows.Count & " rows fetched"
@@ -113,7 +113,7 @@ Partial Public Class frmSelectionPanel
         Dim tab As String
         tab = TabControl2.SelectedTab.Text
         Try
-            con = New SqlConnection(txthidecnn.Text.ToString)
+            con = New SqlConnection(txthidecnn.Text)
             query = "Select MAX ([" & ToolStripComboBox13.SelectedItem.ToString.Replace("]", "]]") & "]) from " & txthidetable.Text
             con.Open()
             cmd = New SqlCommand(query, con)
@@ -185,7 +185,7 @@ Partial Public Class frmSelectionPanel
         Dim query As String
         tab = TabControl2.SelectedTab.Text
         Try
-            con = New SqlConnection(txthidecnn.Text.ToString)
+            con = New SqlConnection(txthidecnn.Text)
             query = "Select TOP 250 * from " & txthidetable.Text
             adap = New SqlDataAdapter(query, con)
             ds = New DataSet
@@ -218,7 +218,7 @@ Partial Public Class frmSelectionPanel
         Dim bsource As BindingSource
         Dim query As String
         Try
-            con = New SqlConnection(txthidecnn.Text.ToString)
+            con = New SqlConnection(txthidecnn.Text)
             query = "Select TOP 50 " & "[" & ToolStripComboBox5.SelectedItem.ToString.Replace("]", "]]") & "] from " & txthidetable.Text
             adap = New SqlDataAdapter(query, con)
             ds = New DataSet
@@ -249,7 +249,7 @@ Partial Public Class frmSelectionPanel
         Dim bsource As BindingSource
         Dim query As String
         Try
-            con = New SqlConnection(txthidecnn.Text.ToString)
+            con = New SqlConnection(txthidecnn.Text)
             query = "Select TOP 100 " & "[" & ToolStripComboBox6.SelectedItem.ToString.Replace("]", "]]") & "] from " & txthidetable.Text
             adap = New SqlDataAdapter(query, con)
             ds = New DataSet
@@ -278,7 +278,7 @@ Partial Public Class frmSelectionPanel
         Dim bsource As BindingSource
         Dim query As String
         Try
-            con = New SqlConnection(txthidecnn.Text.ToString)
+            con = New SqlConnection(txthidecnn.Text)
             query = "Select TOP 250 " & "[" & ToolStripComboBox7.SelectedItem.ToString.Replace("]", "]]") & "] from " & txthidetable.Text
             adap = New SqlDataAdapter(query, con)
             ds = New DataSet
@@ -307,7 +307,7 @@ Partial Public Class frmSelectionPanel
         Dim bsource As BindingSource
         Dim query As String
         Try
-            con = New SqlConnection(txthidecnn.Text.ToString)
+            con = New SqlConnection(txthidecnn.Text)
             query = "Select TOP 1000 " & "[" & ToolStripComboBox8.SelectedItem.ToString.Replace("]", "]]") & "] from " & txthidetable.Text
             adap = New SqlDataAdapter(query, con)
             ds = New DataSet
