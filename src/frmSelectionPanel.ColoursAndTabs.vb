@@ -104,8 +104,8 @@ Partial Public Class frmSelectionPanel
                     If CType(TabControl2.SelectedTab.Controls(0), DataGridView).CurrentCell.Selected Then
                         If FontDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
                             For i = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedCells.Count - 1 To 0 Step -1
-                                Dim cnt As DataGridViewCell = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedCells(i)
-                                cnt.Style.Font = FontDialog1.Font.Clone
+                                Dim cell As DataGridViewCell = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedCells(i)
+                                cell.Style.Font = FontDialog1.Font.Clone
                             Next
                         End If
                     Else
@@ -114,8 +114,8 @@ Partial Public Class frmSelectionPanel
                     If CType(TabControl2.SelectedTab.Controls(0), DataGridView).CurrentCell.Selected Then
                         If FontDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
                             For i = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedCells.Count - 1 To 0 Step -1
-                                Dim cnt As DataGridViewCell = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedCells(i)
-                                cnt.Style.Font = FontDialog1.Font.Clone
+                                Dim cell As DataGridViewCell = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedCells(i)
+                                cell.Style.Font = FontDialog1.Font.Clone
                             Next
                         End If
                     Else
@@ -145,8 +145,8 @@ Partial Public Class frmSelectionPanel
                         If FontDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
                             For x = CType(TabControl2.SelectedTab.Controls(0), DataGridView).Columns.Count - 1 To 0 Step -1
                                 For xy = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedRows.Count - 1 To 0 Step -1
-                                    Dim row00 As DataGridViewCell = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedRows(xy).Cells(x)
-                                    row00.Style.Font = FontDialog1.Font.Clone
+                                    Dim cell As DataGridViewCell = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedRows(xy).Cells(x)
+                                    cell.Style.Font = FontDialog1.Font.Clone
                                 Next
                             Next
                         End If
@@ -176,8 +176,8 @@ Partial Public Class frmSelectionPanel
                     If CType(TabControl2.SelectedTab.Controls(0), DataGridView).CurrentCell.Selected Then
                         If ColorDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
                             For i = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedCells.Count - 1 To 0 Step -1
-                                Dim cnt As DataGridViewCell = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedCells(i)
-                                cnt.Style.BackColor = ColorDialog1.Color
+                                Dim cell As DataGridViewCell = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedCells(i)
+                                cell.Style.BackColor = ColorDialog1.Color
                             Next
                         End If
                     Else
@@ -204,8 +204,8 @@ Partial Public Class frmSelectionPanel
                     If CType(TabControl2.SelectedTab.Controls(0), DataGridView).CurrentCell.Selected Then
                         If ColorDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
                             For i = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedCells.Count - 1 To 0 Step -1
-                                Dim cnt As DataGridViewCell = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedCells(i)
-                                cnt.Style.ForeColor = ColorDialog1.Color
+                                Dim cell As DataGridViewCell = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedCells(i)
+                                cell.Style.ForeColor = ColorDialog1.Color
                             Next
                         End If
                     Else
@@ -214,8 +214,8 @@ Partial Public Class frmSelectionPanel
                     If CType(TabControl2.SelectedTab.Controls(0), DataGridView).CurrentCell.Selected Then
                         If ColorDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
                             For i = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedCells.Count - 1 To 0 Step -1
-                                Dim cnt As DataGridViewCell = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedCells(i)
-                                cnt.Style.ForeColor = ColorDialog1.Color
+                                Dim cell As DataGridViewCell = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedCells(i)
+                                cell.Style.ForeColor = ColorDialog1.Color
                             Next
                         End If
                     Else
@@ -243,8 +243,8 @@ Partial Public Class frmSelectionPanel
                         If ColorDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
                             For x = CType(TabControl2.SelectedTab.Controls(0), DataGridView).Columns.Count - 1 To 0 Step -1
                                 For xy = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedRows.Count - 1 To 0 Step -1
-                                    Dim row00 As DataGridViewCell = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedRows(xy).Cells(x)
-                                    row00.Style.BackColor = ColorDialog1.Color
+                                    Dim cell As DataGridViewCell = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedRows(xy).Cells(x)
+                                    cell.Style.BackColor = ColorDialog1.Color
                                 Next
                             Next
                         End If
@@ -273,8 +273,8 @@ Partial Public Class frmSelectionPanel
                         If ColorDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
                             For x = CType(TabControl2.SelectedTab.Controls(0), DataGridView).Columns.Count - 1 To 0 Step -1
                                 For xy = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedRows.Count - 1 To 0 Step -1
-                                    Dim row00 As DataGridViewCell = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedRows(xy).Cells(x)
-                                    row00.Style.ForeColor = ColorDialog1.Color
+                                    Dim cell As DataGridViewCell = CType(TabControl2.SelectedTab.Controls(0), DataGridView).SelectedRows(xy).Cells(x)
+                                    cell.Style.ForeColor = ColorDialog1.Color
                                 Next
                             Next
                         End If
@@ -580,8 +580,8 @@ Partial Public Class frmSelectionPanel
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub LinkLabel1_LinkClicked_1(sender As Object, e As LinkLabelLinkClickedEventArgs)
-        Dim junk As String = "http://www.sample-publisher.example/p/donate.html"
-        System.Diagnostics.Process.Start(junk)
+        Dim url As String = "http://www.sample-publisher.example/p/donate.html"
+        System.Diagnostics.Process.Start(url)
     End Sub
 
 #End Region
@@ -659,27 +659,27 @@ Partial Public Class frmSelectionPanel
             con.Open()
             ' cboRowPage.Text must hold an integer. If it does not, Convert throws, the Catch
             ' reports it, and nothing loads.
-            Dim br = Convert.ToInt32(cboRowPage.Text)
+            Dim pageSize = Convert.ToInt32(cboRowPage.Text)
 
-            ' Loads only the first br rows into the table that gets bound and saved. The second
-            ' Fill below reads the whole table just to count its rows.
-            adap.Fill(ds, 0, br, "CustomTable")
+            ' Loads only the first pageSize rows into the table that gets bound and saved. The
+            ' second Fill below reads the whole table just to count its rows.
+            adap.Fill(ds, 0, pageSize, "CustomTable")
 
             Dim ds2 As New DataSet
             adap.Fill(ds2)
 
 
-            If ds2.Tables(0).Rows.Count <= br Then
+            If ds2.Tables(0).Rows.Count <= pageSize Then
                 ' When all rows fit on one page, both numbers are the total. For example, 40 rows
-                ' with br = 100 shows "1-40 of 40 rows fetched". With 250 rows it shows "1-100 of
-                ' 250 rows fetched".
+                ' with pageSize = 100 shows "1-40 of 40 rows fetched". With 250 rows it shows
+                ' "1-100 of 250 rows fetched".
                 lblAllCount.Text = 1 & "-" & ds2.Tables(0).Rows.Count & " of " & ds2.Tables(0).Rows.Count & " rows fetched"
-                ' Resets the page-size combo to its fourth entry after br was read, so the next
-                ' load uses whatever value that entry holds.
+                ' Resets the page-size combo to its fourth entry after pageSize was read, so the
+                ' next load uses whatever value that entry holds.
                 cboRowPage.SelectedIndex = 3
                 NumericUpDown1.Value = 1
             Else
-                lblAllCount.Text = 1 & "-" & br & " of " & ds2.Tables(0).Rows.Count & " rows fetched"
+                lblAllCount.Text = 1 & "-" & pageSize & " of " & ds2.Tables(0).Rows.Count & " rows fetched"
                 cboRowPage.SelectedIndex = 3
                 NumericUpDown1.Value = 1
             End If
@@ -811,8 +811,6 @@ Partial Public Class frmSelectionPanel
         ' // Alignment changes
         If TabControl2.Alignment = TabAlignment.Left Or TabControl2.Alignment = TabAlignment.Right Then
 
-            ' Same rotation as TabControl2 above, around the tab centre with width and height
-            ' swapped.
             Dim flipAngle As Single = 90
 
             ' Left tabs rotate 270 degrees so their text reads bottom to top. Right tabs use 90
