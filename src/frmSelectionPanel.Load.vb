@@ -123,7 +123,7 @@ Partial Public Class frmSelectionPanel
 
             Using sr As StreamReader = New StreamReader(fileReadername)
                 Dim strContents As String = sr.ReadToEnd()
-                txthidecnn.Text = strContents.ToString()
+                txthidecnn.Text = strContents
 
             End Using
 

@@ -77,11 +77,11 @@ Partial Public Class frmSelectionPanel
             If Not (Path Is Nothing) Then
                 Dim sr As String = Nothing
                 Dim sr2 As String = Regex.Replace(txthideplatform.Text, "[^01]", "") 'removes any character aside of 0 and 1
-                ' The upper bound is length/8 - 1, rounded by CInt to the nearest even number. For
-                ' 16 digits that is 1, so two bytes. For 0 digits it is -1, so an empty array and
-                ' an empty result. For 12 digits 0.5 rounds to 0, so the last 4 digits are
-                ' ignored. For 20 digits 1.5 rounds to 2, so the third Substring runs past the end
-                ' and throws.
+                ' The upper bound is length/8 - 1, rounded by CInt to the nearest whole number,
+                ' halves to the even one. For 16 digits that is 1, so two bytes. For 0 digits it
+                ' is -1, so an empty array and an empty result. For 12 digits 0.5 rounds to 0, so
+                ' the last 4 digits are ignored. For 20 digits 1.5 rounds to 2, so the third
+                ' Substring runs past the end and throws.
                 Dim value2(CInt((sr2.Length / 8) - 1)) As Byte
                 Dim count As Integer
                 For count = 0 To value2.Length - 1 'split into bytes
@@ -234,17 +234,17 @@ Partial Public Class frmSelectionPanel
             dt = ds.Tables(0)
             ' The first control on the selected tab must be a DataGridView. Any other control
             ' makes this conversion throw.
-            Dim cnn As DataGridView = TabControl2.SelectedTab.Controls.Item(0) 'DataGridView1
-            cnn.DataSource = dt  ' set it to the DataSource
+            Dim grid As DataGridView = TabControl2.SelectedTab.Controls.Item(0) 'DataGridView1
+            grid.DataSource = dt  ' set it to the DataSource
 
             Dim bindSource As New BindingSource()
             bindSource.DataSource = dt
             ' The grid and the navigator share one BindingSource, so moving in the navigator moves
             ' the grid's current row.
             BindingNavigator1.BindingSource = bindSource
-            cnn.DataSource = bindSource
+            grid.DataSource = bindSource
 
-            setrownumber(cnn)
+            setrownumber(grid)
 
 
             Web_Update_AtLoad.Main()
@@ -288,13 +288,13 @@ Partial Public Class frmSelectionPanel
             dt.Locale = System.Globalization.CultureInfo.InvariantCulture 'to avoid future probs
             dt = ds.Tables(0)
 
-            Dim cnn As DataGridView = TabControl2.SelectedTab.Controls.Item(0) 'DataGridView1
-            cnn.DataSource = dt  ' set it to the DataSource
+            Dim grid As DataGridView = TabControl2.SelectedTab.Controls.Item(0) 'DataGridView1
+            grid.DataSource = dt  ' set it to the DataSource
 
             Dim bindSource As New BindingSource()
             bindSource.DataSource = dt
             BindingNavigator1.BindingSource = bindSource
-            cnn.DataSource = bindSource
+            grid.DataSource = bindSource
 
         Catch ex As Exception
 
@@ -303,7 +303,7 @@ Partial Public Class frmSelectionPanel
         Try
             ' The table name is shown only when the grid has rows. The database name is shown
             ' either way.
-            If CDbl(CType(TabControl2.SelectedTab.Controls.Item(0), DataGridView).Rows.Count.ToString) > 0 Then
+            If CType(TabControl2.SelectedTab.Controls.Item(0), DataGridView).Rows.Count > 0 Then
                 txtdbshow.Text = txthidedb.Text
                 txtdbshow.ForeColor = Color.Chocolate
                 txttableshow.Text = txthidetable.Text
@@ -372,12 +372,12 @@ Partial Public Class frmSelectionPanel
 
             con.Close()
             TreeView1.Nodes(0).Nodes(0).ForeColor = Color.Chocolate
-            Dim tablename As Integer = 0
+            Dim tableCount As Integer = 0
 
             For Each newNode As TreeNode In TreeView1.Nodes(0).Nodes(0).Nodes
                 newNode.ForeColor = Color.DarkBlue
                 newNode.ToolTipText = "Click twice to load selected table"
-                tablename += 1
+                tableCount += 1
             Next
             TreeView1.BackColor = Color.WhiteSmoke
 
@@ -431,20 +431,20 @@ Partial Public Class frmSelectionPanel
             ' Set after the assignment, so the locale applies to the table that is actually bound.
             dt.Locale = System.Globalization.CultureInfo.InvariantCulture 'to avoid future probs
 
-            Dim cnn As DataGridView = TabControl2.SelectedTab.Controls.Item(0) 'DataGridView1
-            cnn.DataSource = dt ' set it to the DataSource
+            Dim grid As DataGridView = TabControl2.SelectedTab.Controls.Item(0) 'DataGridView1
+            grid.DataSource = dt ' set it to the DataSource
 
             Dim bindSource As New BindingSource()
             bindSource.DataSource = dt
             BindingNavigator1.BindingSource = bindSource
-            cnn.DataSource = bindSource
+            grid.DataSource = bindSource
 
         Catch ex As Exception
 
         End Try
 
         Try
-            If CDbl(CType(TabControl2.SelectedTab.Controls.Item(0), DataGridView).Rows.Count.ToString) > 0 Then
+            If CType(TabControl2.SelectedTab.Controls.Item(0), DataGridView).Rows.Count > 0 Then
                 txtdbshow.Text = txthidedb.Text
                 txtdbshow.ForeColor = Color.Chocolate
                 txttableshow.Text = txthidetable.Text
@@ -504,12 +504,12 @@ Partial Public Class frmSelectionPanel
 
             con.Close()
             TreeView1.Nodes(0).Nodes(0).ForeColor = Color.Chocolate
-            Dim tablename As Integer = 0
+            Dim tableCount As Integer = 0
 
             For Each newNode As TreeNode In TreeView1.Nodes(0).Nodes(0).Nodes
                 newNode.ForeColor = Color.DarkBlue
                 newNode.ToolTipText = "Click twice to load selected table"
-                tablename += 1
+                tableCount += 1
             Next
             TreeView1.BackColor = Color.WhiteSmoke
 
