@@ -112,7 +112,7 @@ Partial Public Class frmSelectionPanel
     Private Sub ToolStripComboBox9_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
             Dim id As String = ToolStripComboBox9.SelectedText
-            Dim ided As Integer = ToolStripComboBox9.SelectedIndex
+            Dim selectedIndex As Integer = ToolStripComboBox9.SelectedIndex
             ' The bound is inclusive, so an entry of 3 adds four rows. An empty or non-numeric
             ' entry throws here and the Catch below ignores it, so no row is added.
             For i As Integer = 0 To Convert.ToInt32(id)
@@ -203,23 +203,23 @@ Partial Public Class frmSelectionPanel
 
             Me.Cursor = Cursors.AppStarting
 
-            Dim kitKatData As New DataSet
+            Dim exportData As New DataSet
 
             ' create a new datatable
-            kitKatData.Tables.Add()
+            exportData.Tables.Add()
 
             '' create the required header columns
             For indCol As Integer = 0 To CType(TabControl2.SelectedTab.Controls(0), DataGridView).ColumnCount - 1
 
                 ' Column names come from the header text, so two columns with the same header make
                 ' this Add throw. The Catch then reports the error and nothing is exported.
-                kitKatData.Tables(0).Columns.Add(CType(TabControl2.SelectedTab.Controls(0), DataGridView).Columns(indCol).HeaderText)
+                exportData.Tables(0).Columns.Add(CType(TabControl2.SelectedTab.Controls(0), DataGridView).Columns(indCol).HeaderText)
             Next
 
             '' do this for all Rows
             Dim mRow As DataRow
             For indRow As Integer = 0 To CType(TabControl2.SelectedTab.Controls(0), DataGridView).RowCount - 1
-                mRow = kitKatData.Tables(0).NewRow
+                mRow = exportData.Tables(0).NewRow
 
                 '' Populate the row with the Cell values
                 For indCol As Integer = 0 To CType(TabControl2.SelectedTab.Controls(0), DataGridView).Columns.Count - 1
@@ -229,7 +229,7 @@ Partial Public Class frmSelectionPanel
                 Next
 
                 '' now add the new row to the datatable
-                kitKatData.Tables(0).Rows.Add(mRow)
+                exportData.Tables(0).Rows.Add(mRow)
             Next
 
             '' Export it to the Excel
@@ -244,7 +244,7 @@ Partial Public Class frmSelectionPanel
             '' set the interior color
             hdrStyle.Interior.Color = ColorTranslator.ToOle(Color.Gainsboro)
 
-            Dim dtTable As DataTable = kitKatData.Tables(0)
+            Dim dtTable As DataTable = exportData.Tables(0)
 
             Dim colIndex As Integer = 0
             Dim rowIndex As Integer = 0
