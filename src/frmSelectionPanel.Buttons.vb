@@ -120,11 +120,11 @@ Partial Public Class frmSelectionPanel
             con = New SqlConnection()
             con.ConnectionString = txthidecnn.Text
             Dim readerData As SqlDataReader
-            Dim con1 As String
+            Dim query As String
             Dim n1 As TreeNode
-            con1 = "Select name from sys.tables"
+            query = "Select name from sys.tables"
             con.Open()
-            cmd = New SqlCommand(con1, con)
+            cmd = New SqlCommand(query, con)
             readerData = cmd.ExecuteReader()
 
             Me.Controls.Add(TreeView1)
@@ -173,8 +173,8 @@ Partial Public Class frmSelectionPanel
     Private Sub tree_MouseDown(sender As Object, e As MouseEventArgs) Handles TreeView1.MouseDown
         ' Only a double click (Clicks = 2) does anything. The node action is deferred to Timer2's
         ' Tick instead of running inside MouseDown.
-        Dim searchFormat As Integer = e.Clicks
-        Select Case searchFormat
+        Dim clicks As Integer = e.Clicks
+        Select Case clicks
             Case 2
                 Timer2.Start()
         End Select
@@ -251,7 +251,7 @@ Partial Public Class frmSelectionPanel
     ''BUSCADOR AVANZADO IN GRID
     Private Sub ComboBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBox1.SelectedIndexChanged
 
-        Dim columnii As Integer = ComboBox1.SelectedIndex
+        Dim columnIndex As Integer = ComboBox1.SelectedIndex
         datatype()
         ComboBox2.Items.Clear()
         ComboBox2.Text = ""
@@ -636,9 +636,9 @@ Partial Public Class frmSelectionPanel
 
     Private Sub AllToolStripMenuItem1_Click_1(sender As Object, e As EventArgs) Handles AllToolStripMenuItem1.Click
         Try
-            con = New SqlConnection(txthidecnn.Text.ToString)
-            Dim KLN As String = "Select Distinct TOP 50 * from " & txthidetable.Text
-            adap = New SqlDataAdapter(KLN, con)
+            con = New SqlConnection(txthidecnn.Text)
+            Dim query As String = "Select Distinct TOP 50 * from " & txthidetable.Text
+            adap = New SqlDataAdapter(query, con)
             ' adap and ds are replaced here, so later reloads and rollbacks work on this query and
             ' this DataSet.
             ds = New DataSet
