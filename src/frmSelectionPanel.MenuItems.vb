@@ -222,11 +222,11 @@ Partial Public Class frmSelectionPanel
     End Sub
 
     Private Sub tab_selected(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabControl3.SelectedIndexChanged
-        Dim SelectedIndexchg As TabPage = TabControl3.SelectedTab
+        Dim selectedTab As TabPage = TabControl3.SelectedTab
 
         ' The timer runs only while the tab captioned "Help" is selected. Renaming that tab stops
         ' the scrolling.
-        If SelectedIndexchg.Text = "Help" Then
+        If selectedTab.Text = "Help" Then
             Timer3.Start()
 
         Else
@@ -568,8 +568,8 @@ Partial Public Class frmSelectionPanel
 
                 con = New SqlConnection(txthidecnn.Text)
 
-                Dim dupdelete As String = ("Select Distinct * from " + txttableshow.Text)
-                adap = New SqlDataAdapter(dupdelete, con)
+                Dim query As String = ("Select Distinct * from " + txttableshow.Text)
+                adap = New SqlDataAdapter(query, con)
                 ds = New DataSet()
                 ' The connection is opened before both Fill calls. The adapter then leaves it open
                 ' between them instead of opening and closing it for each one.
@@ -638,8 +638,8 @@ Partial Public Class frmSelectionPanel
                 ' Closing brackets in the column name are doubled before it is wrapped in
                 ' brackets, so a column named a]b becomes [a]]b]. The table name from txttableshow
                 ' is inserted exactly as typed.
-                Dim SQLCommand As String = ("Select Distinct [" & Replace(CStr(cboRemoveDuplicates.SelectedItem), "]", "]]") & "] from " & txttableshow.Text)
-                adap = New SqlDataAdapter(SQLCommand, con)
+                Dim query As String = ("Select Distinct [" & Replace(CStr(cboRemoveDuplicates.SelectedItem), "]", "]]") & "] from " & txttableshow.Text)
+                adap = New SqlDataAdapter(query, con)
                 ds = New DataSet()
                 con.Open()
 
