@@ -18,7 +18,7 @@ Partial Public Class frmSelectionPanel
     Private Sub AllToolStripMenuItem2_Click_1(sender As Object, e As EventArgs) Handles AllToolStripMenuItem2.Click
         Try
             Dim mybindingsource As BindingSource
-            con = New SqlConnection(txthidecnn.Text.ToString)
+            con = New SqlConnection(txthidecnn.Text)
             ' DISTINCT collapses duplicate rows, so fewer than 100 rows can come back even from a
             ' larger table. SQL Server rejects DISTINCT over text, ntext or image columns, so such
             ' a table fails here and the handler exits without a message. The table name is
@@ -60,7 +60,7 @@ Partial Public Class frmSelectionPanel
     Private Sub AllToolStripMenuItem3_Click_1(sender As Object, e As EventArgs) Handles AllToolStripMenuItem3.Click
         Try
             Dim mybindingsource As BindingSource
-            con = New SqlConnection(txthidecnn.Text.ToString)
+            con = New SqlConnection(txthidecnn.Text)
             ' Same steps as the TOP 100 handler, at 250 rows.
             Dim sql_cmd = "Select Distinct TOP 250 * from " & txthidetable.Text
             adap = New System.Data.SqlClient.SqlDataAdapter(sql_cmd, con)
@@ -92,7 +92,7 @@ Partial Public Class frmSelectionPanel
     Private Sub AllToolStripMenuItem4_Click_1(sender As Object, e As EventArgs) Handles AllToolStripMenuItem4.Click
         Try
             Dim mybindingsource As BindingSource
-            con = New SqlConnection(txthidecnn.Text.ToString)
+            con = New SqlConnection(txthidecnn.Text)
             ' Same steps as the TOP 100 handler, at 1000 rows.
             Dim sql_cmd = "Select Distinct TOP 1000 * from " & txthidetable.Text
             adap = New System.Data.SqlClient.SqlDataAdapter(sql_cmd, con)
@@ -218,30 +218,30 @@ Partial Public Class frmSelectionPanel
             NumericUpDown1.Minimum = 1
             ' cboRowPage must hold a whole number. Other text throws before the label changes, and
             ' the handler exits.
-            Dim shoot As Integer = Convert.ToString(cboRowPage.Text)
-            ' Rows skipped before this page. Example: page 3 at 25 rows per page gives take 50, so
+            Dim pageSize As Integer = cboRowPage.Text
+            ' Rows skipped before this page. Example: page 3 at 25 rows per page gives skip 50, so
             ' the label reads "51-75 of N" while 75 is below N.
-            Dim take As Integer = Convert.ToInt32((NumericUpDown1.Value - 1) * shoot)
-            ' On the last page the label stops at the row count instead of take + shoot. Example:
+            Dim skip As Integer = Convert.ToInt32((NumericUpDown1.Value - 1) * pageSize)
+            ' On the last page the label stops at the row count instead of skip + pageSize. Example:
             ' 60 rows, page 3, 25 per page gives "51-60 of 60 rows fetched".
-            If take + shoot >= ds1.Tables(0).Rows.Count Then
-                lblAllCount.Text = take + 1 & "-" & ds1.Tables(0).Rows.Count & " of " & ds1.Tables(0).Rows.Count & " rows fetched"
+            If skip + pageSize >= ds1.Tables(0).Rows.Count Then
+                lblAllCount.Text = skip + 1 & "-" & ds1.Tables(0).Rows.Count & " of " & ds1.Tables(0).Rows.Count & " rows fetched"
                 ' When the page starts on the last row or past it, only the total is shown, e.g.
                 ' "60 of 60 rows fetched".
-                If Convert.ToString(take + 1) >= ds1.Tables(0).Rows.Count Then
+                If Convert.ToString(skip + 1) >= ds1.Tables(0).Rows.Count Then
                     lblAllCount.Text = ds1.Tables(0).Rows.Count & " of " & ds1.Tables(0).Rows.Count & " rows fetched"
                 End If
             Else
-                lblAllCount.Text = take + 1 & "-" & take + shoot & " of " & ds1.Tables(0).Rows.Count & " rows fetched"
+                lblAllCount.Text = skip + 1 & "-" & skip + pageSize & " of " & ds1.Tables(0).Rows.Count & " rows fetched"
             End If
 
             ' Mono's grid does not show rows filled into its bound table after Clear: unbound meanwhile.
             CType(TabControl2.SelectedTab.Controls(0), DataGridView).DataSource = Nothing
             ds.Clear()
-            ' Fill with a start record still runs the full query and throws away the first take
+            ' Fill with a start record still runs the full query and throws away the first skip
             ' rows on the client, so later pages cost more to reach. ds.Clear above empties the
             ' tables so rows from the previous page do not stay.
-            adap.Fill(ds, take, shoot, "CustomTable")
+            adap.Fill(ds, skip, pageSize, "CustomTable")
             CType(TabControl2.SelectedTab.Controls(0), DataGridView).DataSource = BindingNavigator1.BindingSource
             setrownumber(TabControl2.SelectedTab.Controls(0))
         Catch ex As Exception
@@ -383,7 +383,7 @@ Partial Public Class frmSelectionPanel
             ' Column index 2, row index 4 gives "C3R5". With no current cell both indexes are -1
             ' and it reads "C0R0".
             Dim CellAdress As String = String.Format("C{0}R{1}", column.ToString + 1, row.ToString + 1)
-            txtColRow.Text = CellAdress.ToString
+            txtColRow.Text = CellAdress
         Catch ex As Exception
             Exit Sub
         End Try
