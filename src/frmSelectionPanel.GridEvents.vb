@@ -111,11 +111,11 @@ Partial Public Class frmSelectionPanel
 #Region "ToolStripComboBox9"
     Private Sub ToolStripComboBox9_Click(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
-            Dim id As String = ToolStripComboBox9.SelectedText
+            Dim countText As String = ToolStripComboBox9.SelectedText
             Dim selectedIndex As Integer = ToolStripComboBox9.SelectedIndex
             ' The bound is inclusive, so an entry of 3 adds four rows. An empty or non-numeric
             ' entry throws here and the Catch below ignores it, so no row is added.
-            For i As Integer = 0 To Convert.ToInt32(id)
+            For i As Integer = 0 To Convert.ToInt32(countText)
                 BindingNavigatorAddNewItem.PerformClick()
                 ' Renumbering after each addition keeps the row headers in step with the new row
                 ' count.
