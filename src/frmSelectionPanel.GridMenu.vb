@@ -40,8 +40,8 @@ Partial Public Class frmSelectionPanel
     End Sub
     'Appeler le menu contextuel lors du clique sur la cell
     Private Sub MenuCell_Click(sender As System.Object, e As System.EventArgs)
-        ' Every routine in this class casts the current tab's first control to DataGridView; a tab
-        ' whose first control is anything else throws InvalidCastException.
+        ' Like most routines in this class, this casts the current tab's first control to
+        ' DataGridView; a tab whose first control is anything else throws InvalidCastException.
         If CType(TabControl2.SelectedTab.Controls(0), DataGridView).CurrentCell.Selected = True Then
             CType(TabControl2.SelectedTab.Controls(0), DataGridView).ContextMenuStrip = ContenuData
             RemoveHandler ContenuData.ItemClicked, AddressOf contextmenu_click
