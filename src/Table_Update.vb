@@ -63,7 +63,7 @@ Public Class table_update
             Dim shortPath As String = "My settings\Cfg\NORVEDEX_Cnn.ini"
             Using reader As IO.StreamReader = New IO.StreamReader(shortPath)
                 Dim srt As String = reader.ReadToEnd()
-                txtcnn.Text = srt.ToString
+                txtcnn.Text = srt
 
             End Using
             If shortPath IsNot Nothing Then
@@ -81,7 +81,7 @@ Public Class table_update
             Dim result0 As String
             Using reader As IO.StreamReader = New IO.StreamReader(shortPath0)
                 result0 = reader.ReadToEnd()
-                txthidesv.Text = result0.ToString
+                txthidesv.Text = result0
             End Using
             If shortPath0 IsNot Nothing Then
                 Dim result0s As String = Nothing
@@ -99,7 +99,7 @@ Public Class table_update
             Dim result1 As String
             Using reader As IO.StreamReader = New IO.StreamReader(shortPath1)
                 result1 = reader.ReadToEnd()
-                txthidedatabase.Text = result1.ToString
+                txthidedatabase.Text = result1
             End Using
             If shortPath1 IsNot Nothing Then
                 Dim result1s As String = Nothing
@@ -116,7 +116,7 @@ Public Class table_update
             Dim result2 As String
             Using reader As IO.StreamReader = New IO.StreamReader(shortPath2)
                 result2 = reader.ReadToEnd()
-                txthidetable.Text = result2.ToString
+                txthidetable.Text = result2
             End Using
             If shortPath2 IsNot Nothing Then
                 Dim result2s As String = Nothing
@@ -133,7 +133,7 @@ Public Class table_update
             Dim result3 As String
             Using reader As IO.StreamReader = New IO.StreamReader(shortPath3)
                 result3 = reader.ReadToEnd()
-                txthidetable1.Text = result3.ToString
+                txthidetable1.Text = result3
             End Using
             If shortPath3 IsNot Nothing Then
                 Dim result3s As String = Nothing
@@ -202,15 +202,15 @@ Public Class table_update
         Try
 
 
-            Dim h As String = txthidesv.Text
-            Dim v As String = txtcnn.Text
-            con = New SqlConnection(v)
+            Dim serverName As String = txthidesv.Text
+            Dim cnnstring As String = txtcnn.Text
+            con = New SqlConnection(cnnstring)
             cmd = con.CreateCommand()
-            Dim x As String = txtresult.Text
-            Dim arr() As String = x.Split(Environment.NewLine)
-            Dim i As String = String.Join(Environment.NewLine, arr)
+            Dim input As String = txtresult.Text
+            Dim arr() As String = input.Split(Environment.NewLine)
+            Dim statement As String = String.Join(Environment.NewLine, arr)
             con.Open()
-            adap = New SqlDataAdapter(i, con)
+            adap = New SqlDataAdapter(statement, con)
             ds = New DataSet
             adap.Fill(ds)
             con.Close()
@@ -263,7 +263,7 @@ Public Class table_update
         If RadioButton1.Checked = True Or RadioButton3.Checked = True Then
             If (ComboBox1.Text <> "" And txtcolumn.Text <> "") Then
                 btnAdd1.Enabled = True
-                txtpreview.Text = "[" + txtcolumn.Text.ToString + "] "
+                txtpreview.Text = "[" + txtcolumn.Text + "] "
                 txtpreview.Text &= "" + ComboBox1.Text + ""
                 If txtlength.Text <> "" Then
                     txtpreview.Text &= " (" & txtlength.Text & ")"
@@ -275,7 +275,7 @@ Public Class table_update
         ElseIf RadioButton2.Checked = True Then
             If txtcolumn.Text <> "" Then
                 btnAdd1.Enabled = True
-                txtpreview.Text = "[" + txtcolumn.Text.ToString + "] "
+                txtpreview.Text = "[" + txtcolumn.Text + "] "
 
             End If
 
@@ -292,17 +292,17 @@ Public Class table_update
         If RadioButton1.Checked = True Then
             Dim add0 As String = txtpreview.Text
             txtresult.Text &= vbNewLine & "USE " & txthidedatabase.Text & vbNewLine & "ALTER TABLE " & txtcurrenttable.Text & ""
-            txtresult.Text &= vbNewLine & "ADD " + add0.ToString
+            txtresult.Text &= vbNewLine & "ADD " + add0
             txtpreview.Clear()
         ElseIf RadioButton2.Checked = True Then
             Dim remove0 As String = txtpreview.Text
             txtresult.Text &= vbNewLine & "USE " & txthidedatabase.Text & vbNewLine & "ALTER TABLE " & txtcurrenttable.Text & ""
-            txtresult.Text &= vbNewLine & "DROP COLUMN " + remove0.ToString
+            txtresult.Text &= vbNewLine & "DROP COLUMN " + remove0
             txtpreview.Clear()
         ElseIf RadioButton3.Checked = True Then
             Dim update0 As String = txtpreview.Text
             txtresult.Text &= vbNewLine & "USE " & txthidedatabase.Text & vbNewLine & "ALTER TABLE " & txtcurrenttable.Text & ""
-            txtresult.Text &= vbNewLine & "ALTER COLUMN " + update0.ToString
+            txtresult.Text &= vbNewLine & "ALTER COLUMN " + update0
             txtpreview.Clear()
         End If
         dgv1.Rows.Add(txtcolumn.Text, ComboBox1.SelectedItem, CheckBox1.Checked, CheckBox2.Checked)

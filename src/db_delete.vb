@@ -53,7 +53,7 @@ Public Class db_delete
                 ' The DROP runs only after a non-empty name and a Yes answer.
                 Dim result As DialogResult = MessageBox.Show("Do you want to delete database '" + txtdatabase.Text + "'?", "Delete database", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                 If result = DialogResult.Yes Then
-                    Dim xml As String = txthidesv.Text
+                    Dim serverName As String = txthidesv.Text
                     Dim strconnect As String
                     Dim strsql As String
                     strconnect = txtcnn.Text
@@ -89,7 +89,7 @@ Public Class db_delete
             Dim CnnPath = "My settings\Cfg\NORVEDEX_Cnn.ini"
             Using CnnName As StreamReader = New StreamReader(CnnPath)
                 Dim string11 As String = CnnName.ReadToEnd()
-                txtcnn.Text = string11.ToString
+                txtcnn.Text = string11
             End Using
             If CnnPath IsNot Nothing Then
                 Dim cnndecrypt As String = Nothing
@@ -112,7 +112,7 @@ Public Class db_delete
             Dim sqlpath = "My settings\Cfg\NORVEDEX_Server.ini"
             Using sqlName As StreamReader = New StreamReader(sqlpath)
                 Dim string12 As String = sqlName.ReadToEnd()
-                txthidesv.Text = string12.ToString
+                txthidesv.Text = string12
             End Using
             If sqlpath IsNot Nothing Then
                 Dim sqldecrypt As String = Nothing
@@ -145,7 +145,7 @@ Public Class db_delete
             Dim query As String
             Dim str2() As String
             Dim strconnect As String
-            Dim xml As String = txthidesv.Text
+            Dim serverName As String = txthidesv.Text
             Dim result As String
             strconnect = txtcnn.Text
             con = New SqlConnection(strconnect)

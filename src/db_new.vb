@@ -37,7 +37,7 @@ Public Class db_new
             Dim fileshow1 As String = "My settings\Cfg\NORVEDEX_Cnn.ini"
             Using sr As StreamReader = New StreamReader(fileshow1)
                 Dim fileContents_cnn As String = sr.ReadToEnd()
-                txtcnn.Text = fileContents_cnn.ToString
+                txtcnn.Text = fileContents_cnn
             End Using
             ' - - - - - - - - - - - - - - - - - - - - '
             ' -  decode the connection and server  -  '
@@ -67,7 +67,7 @@ Public Class db_new
             Dim fileshow As String = "My settings\Cfg\NORVEDEX_Server.ini"
             Using sr As StreamReader = New StreamReader(fileshow)
                 Dim fileContents_server As String = sr.ReadToEnd()
-                txthidesv.Text = fileContents_server.ToString
+                txthidesv.Text = fileContents_server
             End Using
             ' - - - - - - - - - - - - - - - - - - - - '
             ' - - - decode text from textbox - - - -  '

@@ -22,10 +22,10 @@ Public Class frmHello
                 txtcnn.Text = b.ReadToEnd
             End Using
             'DECODE connect file
-            Dim sipmBin As String = Regex.Replace(txtcnn.Text, "[^01]", "")
-            Dim byteArray(sipmBin.Length / 8 - 1) As Byte
+            Dim binaryDigits As String = Regex.Replace(txtcnn.Text, "[^01]", "")
+            Dim byteArray(binaryDigits.Length / 8 - 1) As Byte
             For i As Integer = 0 To byteArray.Length - 1
-                byteArray(i) = Convert.ToByte(sipmBin.Substring(i * 8, 8), 2)
+                byteArray(i) = Convert.ToByte(binaryDigits.Substring(i * 8, 8), 2)
             Next
             txtcnn.Text = System.Text.Encoding.ASCII.GetString(byteArray)
             con = New SqlConnection(txtcnn.Text)

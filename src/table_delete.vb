@@ -70,7 +70,7 @@ Public Class table_delete
             ' Catch leaves this box and every later one unfilled.
             Using b As New StreamReader(path)
                 Dim content1 As String = b.ReadToEnd
-                txtcnn.Text = content1.ToString
+                txtcnn.Text = content1
             End Using
             'DECODE connect file
             If path IsNot Nothing Then
@@ -78,10 +78,10 @@ Public Class table_delete
                 ' Every character except 0 and 1 is dropped, then each run of 8 bits becomes one
                 ' ASCII byte, e.g. 01000001 gives 65, "A". The bit count should be a multiple of
                 ' 8; an empty file gives an empty string.
-                Dim sipmBin As String = System.Text.RegularExpressions.Regex.Replace(txtcnn.Text, "[^01]", "")
-                Dim byteArray(sipmBin.Length / 8 - 1) As Byte
+                Dim binaryDigits As String = System.Text.RegularExpressions.Regex.Replace(txtcnn.Text, "[^01]", "")
+                Dim byteArray(binaryDigits.Length / 8 - 1) As Byte
                 For i As Integer = 0 To byteArray.Length - 1
-                    byteArray(i) = Convert.ToByte(sipmBin.Substring(i * 8, 8), 2)
+                    byteArray(i) = Convert.ToByte(binaryDigits.Substring(i * 8, 8), 2)
                 Next
                 outString = System.Text.Encoding.ASCII.GetString(byteArray)
                 txtcnn.Text = outString
@@ -90,15 +90,15 @@ Public Class table_delete
             Dim path1 As String = "My settings\Cfg\NORVEDEX_Server.ini"
             Using b As New StreamReader(path1)
                 Dim content2 As String = b.ReadToEnd
-                txthidesv.Text = content2.ToString
+                txthidesv.Text = content2
             End Using
             'DECODE server file
             If path1 IsNot Nothing Then
                 Dim outString As String = Nothing
-                Dim sipmBin As String = System.Text.RegularExpressions.Regex.Replace(txthidesv.Text, "[^01]", "")
-                Dim byteArray(sipmBin.Length / 8 - 1) As Byte
+                Dim binaryDigits As String = System.Text.RegularExpressions.Regex.Replace(txthidesv.Text, "[^01]", "")
+                Dim byteArray(binaryDigits.Length / 8 - 1) As Byte
                 For i As Integer = 0 To byteArray.Length - 1
-                    byteArray(i) = Convert.ToByte(sipmBin.Substring(i * 8, 8), 2)
+                    byteArray(i) = Convert.ToByte(binaryDigits.Substring(i * 8, 8), 2)
                 Next
                 outString = System.Text.Encoding.ASCII.GetString(byteArray)
                 txthidesv.Text = outString
@@ -108,15 +108,15 @@ Public Class table_delete
             Dim pathdb As String = "My settings\Cfg\NORVEDEX_Database.ini"
             Using b As New StreamReader(pathdb)
                 Dim content3 As String = b.ReadToEnd
-                txthidedatabase.Text = content3.ToString
+                txthidedatabase.Text = content3
             End Using
             'DECODE DATABASE FILE
             If pathdb IsNot Nothing Then
                 Dim outString As String = Nothing
-                Dim sipmBin As String = System.Text.RegularExpressions.Regex.Replace(txthidedatabase.Text, "[^01]", "")
-                Dim byteArray(sipmBin.Length / 8 - 1) As Byte
+                Dim binaryDigits As String = System.Text.RegularExpressions.Regex.Replace(txthidedatabase.Text, "[^01]", "")
+                Dim byteArray(binaryDigits.Length / 8 - 1) As Byte
                 For i As Integer = 0 To byteArray.Length - 1
-                    byteArray(i) = Convert.ToByte(sipmBin.Substring(i * 8, 8), 2)
+                    byteArray(i) = Convert.ToByte(binaryDigits.Substring(i * 8, 8), 2)
                 Next
                 outString = System.Text.Encoding.ASCII.GetString(byteArray)
                 txthidedatabase.Text = outString
@@ -142,9 +142,9 @@ Public Class table_delete
                     cmd = con.CreateCommand
                     ' The name is bracket-quoted with ] doubled, so a]b becomes [a]]b]. The whole
                     ' text is one identifier, so dbo.T is not split into schema and table.
-                    Dim Selectdb As String = "DROP TABLE [" & txttable.Text.Replace("]", "]]") & "]"
+                    Dim statement As String = "DROP TABLE [" & txttable.Text.Replace("]", "]]") & "]"
                     con.Open()
-                    cmd.CommandText = Selectdb
+                    cmd.CommandText = statement
                     cmd.ExecuteNonQuery()
                     MsgBox("Table '" & txttable.Text & "' was deleted", vbInformation, "Delete table info")
                     txttable.Clear()

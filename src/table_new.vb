@@ -23,10 +23,10 @@ Public Class table_new
                 txtcnn.Text = b.ReadToEnd
             End Using
             'DECODE connect file
-            Dim sipmBin As String = Regex.Replace(txtcnn.Text, "[^01]", "")
-            Dim byteArray(sipmBin.Length / 8 - 1) As Byte
+            Dim binaryDigits As String = Regex.Replace(txtcnn.Text, "[^01]", "")
+            Dim byteArray(binaryDigits.Length / 8 - 1) As Byte
             For i As Integer = 0 To byteArray.Length - 1
-                byteArray(i) = Convert.ToByte(sipmBin.Substring(i * 8, 8), 2)
+                byteArray(i) = Convert.ToByte(binaryDigits.Substring(i * 8, 8), 2)
             Next
             txtcnn.Text = System.Text.Encoding.ASCII.GetString(byteArray)
             Dim pathdb As String = "My settings\Cfg\NORVEDEX_Database.ini"
@@ -34,10 +34,10 @@ Public Class table_new
                 txtdbshow.Text = b.ReadToEnd
             End Using
             'DECODE DATABASE FILE
-            sipmBin = Regex.Replace(txtdbshow.Text, "[^01]", "")
-            Dim byteArray1(sipmBin.Length / 8 - 1) As Byte
+            binaryDigits = Regex.Replace(txtdbshow.Text, "[^01]", "")
+            Dim byteArray1(binaryDigits.Length / 8 - 1) As Byte
             For i As Integer = 0 To byteArray1.Length - 1
-                byteArray1(i) = Convert.ToByte(sipmBin.Substring(i * 8, 8), 2)
+                byteArray1(i) = Convert.ToByte(binaryDigits.Substring(i * 8, 8), 2)
             Next
             txtdbshow.Text = System.Text.Encoding.ASCII.GetString(byteArray1)
         Catch ex As Exception
