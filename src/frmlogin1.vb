@@ -99,7 +99,7 @@ Public Class frmlogin1
                 ' Read the stream to a string and put it in the hidden text box.
                 Dim a_line_sv As String
                 a_line_sv = a_reader_sv.ReadToEnd()
-                txthidesv.Text = a_line_sv.ToString
+                txthidesv.Text = a_line_sv
 
             End Using
 
@@ -455,7 +455,7 @@ Public Class frmlogin1
                 ' Read the stream to a string and put it in the hidden text box.
                 Dim a_line As String
                 a_line = a_reader.ReadToEnd()
-                txthidecnn.Text = a_line.ToString
+                txthidecnn.Text = a_line
 
             End Using
 
@@ -510,8 +510,8 @@ Public Class frmlogin1
 
             End Using
 
-            Dim fphuc As New frmSelectionPanel
-            fphuc.Show()
+            Dim selectionPanel As New frmSelectionPanel
+            selectionPanel.Show()
             Me.Hide()
 
         Catch ex As Exception
@@ -541,11 +541,11 @@ Public Class frmlogin1
     End Sub
 
     Private Sub btnAdd_Click(sender As System.Object, e As System.EventArgs) Handles btnAddDb.Click
-        Dim fadddb As New db_new
+        Dim newDatabaseForm As New db_new
         ' db_new reads its connection from NORVEDEX_Cnn.ini, which holds this login only once a database is picked.
         Dim csb As New SqlClient.SqlConnectionStringBuilder With {.DataSource = cboServer.Text, .IntegratedSecurity = CheckBox1.Checked, .UserID = txtuser.Text, .Password = txtpass.Text}
-        AddHandler fadddb.Load, Sub() fadddb.txtcnn.Text = csb.ConnectionString
-        fadddb.ShowDialog()
+        AddHandler newDatabaseForm.Load, Sub() newDatabaseForm.txtcnn.Text = csb.ConnectionString
+        newDatabaseForm.ShowDialog()
     End Sub
 
     Private Sub btnCurrentDb_Click(sender As System.Object, e As System.EventArgs)
@@ -556,7 +556,7 @@ Public Class frmlogin1
             Using b As New System.IO.StreamReader(file_cnn)
                 Dim _a_line As String
                 _a_line = b.ReadToEnd()
-                txthidecnn.Text = _a_line.ToString
+                txthidecnn.Text = _a_line
 
             End Using
             '+++++++++++++++++++++C+V+R+++++++++++++++++++++++
@@ -784,7 +784,7 @@ Public Class frmlogin1
 
             If (openFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK) Then
                 If (openFileDialog1 IsNot Nothing) Then
-                    Dim servers() As String = {openFileDialog1.FileName.ToString, "localhost", "local", ".\MSSQLSERVER", "127.0.0.1\SQLEXPRESS", "<Browse for more...>"}
+                    Dim servers() As String = {openFileDialog1.FileName, "localhost", "local", ".\MSSQLSERVER", "127.0.0.1\SQLEXPRESS", "<Browse for more...>"}
 
                     cboServer.DataSource = servers.ToArray
                 End If
@@ -801,7 +801,7 @@ Public Class frmlogin1
                 Using b As New System.IO.StreamReader(file_cnn)
                     Dim _a_line As String
                     _a_line = b.ReadToEnd()
-                    txthidecnn.Text = _a_line.ToString
+                    txthidecnn.Text = _a_line
 
                 End Using
             End If
@@ -819,7 +819,7 @@ Public Class frmlogin1
 
             txthidecnn.Text = enUnicode
 
-            con = New SqlClient.SqlConnection(txthidecnn.Text.ToString)
+            con = New SqlClient.SqlConnection(txthidecnn.Text)
 
             Dim str As String
 
