@@ -128,7 +128,7 @@ Partial Public Class frmCustomView
         ' text. Until decoding finishes, the box holds the encoded form.
         Using read As New System.IO.StreamReader(file)
             fileReader = read.ReadToEnd
-            txthidecnn.Text = fileReader.ToString
+            txthidecnn.Text = fileReader
         End Using
         If file IsNot Nothing Then
             Dim Bytes() As Byte
@@ -157,7 +157,7 @@ Partial Public Class frmCustomView
         file3 = "My settings\Cfg\NORVEDEX_Table.ini"
         Using read As New System.IO.StreamReader(file3)
             fileReader3 = read.ReadToEnd
-            txthidetable.Text = fileReader3.ToString
+            txthidetable.Text = fileReader3
         End Using
         If file3 IsNot Nothing Then
             Dim Bytes() As Byte
@@ -176,7 +176,7 @@ Partial Public Class frmCustomView
         file4 = "My settings\Cfg\NORVEDEX_Table1.ini"
         Using read As New System.IO.StreamReader(file4)
             fileReader4 = read.ReadToEnd
-            txthidetable1.Text = fileReader4.ToString
+            txthidetable1.Text = fileReader4
         End Using
         If file4 IsNot Nothing Then
             Dim Bytes() As Byte
@@ -197,7 +197,7 @@ Partial Public Class frmCustomView
         file2 = "My settings\Custom\NORVEDEX_Customcnn0.ini"
         Using read As New System.IO.StreamReader(file2)
             fileReader2 = read.ReadToEnd
-            txthidecustom0.Text = fileReader2.ToString
+            txthidecustom0.Text = fileReader2
         End Using
         If file2 IsNot Nothing Then
             Dim Bytes() As Byte
@@ -217,7 +217,7 @@ Partial Public Class frmCustomView
             fileReader5 = read.ReadToEnd
             ' Unlike the other targets, txtcurrentname is not hidden here, so the decoded
             ' saved-view name is what the user sees.
-            txtcurrentname.Text = fileReader5.ToString
+            txtcurrentname.Text = fileReader5
         End Using
         If file5 IsNot Nothing Then
             Dim Bytes() As Byte

@@ -41,7 +41,7 @@ Public Class frmchart
             Using sw As New StreamReader(pathFile) 'open file
                 Dim str As String = "" 'string for save the content from file ini
                 str = sw.ReadToEnd()
-                txthidecnn.Text = str.ToString()
+                txthidecnn.Text = str
             End Using
             ' pathFile is a non-empty literal, so this test is always true and the decoding always
             ' runs.
@@ -76,7 +76,7 @@ Public Class frmchart
             Using sw As New StreamReader(pathFile2) 'open file
                 Dim str2 As String = "" 'string for save the content from file ini
                 str2 = sw.ReadToEnd()
-                txthidetable.Text = str2.ToString()
+                txthidetable.Text = str2
             End Using
             If Not pathFile2 Is Nothing Then
                 Dim strIn As String
@@ -99,7 +99,7 @@ Public Class frmchart
             Using sw As New StreamReader(pathFile3) 'open file
                 Dim str3 As String = "" 'string for save the content from file ini
                 str3 = sw.ReadToEnd()
-                txthidetable1.Text = str3.ToString()
+                txthidetable1.Text = str3
             End Using
             If Not pathFile3 Is Nothing Then
                 Dim strIn As String
