@@ -23,15 +23,15 @@ Partial Public Class frmCustomView
                         BindingSource1.DataSource = dt
                         BindingNavigator1.BindingSource = BindingSource1
                         dgv1.DataSource = BindingSource1
-                        Dim abc As String = Nothing
+                        Dim binaryText As String = Nothing
                         Dim binascii As StringBuilder = New StringBuilder()
                         Dim ascii As Encoding = Encoding.ASCII
                         For Each b As Byte In ascii.GetBytes("SELECT DISTINCT * FROM " & txthidetable.Text & " where Convert(date, [" & ComboBox1.SelectedItem.ToString & "])= Convert(date, getdate())")
                             binascii.Append(Convert.ToString(b, 2).PadLeft(8, "0"))
                             binascii.Append(" ")
                         Next
-                        abc = binascii.ToString.Substring(0, binascii.ToString.Length - 0)
-                        Me.txthidecustom.Text = abc
+                        binaryText = binascii.ToString.Substring(0, binascii.ToString.Length - 0)
+                        Me.txthidecustom.Text = binaryText
                         Using sw As New StreamWriter("My settings\Custom\NORVEDEX_Customcnn1.ini")
                             sw.Write(txthidecustom.Text.ToCharArray())
                             sw.Close()
@@ -62,15 +62,15 @@ Partial Public Class frmCustomView
                         BindingSource1.DataSource = dt
                         BindingNavigator1.BindingSource = BindingSource1
                         dgv1.DataSource = BindingSource1
-                        Dim abc As String = Nothing
+                        Dim binaryText As String = Nothing
                         Dim binascii As StringBuilder = New StringBuilder()
                         Dim ascii As Encoding = Encoding.ASCII
                         For Each b As Byte In ascii.GetBytes("SELECT DISTINCT * FROM " & txthidetable.Text & " where [" & ComboBox1.SelectedItem.ToString & "]>= Convert(date, getdate()) and [" & ComboBox1.SelectedItem.ToString & "] <= '" & DateTimePicker1.Text & "'")
                             binascii.Append(Convert.ToString(b, 2).PadLeft(8, "0"))
                             binascii.Append(" ")
                         Next
-                        abc = binascii.ToString.Substring(0, binascii.ToString.Length - 0)
-                        Me.txthidecustom.Text = abc
+                        binaryText = binascii.ToString.Substring(0, binascii.ToString.Length - 0)
+                        Me.txthidecustom.Text = binaryText
                         Using sw As New StreamWriter("My settings\Custom\NORVEDEX_Customcnn1.ini")
                             sw.Write(txthidecustom.Text.ToCharArray())
                             sw.Close()
@@ -101,15 +101,15 @@ Partial Public Class frmCustomView
                         BindingSource1.DataSource = dt
                         BindingNavigator1.BindingSource = BindingSource1
                         dgv1.DataSource = BindingSource1
-                        Dim abc As String = Nothing
+                        Dim binaryText As String = Nothing
                         Dim binascii As StringBuilder = New StringBuilder()
                         Dim ascii As Encoding = Encoding.ASCII
                         For Each b As Byte In ascii.GetBytes("SELECT DISTINCT * FROM " & txthidetable.Text & " where [" & ComboBox1.SelectedItem.ToString & "]<= Convert(date, getdate()) and [" & ComboBox1.SelectedItem.ToString & "] >= '" & DateTimePicker1.Text & "'")
                             binascii.Append(Convert.ToString(b, 2).PadLeft(8, "0"))
                             binascii.Append(" ")
                         Next
-                        abc = binascii.ToString.Substring(0, binascii.ToString.Length - 0)
-                        Me.txthidecustom.Text = abc
+                        binaryText = binascii.ToString.Substring(0, binascii.ToString.Length - 0)
+                        Me.txthidecustom.Text = binaryText
                         Using sw As New StreamWriter("My settings\Custom\NORVEDEX_Customcnn1.ini")
                             sw.Write(txthidecustom.Text.ToCharArray())
                             sw.Close()
@@ -140,15 +140,15 @@ Partial Public Class frmCustomView
                         BindingSource1.DataSource = dt
                         BindingNavigator1.BindingSource = BindingSource1
                         dgv1.DataSource = BindingSource1
-                        Dim abc As String = Nothing
+                        Dim binaryText As String = Nothing
                         Dim binascii As StringBuilder = New StringBuilder()
                         Dim ascii As Encoding = Encoding.ASCII
                         For Each b As Byte In ascii.GetBytes("SELECT DISTINCT * FROM " & txthidetable.Text & " where [" & ComboBox1.SelectedItem.ToString & "]<> Convert(date, getdate()) and [" & ComboBox1.SelectedItem.ToString & "] <= '" & DateTimePicker1.Text & "'")
                             binascii.Append(Convert.ToString(b, 2).PadLeft(8, "0"))
                             binascii.Append(" ")
                         Next
-                        abc = binascii.ToString.Substring(0, binascii.ToString.Length - 0)
-                        Me.txthidecustom.Text = abc
+                        binaryText = binascii.ToString.Substring(0, binascii.ToString.Length - 0)
+                        Me.txthidecustom.Text = binaryText
                         Using sw As New StreamWriter("My settings\Custom\NORVEDEX_Customcnn1.ini")
                             sw.Write(txthidecustom.Text.ToCharArray())
                             sw.Close()
@@ -179,15 +179,15 @@ Partial Public Class frmCustomView
                         BindingSource1.DataSource = dt
                         BindingNavigator1.BindingSource = BindingSource1
                         dgv1.DataSource = BindingSource1
-                        Dim abc As String = Nothing
+                        Dim binaryText As String = Nothing
                         Dim binascii As StringBuilder = New StringBuilder()
                         Dim ascii As Encoding = Encoding.ASCII
                         For Each b As Byte In ascii.GetBytes("SELECT DISTINCT * FROM " & txthidetable.Text & " where [" & ComboBox1.SelectedItem.ToString & "]<> Convert(date, getdate()) and [" & ComboBox1.SelectedItem.ToString & "] >= '" & DateTimePicker1.Text & "'")
                             binascii.Append(Convert.ToString(b, 2).PadLeft(8, "0"))
                             binascii.Append(" ")
                         Next
-                        abc = binascii.ToString.Substring(0, binascii.ToString.Length - 0)
-                        Me.txthidecustom.Text = abc
+                        binaryText = binascii.ToString.Substring(0, binascii.ToString.Length - 0)
+                        Me.txthidecustom.Text = binaryText
                         Using sw As New StreamWriter("My settings\Custom\NORVEDEX_Customcnn1.ini")
                             sw.Write(txthidecustom.Text.ToCharArray())
                             sw.Close()

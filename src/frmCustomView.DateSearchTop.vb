@@ -35,9 +35,9 @@ Partial Public Class frmCustomView
         Try
             ' With nothing selected, SelectedItem is Nothing and ToString throws. The outer Catch
             ' then ends the call without a message.
-            Dim A As String = ComboBox2.SelectedItem.ToString ' combobox Have today
+            Dim operatorText As String = ComboBox2.SelectedItem.ToString ' combobox Have today
             ' Each Case string must match a ComboBox2 item exactly; any other item runs no query.
-            Select Case A
+            Select Case operatorText
                 Case "Today"
                     Try
                         ' con is replaced on every search and closed after the fill, or in the

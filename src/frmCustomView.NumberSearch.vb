@@ -76,7 +76,7 @@ Partial Public Class frmCustomView
                             sw.Close()
                         End Using
 
-                        Dim test As String = Nothing
+                        Dim decodedQuery As String = Nothing
 
                         Dim clean = Regex.Replace(txthidecustom.Text, "[^01]", "")
 
@@ -85,9 +85,9 @@ Partial Public Class frmCustomView
                             number(n) = Convert.ToByte(clean.Substring(8 * n, 8), 2)
                         Next
 
-                        test = Encoding.ASCII.GetString(number)
+                        decodedQuery = Encoding.ASCII.GetString(number)
 
-                        txthidecustom.Text = test
+                        txthidecustom.Text = decodedQuery
                         Exit Sub
 
                     Catch ex As Exception
@@ -133,7 +133,7 @@ Partial Public Class frmCustomView
                             sw.Close()
                         End Using
 
-                        Dim test As String = Nothing
+                        Dim decodedQuery As String = Nothing
 
                         Dim clean = Regex.Replace(txthidecustom.Text, "[^01]", "")
 
@@ -142,9 +142,9 @@ Partial Public Class frmCustomView
                             number(n) = Convert.ToByte(clean.Substring(8 * n, 8), 2)
                         Next
 
-                        test = Encoding.ASCII.GetString(number)
+                        decodedQuery = Encoding.ASCII.GetString(number)
 
-                        txthidecustom.Text = test
+                        txthidecustom.Text = decodedQuery
 
                         Exit Sub
 
@@ -192,7 +192,7 @@ Partial Public Class frmCustomView
                             sw.Close()
                         End Using
 
-                        Dim test As String = Nothing
+                        Dim decodedQuery As String = Nothing
 
                         Dim clean = Regex.Replace(txthidecustom.Text, "[^01]", "")
 
@@ -201,9 +201,9 @@ Partial Public Class frmCustomView
                             number(n) = Convert.ToByte(clean.Substring(8 * n, 8), 2)
                         Next
 
-                        test = Encoding.ASCII.GetString(number)
+                        decodedQuery = Encoding.ASCII.GetString(number)
 
-                        txthidecustom.Text = test
+                        txthidecustom.Text = decodedQuery
 
                         Exit Sub
 
@@ -250,7 +250,7 @@ Partial Public Class frmCustomView
                             sw.Close()
                         End Using
 
-                        Dim test As String = Nothing
+                        Dim decodedQuery As String = Nothing
 
                         Dim clean = Regex.Replace(txthidecustom.Text, "[^01]", "")
 
@@ -259,9 +259,9 @@ Partial Public Class frmCustomView
                             number(n) = Convert.ToByte(clean.Substring(8 * n, 8), 2)
                         Next
 
-                        test = Encoding.ASCII.GetString(number)
+                        decodedQuery = Encoding.ASCII.GetString(number)
 
-                        txthidecustom.Text = test
+                        txthidecustom.Text = decodedQuery
                         Exit Sub
 
                     Catch ex As Exception
@@ -307,7 +307,7 @@ Partial Public Class frmCustomView
                             sw.Close()
                         End Using
 
-                        Dim test As String = Nothing
+                        Dim decodedQuery As String = Nothing
 
                         Dim clean = Regex.Replace(txthidecustom.Text, "[^01]", "")
 
@@ -316,9 +316,9 @@ Partial Public Class frmCustomView
                             number(n) = Convert.ToByte(clean.Substring(8 * n, 8), 2)
                         Next
 
-                        test = Encoding.ASCII.GetString(number)
+                        decodedQuery = Encoding.ASCII.GetString(number)
 
-                        txthidecustom.Text = test
+                        txthidecustom.Text = decodedQuery
 
                         Exit Sub
 
@@ -366,7 +366,7 @@ Partial Public Class frmCustomView
                         End Using
 
 
-                        Dim test As String = Nothing
+                        Dim decodedQuery As String = Nothing
 
                         Dim clean = Regex.Replace(txthidecustom.Text, "[^01]", "")
 
@@ -375,9 +375,9 @@ Partial Public Class frmCustomView
                             number(n) = Convert.ToByte(clean.Substring(8 * n, 8), 2)
                         Next
 
-                        test = Encoding.ASCII.GetString(number)
+                        decodedQuery = Encoding.ASCII.GetString(number)
 
-                        txthidecustom.Text = test
+                        txthidecustom.Text = decodedQuery
 
                     Catch ex As Exception
                         con.Close()

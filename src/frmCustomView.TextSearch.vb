@@ -12,12 +12,12 @@ Partial Public Class frmCustomView
     ''' </summary>
     Private Sub st()
         Try
-            Dim sqq As String
-            sqq = ComboBox2.SelectedItem.ToString
+            Dim operatorText As String
+            operatorText = ComboBox2.SelectedItem.ToString
             ' The branches compare against the exact item text, including case: "Begins with",
             ' "End with", "Does not end with" and so on. A renamed item silently falls through
             ' every branch.
-            If sqq = "Begins with" Then
+            If operatorText = "Begins with" Then
 
                 Try
                     Dim query As String
@@ -107,7 +107,7 @@ Partial Public Class frmCustomView
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
 
-            ElseIf sqq = "Contains" Then
+            ElseIf operatorText = "Contains" Then
                 Try
                     Dim query As String
                     Dim da As SqlDataAdapter
@@ -168,7 +168,7 @@ Partial Public Class frmCustomView
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
 
-            ElseIf sqq = "Equals" Then
+            ElseIf operatorText = "Equals" Then
 
                 Try
 
@@ -231,7 +231,7 @@ Partial Public Class frmCustomView
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
 
-            ElseIf sqq = "Do not Equal" Then
+            ElseIf operatorText = "Do not Equal" Then
                 Try
                     Dim query As String
                     Dim da As SqlDataAdapter
@@ -292,7 +292,7 @@ Partial Public Class frmCustomView
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
 
-            ElseIf sqq = "Does not Contain" Then
+            ElseIf operatorText = "Does not Contain" Then
                 Try
                     Dim query As String
                     Dim da As SqlDataAdapter
@@ -352,7 +352,7 @@ Partial Public Class frmCustomView
                     con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
-            ElseIf sqq = "Does not Begin with" Then
+            ElseIf operatorText = "Does not Begin with" Then
                 Try
                     Dim query As String
                     Dim da As SqlDataAdapter
@@ -412,7 +412,7 @@ Partial Public Class frmCustomView
                     con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
-            ElseIf sqq = "Does not end with" Then
+            ElseIf operatorText = "Does not end with" Then
                 Try
                     Dim query As String
                     Dim da As SqlDataAdapter
@@ -471,7 +471,7 @@ Partial Public Class frmCustomView
                     con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
-            ElseIf sqq = "End with" Then
+            ElseIf operatorText = "End with" Then
                 Try
                     Dim query As String
                     Dim da As SqlDataAdapter

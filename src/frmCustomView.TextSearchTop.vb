@@ -43,8 +43,8 @@ Partial Public Class frmCustomView
         Try
             ' The branch is chosen by the exact item text, so renaming an item in ComboBox2
             ' without changing the matching ElseIf disables that rule.
-            Dim rq1 As String = CStr(ComboBox2.SelectedItem.ToString)
-            If rq1 = "Begins with" Then
+            Dim operatorText As String = ComboBox2.SelectedItem.ToString
+            If operatorText = "Begins with" Then
                 Try
                     con = New SqlConnection(txthidecnn.Text)
                     'OPEN CONNECTION
@@ -127,7 +127,7 @@ Partial Public Class frmCustomView
                     MsgBox("Avdanced search cannot be performed" & vbNewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
 
-            ElseIf rq1 = "Contains" Then
+            ElseIf operatorText = "Contains" Then
                 Try
                     con = New SqlConnection(txthidecnn.Text)
                     'OPEN CONNECTION
@@ -183,7 +183,7 @@ Partial Public Class frmCustomView
                     MsgBox("Avdanced search cannot be performed" & vbNewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
 
-            ElseIf rq1 = "Equals" Then
+            ElseIf operatorText = "Equals" Then
                 Try
                     con = New SqlConnection(txthidecnn.Text)
                     'OPEN CONNECTION
@@ -239,7 +239,7 @@ Partial Public Class frmCustomView
                     MsgBox("Avdanced search cannot be performed" & vbNewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
 
-            ElseIf rq1 = "Do not Equal" Then
+            ElseIf operatorText = "Do not Equal" Then
                 Try
                     con = New SqlConnection(txthidecnn.Text)
                     'OPEN CONNECTION
@@ -294,7 +294,7 @@ Partial Public Class frmCustomView
                     MsgBox("Avdanced search cannot be performed" & vbNewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
 
-            ElseIf rq1 = "Does not Contain" Then
+            ElseIf operatorText = "Does not Contain" Then
                 Try
                     con = New SqlConnection(txthidecnn.Text)
                     'OPEN CONNECTION
@@ -348,7 +348,7 @@ Partial Public Class frmCustomView
                     MsgBox("Avdanced search cannot be performed" & vbNewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
 
-            ElseIf rq1 = "Does not Begin with" Then
+            ElseIf operatorText = "Does not Begin with" Then
                 Try
                     con = New SqlConnection(txthidecnn.Text)
                     'OPEN CONNECTION
@@ -402,7 +402,7 @@ Partial Public Class frmCustomView
                     MsgBox("Avdanced search cannot be performed" & vbNewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
 
-            ElseIf rq1 = "Does not end with" Then
+            ElseIf operatorText = "Does not end with" Then
                 Try
                     con = New SqlConnection(txthidecnn.Text)
                     'OPEN CONNECTION
@@ -456,7 +456,7 @@ Partial Public Class frmCustomView
                     MsgBox("Avdanced search cannot be performed" & vbNewLine & "Cause :" & ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
 
-            ElseIf rq1 = "End with" Then
+            ElseIf operatorText = "End with" Then
                 Try
                     con = New SqlConnection(txthidecnn.Text)
                     'OPEN CONNECTION
