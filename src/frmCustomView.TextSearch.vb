@@ -48,7 +48,7 @@ Partial Public Class frmCustomView
                     dgv1.DataSource = BindingSource1
 
                     Dim B As Byte
-                    Dim sb As String = Nothing
+                    Dim binaryText As String = Nothing
                     Dim BinaryData As New StringBuilder
                     ' The saved copy inlines the value instead of using @valor. Quotes are doubled
                     ' so the stored SQL stays one valid literal. ASCII encoding turns any
@@ -63,9 +63,9 @@ Partial Public Class frmCustomView
                         BinaryData.Append(" ")
                     Next
 
-                    sb = BinaryData.ToString.Substring(0, BinaryData.ToString.Length() - 0)
+                    binaryText = BinaryData.ToString.Substring(0, BinaryData.ToString.Length() - 0)
 
-                    txthidecustom.Text = sb
+                    txthidecustom.Text = binaryText
                     ' The relative path resolves against the current working directory, and the
                     ' file is overwritten on every search. If the folder is missing, the exception
                     ' goes to the message box below, after the grid has already been updated.
@@ -92,11 +92,11 @@ Partial Public Class frmCustomView
 
                     Next
 
-                    Dim sd1 As String = Nothing
-                    sd1 = System.Text.Encoding.ASCII.GetString(bytes)
+                    Dim decodedQuery As String = Nothing
+                    decodedQuery = System.Text.Encoding.ASCII.GetString(bytes)
                     ' This runs after the file is written, so the file keeps the binary form and
                     ' the box ends up with readable SQL.
-                    txthidecustom.Text = sd1
+                    txthidecustom.Text = decodedQuery
                     '====END========
 
                 Catch ex As Exception
@@ -130,16 +130,16 @@ Partial Public Class frmCustomView
                     dgv1.DataSource = BindingSource1
 
                     Dim B As Byte
-                    Dim sb As String = Nothing
+                    Dim binaryText As String = Nothing
                     Dim BinaryData As New StringBuilder
                     For Each B In System.Text.Encoding.ASCII.GetBytes("SELECT DISTINCT * FROM " + txthidetable.Text & "where" & "[" & ComboBox1.SelectedItem.ToString.Replace("]", "]]") & "]" & "like '%" & txtvalor.Text.Replace("'", "''") & "%" & "'")
                         BinaryData.Append(Convert.ToString(B, 2).PadLeft(8, "0"))
                         BinaryData.Append(" ")
                     Next
 
-                    sb = BinaryData.ToString.Substring(0, BinaryData.ToString.Length() - 0)
+                    binaryText = BinaryData.ToString.Substring(0, BinaryData.ToString.Length() - 0)
 
-                    txthidecustom.Text = sb
+                    txthidecustom.Text = binaryText
                     Dim sw As New StreamWriter("My settings\Custom\NORVEDEX_Customcnn1.ini")
                     Using sw
                         sw.Write(txthidecustom.Text.ToCharArray)
@@ -158,9 +158,9 @@ Partial Public Class frmCustomView
 
                     Next
 
-                    Dim sd1 As String = Nothing
-                    sd1 = System.Text.Encoding.ASCII.GetString(bytes)
-                    txthidecustom.Text = sd1
+                    Dim decodedQuery As String = Nothing
+                    decodedQuery = System.Text.Encoding.ASCII.GetString(bytes)
+                    txthidecustom.Text = decodedQuery
                     '====END========
 
                 Catch ex As Exception
@@ -193,16 +193,16 @@ Partial Public Class frmCustomView
                     dgv1.DataSource = BindingSource1
 
                     Dim B As Byte
-                    Dim sb As String = Nothing
+                    Dim binaryText As String = Nothing
                     Dim BinaryData As New StringBuilder
                     For Each B In System.Text.Encoding.ASCII.GetBytes("SELECT DISTINCT * FROM " + txthidetable.Text & "where" & "[" & ComboBox1.SelectedItem.ToString.Replace("]", "]]") & "]" & "like '" & txtvalor.Text.Replace("'", "''") & "'")
                         BinaryData.Append(Convert.ToString(B, 2).PadLeft(8, "0"))
                         BinaryData.Append(" ")
                     Next
 
-                    sb = BinaryData.ToString.Substring(0, BinaryData.ToString.Length() - 0)
+                    binaryText = BinaryData.ToString.Substring(0, BinaryData.ToString.Length() - 0)
 
-                    txthidecustom.Text = sb
+                    txthidecustom.Text = binaryText
                     Dim sw As New StreamWriter("My settings\Custom\NORVEDEX_Customcnn1.ini")
                     Using sw
                         sw.Write(txthidecustom.Text.ToCharArray)
@@ -221,9 +221,9 @@ Partial Public Class frmCustomView
 
                     Next
 
-                    Dim sd1 As String = Nothing
-                    sd1 = System.Text.Encoding.ASCII.GetString(bytes)
-                    txthidecustom.Text = sd1
+                    Dim decodedQuery As String = Nothing
+                    decodedQuery = System.Text.Encoding.ASCII.GetString(bytes)
+                    txthidecustom.Text = decodedQuery
                     '====END========
 
                 Catch ex As Exception
@@ -254,16 +254,16 @@ Partial Public Class frmCustomView
                     dgv1.DataSource = BindingSource1
 
                     Dim B As Byte
-                    Dim sb As String = Nothing
+                    Dim binaryText As String = Nothing
                     Dim BinaryData As New StringBuilder
                     For Each B In System.Text.Encoding.ASCII.GetBytes("SELECT DISTINCT * FROM " + txthidetable.Text & "where" & "[" & ComboBox1.SelectedItem.ToString.Replace("]", "]]") & "]" & "<> '" & txtvalor.Text.Replace("'", "''") & "'")
                         BinaryData.Append(Convert.ToString(B, 2).PadLeft(8, "0"))
                         BinaryData.Append(" ")
                     Next
 
-                    sb = BinaryData.ToString.Substring(0, BinaryData.ToString.Length() - 0)
+                    binaryText = BinaryData.ToString.Substring(0, BinaryData.ToString.Length() - 0)
 
-                    txthidecustom.Text = sb
+                    txthidecustom.Text = binaryText
                     Dim sw As New StreamWriter("My settings\Custom\NORVEDEX_Customcnn1.ini")
                     Using sw
                         sw.Write(txthidecustom.Text.ToCharArray)
@@ -282,9 +282,9 @@ Partial Public Class frmCustomView
 
                     Next
 
-                    Dim sd1 As String = Nothing
-                    sd1 = System.Text.Encoding.ASCII.GetString(bytes)
-                    txthidecustom.Text = sd1
+                    Dim decodedQuery As String = Nothing
+                    decodedQuery = System.Text.Encoding.ASCII.GetString(bytes)
+                    txthidecustom.Text = decodedQuery
                     '====END========
 
                 Catch ex As Exception
@@ -315,16 +315,16 @@ Partial Public Class frmCustomView
                     dgv1.DataSource = BindingSource1
 
                     Dim B As Byte
-                    Dim sb As String = Nothing
+                    Dim binaryText As String = Nothing
                     Dim BinaryData As New StringBuilder
                     For Each B In System.Text.Encoding.ASCII.GetBytes("SELECT DISTINCT * FROM " + txthidetable.Text & "where" & "[" & ComboBox1.SelectedItem.ToString.Replace("]", "]]") & "]" & "not like '%" & txtvalor.Text.Replace("'", "''") & "%" & "'")
                         BinaryData.Append(Convert.ToString(B, 2).PadLeft(8, "0"))
                         BinaryData.Append(" ")
                     Next
 
-                    sb = BinaryData.ToString.Substring(0, BinaryData.ToString.Length() - 0)
+                    binaryText = BinaryData.ToString.Substring(0, BinaryData.ToString.Length() - 0)
 
-                    txthidecustom.Text = sb
+                    txthidecustom.Text = binaryText
                     Dim sw As New StreamWriter("My settings\Custom\NORVEDEX_Customcnn1.ini")
                     Using sw
                         sw.Write(txthidecustom.Text.ToCharArray)
@@ -343,9 +343,9 @@ Partial Public Class frmCustomView
 
                     Next
 
-                    Dim sd1 As String = Nothing
-                    sd1 = System.Text.Encoding.ASCII.GetString(bytes)
-                    txthidecustom.Text = sd1
+                    Dim decodedQuery As String = Nothing
+                    decodedQuery = System.Text.Encoding.ASCII.GetString(bytes)
+                    txthidecustom.Text = decodedQuery
                     '====END========
 
                 Catch ex As Exception
@@ -375,16 +375,16 @@ Partial Public Class frmCustomView
                     dgv1.DataSource = BindingSource1
 
                     Dim B As Byte
-                    Dim sb As String = Nothing
+                    Dim binaryText As String = Nothing
                     Dim BinaryData As New StringBuilder
                     For Each B In System.Text.Encoding.ASCII.GetBytes("SELECT DISTINCT * FROM " + txthidetable.Text & "where" & "[" & ComboBox1.SelectedItem.ToString.Replace("]", "]]") & "]" & "not like '" & txtvalor.Text.Replace("'", "''") & "%" & "'")
                         BinaryData.Append(Convert.ToString(B, 2).PadLeft(8, "0"))
                         BinaryData.Append(" ")
                     Next
 
-                    sb = BinaryData.ToString.Substring(0, BinaryData.ToString.Length() - 0)
+                    binaryText = BinaryData.ToString.Substring(0, BinaryData.ToString.Length() - 0)
 
-                    txthidecustom.Text = sb
+                    txthidecustom.Text = binaryText
                     Dim sw As New StreamWriter("My settings\Custom\NORVEDEX_Customcnn1.ini")
                     Using sw
                         sw.Write(txthidecustom.Text.ToCharArray)
@@ -403,9 +403,9 @@ Partial Public Class frmCustomView
 
                     Next
 
-                    Dim sd1 As String = Nothing
-                    sd1 = System.Text.Encoding.ASCII.GetString(bytes)
-                    txthidecustom.Text = sd1
+                    Dim decodedQuery As String = Nothing
+                    decodedQuery = System.Text.Encoding.ASCII.GetString(bytes)
+                    txthidecustom.Text = decodedQuery
                     '====END========
 
                 Catch ex As Exception
@@ -434,16 +434,16 @@ Partial Public Class frmCustomView
                     dgv1.DataSource = BindingSource1
 
                     Dim B As Byte
-                    Dim sb As String = Nothing
+                    Dim binaryText As String = Nothing
                     Dim BinaryData As New StringBuilder
                     For Each B In System.Text.Encoding.ASCII.GetBytes("SELECT DISTINCT * FROM " + txthidetable.Text & "where" & "[" & ComboBox1.SelectedItem.ToString.Replace("]", "]]") & "]" & "not like '%" & txtvalor.Text.Replace("'", "''") & "'")
                         BinaryData.Append(Convert.ToString(B, 2).PadLeft(8, "0"))
                         BinaryData.Append(" ")
                     Next
 
-                    sb = BinaryData.ToString.Substring(0, BinaryData.ToString.Length() - 0)
+                    binaryText = BinaryData.ToString.Substring(0, BinaryData.ToString.Length() - 0)
 
-                    txthidecustom.Text = sb
+                    txthidecustom.Text = binaryText
                     Dim sw As New StreamWriter("My settings\Custom\NORVEDEX_Customcnn1.ini")
                     Using sw
                         sw.Write(txthidecustom.Text.ToCharArray)
@@ -462,9 +462,9 @@ Partial Public Class frmCustomView
 
                     Next
 
-                    Dim sd1 As String = Nothing
-                    sd1 = System.Text.Encoding.ASCII.GetString(bytes)
-                    txthidecustom.Text = sd1
+                    Dim decodedQuery As String = Nothing
+                    decodedQuery = System.Text.Encoding.ASCII.GetString(bytes)
+                    txthidecustom.Text = decodedQuery
                     '====END========
 
                 Catch ex As Exception
@@ -494,16 +494,16 @@ Partial Public Class frmCustomView
                     dgv1.DataSource = BindingSource1
 
                     Dim B As Byte
-                    Dim sb As String = Nothing
+                    Dim binaryText As String = Nothing
                     Dim BinaryData As New StringBuilder
                     For Each B In System.Text.Encoding.ASCII.GetBytes("SELECT DISTINCT * FROM " + txthidetable.Text & "where" & "[" & ComboBox1.SelectedItem.ToString.Replace("]", "]]") & "]" & "like '%" & txtvalor.Text.Replace("'", "''") & "'")
                         BinaryData.Append(Convert.ToString(B, 2).PadLeft(8, "0"))
                         BinaryData.Append(" ")
                     Next
 
-                    sb = BinaryData.ToString.Substring(0, BinaryData.ToString.Length() - 0)
+                    binaryText = BinaryData.ToString.Substring(0, BinaryData.ToString.Length() - 0)
 
-                    txthidecustom.Text = sb
+                    txthidecustom.Text = binaryText
                     Dim sw As New StreamWriter("My settings\Custom\NORVEDEX_Customcnn1.ini")
                     Using sw
                         sw.Write(txthidecustom.Text.ToCharArray)
@@ -522,9 +522,9 @@ Partial Public Class frmCustomView
 
                     Next
 
-                    Dim sd1 As String = Nothing
-                    sd1 = System.Text.Encoding.ASCII.GetString(bytes)
-                    txthidecustom.Text = sd1
+                    Dim decodedQuery As String = Nothing
+                    decodedQuery = System.Text.Encoding.ASCII.GetString(bytes)
+                    txthidecustom.Text = decodedQuery
                     '====END========
 
 

@@ -13,12 +13,12 @@ Partial Public Class frmCustomView
     ''' </summary>
     Private Sub hourcbo()
         Try
-            Dim cbo As String
-            cbo = ComboBox2.SelectedItem.ToString
+            Dim operatorText As String
+            operatorText = ComboBox2.SelectedItem.ToString
             ' These labels must match, character for character, the items the "time" branch of
             ' ComboBox1_SelectedIndexChanged adds. Any other selection, including the date
             ' options, matches no Case and does nothing.
-            Select Case cbo
+            Select Case operatorText
 
                 Case Is = "Now"
 
@@ -278,8 +278,8 @@ Partial Public Class frmCustomView
     ''' is called before that text is read, so the list follows whatever that call leaves there.
     ''' </summary>
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
-        Dim cbo As Integer
-        cbo = ComboBox1.SelectedIndex
+        Dim columnIndex As Integer
+        columnIndex = ComboBox1.SelectedIndex
         datatype()
         ' Clearing first stops lists from piling up. A type name that matches no Case below leaves
         ' ComboBox2 empty, and DateTimePicker1 and txtvalor keep their previous visibility.
