@@ -12,12 +12,12 @@ Partial Public Class frmCustomView
     ''' </summary>
     Private Sub st()
         Try
-            Dim sqq As String
-            sqq = ComboBox2.SelectedItem.ToString
+            Dim operatorText As String
+            operatorText = ComboBox2.SelectedItem.ToString
             ' The branches compare against the exact item text, including case: "Begins with",
             ' "End with", "Does not end with" and so on. A renamed item silently falls through
             ' every branch.
-            If sqq = "Begins with" Then
+            If operatorText = "Begins with" Then
 
                 Try
                     Dim query As String
@@ -48,7 +48,7 @@ Partial Public Class frmCustomView
                     dgv1.DataSource = BindingSource1
 
                     Dim B As Byte
-                    Dim sb As String = Nothing
+                    Dim binaryText As String = Nothing
                     Dim BinaryData As New StringBuilder
                     ' The saved copy inlines the value instead of using @valor. Quotes are doubled
                     ' so the stored SQL stays one valid literal. ASCII encoding turns any
@@ -63,9 +63,9 @@ Partial Public Class frmCustomView
                         BinaryData.Append(" ")
                     Next
 
-                    sb = BinaryData.ToString.Substring(0, BinaryData.ToString.Length() - 0)
+                    binaryText = BinaryData.ToString.Substring(0, BinaryData.ToString.Length() - 0)
 
-                    txthidecustom.Text = sb
+                    txthidecustom.Text = binaryText
                     ' The relative path resolves against the current working directory, and the
                     ' file is overwritten on every search. If the folder is missing, the exception
                     ' goes to the message box below, after the grid has already been updated.
@@ -92,11 +92,11 @@ Partial Public Class frmCustomView
 
                     Next
 
-                    Dim sd1 As String = Nothing
-                    sd1 = System.Text.Encoding.ASCII.GetString(bytes)
+                    Dim decodedQuery As String = Nothing
+                    decodedQuery = System.Text.Encoding.ASCII.GetString(bytes)
                     ' This runs after the file is written, so the file keeps the binary form and
                     ' the box ends up with readable SQL.
-                    txthidecustom.Text = sd1
+                    txthidecustom.Text = decodedQuery
                     '====END========
 
                 Catch ex As Exception
@@ -107,7 +107,7 @@ Partial Public Class frmCustomView
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
 
-            ElseIf sqq = "Contains" Then
+            ElseIf operatorText = "Contains" Then
                 Try
                     Dim query As String
                     Dim da As SqlDataAdapter
@@ -130,16 +130,16 @@ Partial Public Class frmCustomView
                     dgv1.DataSource = BindingSource1
 
                     Dim B As Byte
-                    Dim sb As String = Nothing
+                    Dim binaryText As String = Nothing
                     Dim BinaryData As New StringBuilder
                     For Each B In System.Text.Encoding.ASCII.GetBytes("SELECT DISTINCT * FROM " + txthidetable.Text & "where" & "[" & ComboBox1.SelectedItem.ToString.Replace("]", "]]") & "]" & "like '%" & txtvalor.Text.Replace("'", "''") & "%" & "'")
                         BinaryData.Append(Convert.ToString(B, 2).PadLeft(8, "0"))
                         BinaryData.Append(" ")
                     Next
 
-                    sb = BinaryData.ToString.Substring(0, BinaryData.ToString.Length() - 0)
+                    binaryText = BinaryData.ToString.Substring(0, BinaryData.ToString.Length() - 0)
 
-                    txthidecustom.Text = sb
+                    txthidecustom.Text = binaryText
                     Dim sw As New StreamWriter("My settings\Custom\NORVEDEX_Customcnn1.ini")
                     Using sw
                         sw.Write(txthidecustom.Text.ToCharArray)
@@ -158,9 +158,9 @@ Partial Public Class frmCustomView
 
                     Next
 
-                    Dim sd1 As String = Nothing
-                    sd1 = System.Text.Encoding.ASCII.GetString(bytes)
-                    txthidecustom.Text = sd1
+                    Dim decodedQuery As String = Nothing
+                    decodedQuery = System.Text.Encoding.ASCII.GetString(bytes)
+                    txthidecustom.Text = decodedQuery
                     '====END========
 
                 Catch ex As Exception
@@ -168,7 +168,7 @@ Partial Public Class frmCustomView
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
 
-            ElseIf sqq = "Equals" Then
+            ElseIf operatorText = "Equals" Then
 
                 Try
 
@@ -193,16 +193,16 @@ Partial Public Class frmCustomView
                     dgv1.DataSource = BindingSource1
 
                     Dim B As Byte
-                    Dim sb As String = Nothing
+                    Dim binaryText As String = Nothing
                     Dim BinaryData As New StringBuilder
                     For Each B In System.Text.Encoding.ASCII.GetBytes("SELECT DISTINCT * FROM " + txthidetable.Text & "where" & "[" & ComboBox1.SelectedItem.ToString.Replace("]", "]]") & "]" & "like '" & txtvalor.Text.Replace("'", "''") & "'")
                         BinaryData.Append(Convert.ToString(B, 2).PadLeft(8, "0"))
                         BinaryData.Append(" ")
                     Next
 
-                    sb = BinaryData.ToString.Substring(0, BinaryData.ToString.Length() - 0)
+                    binaryText = BinaryData.ToString.Substring(0, BinaryData.ToString.Length() - 0)
 
-                    txthidecustom.Text = sb
+                    txthidecustom.Text = binaryText
                     Dim sw As New StreamWriter("My settings\Custom\NORVEDEX_Customcnn1.ini")
                     Using sw
                         sw.Write(txthidecustom.Text.ToCharArray)
@@ -221,9 +221,9 @@ Partial Public Class frmCustomView
 
                     Next
 
-                    Dim sd1 As String = Nothing
-                    sd1 = System.Text.Encoding.ASCII.GetString(bytes)
-                    txthidecustom.Text = sd1
+                    Dim decodedQuery As String = Nothing
+                    decodedQuery = System.Text.Encoding.ASCII.GetString(bytes)
+                    txthidecustom.Text = decodedQuery
                     '====END========
 
                 Catch ex As Exception
@@ -231,7 +231,7 @@ Partial Public Class frmCustomView
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
 
-            ElseIf sqq = "Do not Equal" Then
+            ElseIf operatorText = "Do not Equal" Then
                 Try
                     Dim query As String
                     Dim da As SqlDataAdapter
@@ -254,16 +254,16 @@ Partial Public Class frmCustomView
                     dgv1.DataSource = BindingSource1
 
                     Dim B As Byte
-                    Dim sb As String = Nothing
+                    Dim binaryText As String = Nothing
                     Dim BinaryData As New StringBuilder
                     For Each B In System.Text.Encoding.ASCII.GetBytes("SELECT DISTINCT * FROM " + txthidetable.Text & "where" & "[" & ComboBox1.SelectedItem.ToString.Replace("]", "]]") & "]" & "<> '" & txtvalor.Text.Replace("'", "''") & "'")
                         BinaryData.Append(Convert.ToString(B, 2).PadLeft(8, "0"))
                         BinaryData.Append(" ")
                     Next
 
-                    sb = BinaryData.ToString.Substring(0, BinaryData.ToString.Length() - 0)
+                    binaryText = BinaryData.ToString.Substring(0, BinaryData.ToString.Length() - 0)
 
-                    txthidecustom.Text = sb
+                    txthidecustom.Text = binaryText
                     Dim sw As New StreamWriter("My settings\Custom\NORVEDEX_Customcnn1.ini")
                     Using sw
                         sw.Write(txthidecustom.Text.ToCharArray)
@@ -282,9 +282,9 @@ Partial Public Class frmCustomView
 
                     Next
 
-                    Dim sd1 As String = Nothing
-                    sd1 = System.Text.Encoding.ASCII.GetString(bytes)
-                    txthidecustom.Text = sd1
+                    Dim decodedQuery As String = Nothing
+                    decodedQuery = System.Text.Encoding.ASCII.GetString(bytes)
+                    txthidecustom.Text = decodedQuery
                     '====END========
 
                 Catch ex As Exception
@@ -292,7 +292,7 @@ Partial Public Class frmCustomView
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
 
-            ElseIf sqq = "Does not Contain" Then
+            ElseIf operatorText = "Does not Contain" Then
                 Try
                     Dim query As String
                     Dim da As SqlDataAdapter
@@ -315,16 +315,16 @@ Partial Public Class frmCustomView
                     dgv1.DataSource = BindingSource1
 
                     Dim B As Byte
-                    Dim sb As String = Nothing
+                    Dim binaryText As String = Nothing
                     Dim BinaryData As New StringBuilder
                     For Each B In System.Text.Encoding.ASCII.GetBytes("SELECT DISTINCT * FROM " + txthidetable.Text & "where" & "[" & ComboBox1.SelectedItem.ToString.Replace("]", "]]") & "]" & "not like '%" & txtvalor.Text.Replace("'", "''") & "%" & "'")
                         BinaryData.Append(Convert.ToString(B, 2).PadLeft(8, "0"))
                         BinaryData.Append(" ")
                     Next
 
-                    sb = BinaryData.ToString.Substring(0, BinaryData.ToString.Length() - 0)
+                    binaryText = BinaryData.ToString.Substring(0, BinaryData.ToString.Length() - 0)
 
-                    txthidecustom.Text = sb
+                    txthidecustom.Text = binaryText
                     Dim sw As New StreamWriter("My settings\Custom\NORVEDEX_Customcnn1.ini")
                     Using sw
                         sw.Write(txthidecustom.Text.ToCharArray)
@@ -343,16 +343,16 @@ Partial Public Class frmCustomView
 
                     Next
 
-                    Dim sd1 As String = Nothing
-                    sd1 = System.Text.Encoding.ASCII.GetString(bytes)
-                    txthidecustom.Text = sd1
+                    Dim decodedQuery As String = Nothing
+                    decodedQuery = System.Text.Encoding.ASCII.GetString(bytes)
+                    txthidecustom.Text = decodedQuery
                     '====END========
 
                 Catch ex As Exception
                     con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
-            ElseIf sqq = "Does not Begin with" Then
+            ElseIf operatorText = "Does not Begin with" Then
                 Try
                     Dim query As String
                     Dim da As SqlDataAdapter
@@ -375,16 +375,16 @@ Partial Public Class frmCustomView
                     dgv1.DataSource = BindingSource1
 
                     Dim B As Byte
-                    Dim sb As String = Nothing
+                    Dim binaryText As String = Nothing
                     Dim BinaryData As New StringBuilder
                     For Each B In System.Text.Encoding.ASCII.GetBytes("SELECT DISTINCT * FROM " + txthidetable.Text & "where" & "[" & ComboBox1.SelectedItem.ToString.Replace("]", "]]") & "]" & "not like '" & txtvalor.Text.Replace("'", "''") & "%" & "'")
                         BinaryData.Append(Convert.ToString(B, 2).PadLeft(8, "0"))
                         BinaryData.Append(" ")
                     Next
 
-                    sb = BinaryData.ToString.Substring(0, BinaryData.ToString.Length() - 0)
+                    binaryText = BinaryData.ToString.Substring(0, BinaryData.ToString.Length() - 0)
 
-                    txthidecustom.Text = sb
+                    txthidecustom.Text = binaryText
                     Dim sw As New StreamWriter("My settings\Custom\NORVEDEX_Customcnn1.ini")
                     Using sw
                         sw.Write(txthidecustom.Text.ToCharArray)
@@ -403,16 +403,16 @@ Partial Public Class frmCustomView
 
                     Next
 
-                    Dim sd1 As String = Nothing
-                    sd1 = System.Text.Encoding.ASCII.GetString(bytes)
-                    txthidecustom.Text = sd1
+                    Dim decodedQuery As String = Nothing
+                    decodedQuery = System.Text.Encoding.ASCII.GetString(bytes)
+                    txthidecustom.Text = decodedQuery
                     '====END========
 
                 Catch ex As Exception
                     con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
-            ElseIf sqq = "Does not end with" Then
+            ElseIf operatorText = "Does not end with" Then
                 Try
                     Dim query As String
                     Dim da As SqlDataAdapter
@@ -434,16 +434,16 @@ Partial Public Class frmCustomView
                     dgv1.DataSource = BindingSource1
 
                     Dim B As Byte
-                    Dim sb As String = Nothing
+                    Dim binaryText As String = Nothing
                     Dim BinaryData As New StringBuilder
                     For Each B In System.Text.Encoding.ASCII.GetBytes("SELECT DISTINCT * FROM " + txthidetable.Text & "where" & "[" & ComboBox1.SelectedItem.ToString.Replace("]", "]]") & "]" & "not like '%" & txtvalor.Text.Replace("'", "''") & "'")
                         BinaryData.Append(Convert.ToString(B, 2).PadLeft(8, "0"))
                         BinaryData.Append(" ")
                     Next
 
-                    sb = BinaryData.ToString.Substring(0, BinaryData.ToString.Length() - 0)
+                    binaryText = BinaryData.ToString.Substring(0, BinaryData.ToString.Length() - 0)
 
-                    txthidecustom.Text = sb
+                    txthidecustom.Text = binaryText
                     Dim sw As New StreamWriter("My settings\Custom\NORVEDEX_Customcnn1.ini")
                     Using sw
                         sw.Write(txthidecustom.Text.ToCharArray)
@@ -462,16 +462,16 @@ Partial Public Class frmCustomView
 
                     Next
 
-                    Dim sd1 As String = Nothing
-                    sd1 = System.Text.Encoding.ASCII.GetString(bytes)
-                    txthidecustom.Text = sd1
+                    Dim decodedQuery As String = Nothing
+                    decodedQuery = System.Text.Encoding.ASCII.GetString(bytes)
+                    txthidecustom.Text = decodedQuery
                     '====END========
 
                 Catch ex As Exception
                     con.Close()
                     MsgBox("Avdanced search cannot be performed" + vbNewLine + "Cause :" + ex.Message, MsgBoxStyle.Exclamation, "Advanced Search info")
                 End Try
-            ElseIf sqq = "End with" Then
+            ElseIf operatorText = "End with" Then
                 Try
                     Dim query As String
                     Dim da As SqlDataAdapter
@@ -494,16 +494,16 @@ Partial Public Class frmCustomView
                     dgv1.DataSource = BindingSource1
 
                     Dim B As Byte
-                    Dim sb As String = Nothing
+                    Dim binaryText As String = Nothing
                     Dim BinaryData As New StringBuilder
                     For Each B In System.Text.Encoding.ASCII.GetBytes("SELECT DISTINCT * FROM " + txthidetable.Text & "where" & "[" & ComboBox1.SelectedItem.ToString.Replace("]", "]]") & "]" & "like '%" & txtvalor.Text.Replace("'", "''") & "'")
                         BinaryData.Append(Convert.ToString(B, 2).PadLeft(8, "0"))
                         BinaryData.Append(" ")
                     Next
 
-                    sb = BinaryData.ToString.Substring(0, BinaryData.ToString.Length() - 0)
+                    binaryText = BinaryData.ToString.Substring(0, BinaryData.ToString.Length() - 0)
 
-                    txthidecustom.Text = sb
+                    txthidecustom.Text = binaryText
                     Dim sw As New StreamWriter("My settings\Custom\NORVEDEX_Customcnn1.ini")
                     Using sw
                         sw.Write(txthidecustom.Text.ToCharArray)
@@ -522,9 +522,9 @@ Partial Public Class frmCustomView
 
                     Next
 
-                    Dim sd1 As String = Nothing
-                    sd1 = System.Text.Encoding.ASCII.GetString(bytes)
-                    txthidecustom.Text = sd1
+                    Dim decodedQuery As String = Nothing
+                    decodedQuery = System.Text.Encoding.ASCII.GetString(bytes)
+                    txthidecustom.Text = decodedQuery
                     '====END========
 
 
