@@ -39,7 +39,7 @@ Partial Class table_update
         Me.txtcurrenttable = New System.Windows.Forms.TextBox()
         Me.txtcolumn = New System.Windows.Forms.TextBox()
         Me.Label5 = New System.Windows.Forms.Label()
-        Me.btnAdd = New System.Windows.Forms.Button()
+        Me.btnPreview = New System.Windows.Forms.Button()
         Me.Label7 = New System.Windows.Forms.Label()
         Me.ComboBox1 = New System.Windows.Forms.ComboBox()
         Me.CheckBox1 = New System.Windows.Forms.CheckBox()
@@ -219,17 +219,17 @@ Partial Class table_update
         Me.Label5.TabIndex = 82
         Me.Label5.Text = "Add column name :"
         '
-        'btnAdd
+        'btnPreview
         '
-        Me.btnAdd.Image = CType(resources.GetObject("btnAdd.Image"), System.Drawing.Image)
-        Me.btnAdd.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.btnAdd.Location = New System.Drawing.Point(492, 132)
-        Me.btnAdd.Name = "btnAdd"
-        Me.btnAdd.Size = New System.Drawing.Size(72, 24)
-        Me.btnAdd.TabIndex = 8
-        Me.btnAdd.Text = "Preview"
-        Me.btnAdd.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.btnAdd.UseVisualStyleBackColor = True
+        Me.btnPreview.Image = CType(resources.GetObject("btnPreview.Image"), System.Drawing.Image)
+        Me.btnPreview.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.btnPreview.Location = New System.Drawing.Point(492, 132)
+        Me.btnPreview.Name = "btnPreview"
+        Me.btnPreview.Size = New System.Drawing.Size(72, 24)
+        Me.btnPreview.TabIndex = 8
+        Me.btnPreview.Text = "Preview"
+        Me.btnPreview.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnPreview.UseVisualStyleBackColor = True
         '
         'Label7
         '
@@ -480,7 +480,7 @@ Partial Class table_update
         Me.Controls.Add(Me.GroupBox2)
         Me.Controls.Add(Me.txtcolumn)
         Me.Controls.Add(Me.Label5)
-        Me.Controls.Add(Me.btnAdd)
+        Me.Controls.Add(Me.btnPreview)
         Me.Controls.Add(Me.Label7)
         Me.Controls.Add(Me.ComboBox1)
         Me.Controls.Add(Me.CheckBox1)
@@ -529,7 +529,7 @@ Partial Class table_update
     Friend WithEvents txtcurrenttable As System.Windows.Forms.TextBox
     Friend WithEvents txtcolumn As System.Windows.Forms.TextBox
     Friend WithEvents Label5 As System.Windows.Forms.Label
-    Friend WithEvents btnAdd As System.Windows.Forms.Button
+    Friend WithEvents btnPreview As System.Windows.Forms.Button
     Friend WithEvents Label7 As System.Windows.Forms.Label
     Friend WithEvents ComboBox1 As System.Windows.Forms.ComboBox
     Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox

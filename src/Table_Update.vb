@@ -41,7 +41,7 @@ Public Class table_update
         ComboBox1.Enabled = False
         CheckBox1.Enabled = False
         CheckBox2.Enabled = False
-        btnAdd.Enabled = False
+        btnPreview.Enabled = False
         btnAdd1.Enabled = False
         txtlength.Enabled = False
 
@@ -198,7 +198,7 @@ Public Class table_update
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExecute.Click
+    Private Sub btnExecute_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExecute.Click
         Try
 
 
@@ -220,11 +220,11 @@ Public Class table_update
             ComboBox1.Text = ""
             dgv1.Rows.Clear()
             txtresult.Clear()
-            btnAdd.Enabled = False
+            btnPreview.Enabled = False
             txtcolumn.Enabled = False
             ComboBox1.Enabled = False
             btnAdd1.Enabled = False
-            btnAdd.Enabled = False
+            btnPreview.Enabled = False
             btnAdd1.Enabled = False
 
 
@@ -240,25 +240,25 @@ Public Class table_update
             ComboBox1.Enabled = True
             CheckBox1.Enabled = True
             CheckBox2.Enabled = False
-            btnAdd.Enabled = True
+            btnPreview.Enabled = True
         ElseIf RadioButton2.Checked = True Then
             txtcolumn.Enabled = True
             txtlength.Enabled = False
             ComboBox1.Enabled = False
             CheckBox1.Enabled = False
             CheckBox2.Enabled = False
-            btnAdd.Enabled = True
+            btnPreview.Enabled = True
         ElseIf RadioButton3.Checked = True Then
             txtcolumn.Enabled = True
             txtlength.Enabled = True
             ComboBox1.Enabled = True
             CheckBox1.Enabled = True
             CheckBox2.Enabled = False
-            btnAdd.Enabled = True
+            btnPreview.Enabled = True
         End If
     End Sub
 
-    Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
+    Private Sub btnPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreview.Click
 
         If RadioButton1.Checked = True Or RadioButton3.Checked = True Then
             If (ComboBox1.Text <> "" And txtcolumn.Text <> "") Then
@@ -282,7 +282,7 @@ Public Class table_update
         End If
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd1.Click
+    Private Sub btnAdd1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd1.Click
 
         dgv1.Columns(0).Visible = True
         dgv1.Columns(1).Visible = True
@@ -322,7 +322,7 @@ Public Class table_update
         CheckBox1.Enabled = False
         CheckBox2.Enabled = False
         btnAdd1.Enabled = False
-        btnAdd.Enabled = False
+        btnPreview.Enabled = False
     End Sub
 
     Private Sub TreeView1_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
@@ -336,7 +336,7 @@ Public Class table_update
         ComboBox1.Enabled = False
         CheckBox1.Enabled = False
         CheckBox2.Enabled = False
-        btnAdd.Enabled = False
+        btnPreview.Enabled = False
         btnAdd1.Enabled = False
         txtlength.Enabled = False
         txtcolumn.Text = ""
@@ -350,7 +350,7 @@ Public Class table_update
         ComboBox1.Enabled = False
         CheckBox1.Enabled = False
         CheckBox2.Enabled = False
-        btnAdd.Enabled = False
+        btnPreview.Enabled = False
         btnAdd1.Enabled = False
         txtlength.Enabled = False
         txtcolumn.Text = ""
@@ -364,7 +364,7 @@ Public Class table_update
         ComboBox1.Enabled = False
         CheckBox1.Enabled = False
         CheckBox2.Enabled = False
-        btnAdd.Enabled = False
+        btnPreview.Enabled = False
         btnAdd1.Enabled = False
         txtlength.Enabled = False
         txtcolumn.Text = ""

@@ -39,7 +39,7 @@ Partial Class db_delete
         Me.btnAdvanced = New System.Windows.Forms.Button()
         Me.btnAdvanced2 = New System.Windows.Forms.Button()
         Me.TreeView1 = New System.Windows.Forms.TreeView()
-        Me.btnParser = New System.Windows.Forms.Button()
+        Me.btnClearAll = New System.Windows.Forms.Button()
         Me.TabControl1 = New System.Windows.Forms.TabControl()
         Me.TabPage1 = New System.Windows.Forms.TabPage()
         Me.lblMessage = New System.Windows.Forms.Label()
@@ -210,17 +210,17 @@ Partial Class db_delete
         Me.TreeView1.Size = New System.Drawing.Size(149, 117)
         Me.TreeView1.TabIndex = 32
         '
-        'btnParser
+        'btnClearAll
         '
-        Me.btnParser.Image = CType(resources.GetObject("btnParser.Image"), System.Drawing.Image)
-        Me.btnParser.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.btnParser.Location = New System.Drawing.Point(225, 391)
-        Me.btnParser.Name = "btnParser"
-        Me.btnParser.Size = New System.Drawing.Size(75, 25)
-        Me.btnParser.TabIndex = 33
-        Me.btnParser.Text = "Clear all"
-        Me.btnParser.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.btnParser.UseVisualStyleBackColor = True
+        Me.btnClearAll.Image = CType(resources.GetObject("btnClearAll.Image"), System.Drawing.Image)
+        Me.btnClearAll.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.btnClearAll.Location = New System.Drawing.Point(225, 391)
+        Me.btnClearAll.Name = "btnClearAll"
+        Me.btnClearAll.Size = New System.Drawing.Size(75, 25)
+        Me.btnClearAll.TabIndex = 33
+        Me.btnClearAll.Text = "Clear all"
+        Me.btnClearAll.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnClearAll.UseVisualStyleBackColor = True
         '
         'TabControl1
         '
@@ -288,7 +288,7 @@ Partial Class db_delete
         Me.BackColor = System.Drawing.Color.White
         Me.ClientSize = New System.Drawing.Size(398, 426)
         Me.Controls.Add(Me.TabControl1)
-        Me.Controls.Add(Me.btnParser)
+        Me.Controls.Add(Me.btnClearAll)
         Me.Controls.Add(Me.TreeView1)
         Me.Controls.Add(Me.btnAdvanced2)
         Me.Controls.Add(Me.btnAdvanced)
@@ -335,7 +335,7 @@ Partial Class db_delete
     Friend WithEvents btnAdvanced As System.Windows.Forms.Button
     Friend WithEvents btnAdvanced2 As System.Windows.Forms.Button
     Friend WithEvents TreeView1 As System.Windows.Forms.TreeView
-    Friend WithEvents btnParser As System.Windows.Forms.Button
+    Friend WithEvents btnClearAll As System.Windows.Forms.Button
     Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
     Friend WithEvents TabPage1 As System.Windows.Forms.TabPage
     Friend WithEvents TabPage2 As System.Windows.Forms.TabPage

@@ -47,7 +47,7 @@ Public Class db_delete
             MsgBox("Error refreshing databases" + vbNewLine + "Cause : " + ex.Message, vbExclamation, "Delete database info")
         End Try
     End Sub
-    Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
+    Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         Try
             If txtdatabase.Text <> "" Then
                 ' The DROP runs only after a non-empty name and a Yes answer.
@@ -139,7 +139,7 @@ Public Class db_delete
         End If
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExecute.Click
+    Private Sub btnExecute_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExecute.Click
         Try
             lblMessage.Visible = False
             Dim query As String
@@ -185,7 +185,7 @@ Public Class db_delete
         txtdatabase.Text = TreeView1.SelectedNode.Text
     End Sub
 
-    Private Sub btnParser_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnParser.Click
+    Private Sub btnClearAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearAll.Click
         RichTextBox1.Text = ""
         txtresult.Text = ""
     End Sub

@@ -149,7 +149,7 @@ Public Class db_new
         End Try
     End Sub
     '------------ start execute sql script -----------'
-    Private Sub Button1_Click_1(sender As System.Object, e As System.EventArgs) Handles btnExecute.Click
+    Private Sub btnExecute_Click(sender As System.Object, e As System.EventArgs) Handles btnExecute.Click
         Try
             lblMessage.Visible = False
             Dim currentserver As String = txthidesv.Text

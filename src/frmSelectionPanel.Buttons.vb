@@ -240,7 +240,7 @@ Partial Public Class frmSelectionPanel
 
         End Try
     End Sub
-    Private Sub txtTest_Delete(sender As Object, e As EventArgs) Handles txtTest.Click
+    Private Sub txtTest_Click(sender As Object, e As EventArgs) Handles txtTest.Click
         txtTest.Clear()
         txtTest.Font = New Font("Verdana", 9, FontStyle.Regular)
         txtTest.ForeColor = Color.Black

@@ -19,7 +19,7 @@ Partial Public Class frmSelectionPanel
         If VioletToolStripMenuItem.Checked = True Then
             OrangeToolStripMenuItem.Checked = False
             DefaultToolStripMenuItem.Checked = False
-            WhiteToolStripMenuItem.Checked = False
+            LightGrayToolStripMenuItem.Checked = False
             LightGreenToolStripMenuItem.Checked = False
             LightYellowToolStripMenuItem.Checked = False
             FloralWhiteToolStripMenuItem.Checked = False
@@ -35,7 +35,7 @@ Partial Public Class frmSelectionPanel
         ' Violet.
         If OrangeToolStripMenuItem.Checked = True Then
             DefaultToolStripMenuItem.Checked = False
-            WhiteToolStripMenuItem.Checked = False
+            LightGrayToolStripMenuItem.Checked = False
             LightGreenToolStripMenuItem.Checked = False
             LightYellowToolStripMenuItem.Checked = False
             FloralWhiteToolStripMenuItem.Checked = False
@@ -51,7 +51,7 @@ Partial Public Class frmSelectionPanel
     Private Sub check_backcolor(item As ToolStripMenuItem, backcolor As Color)
         Me.BackColor = backcolor
         If item.Checked = True Then
-            For Each other In {DefaultToolStripMenuItem, WhiteToolStripMenuItem, LightGreenToolStripMenuItem, LightYellowToolStripMenuItem, FloralWhiteToolStripMenuItem,
+            For Each other In {DefaultToolStripMenuItem, LightGrayToolStripMenuItem, LightGreenToolStripMenuItem, LightYellowToolStripMenuItem, FloralWhiteToolStripMenuItem,
                                LightBlueToolStripMenuItem, SkyBlueToolStripMenuItem, PinkToolStripMenuItem, DeepPinkToolStripMenuItem, VioletToolStripMenuItem, OrangeToolStripMenuItem}
                 If other IsNot item Then other.Checked = False
             Next
@@ -60,8 +60,8 @@ Partial Public Class frmSelectionPanel
     Private Sub DefaultToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DefaultToolStripMenuItem.Click
         check_backcolor(DefaultToolStripMenuItem, Color.White)
     End Sub
-    Private Sub WhiteToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles WhiteToolStripMenuItem.Click
-        check_backcolor(WhiteToolStripMenuItem, Color.LightGray)
+    Private Sub LightGrayToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LightGrayToolStripMenuItem.Click
+        check_backcolor(LightGrayToolStripMenuItem, Color.LightGray)
     End Sub
     Private Sub LightGreenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LightGreenToolStripMenuItem.Click
         check_backcolor(LightGreenToolStripMenuItem, Color.LightGreen)
@@ -197,7 +197,7 @@ Partial Public Class frmSelectionPanel
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub BackcolorRowToolStripMenuItem_Click_1(sender As Object, e As EventArgs) Handles BackcolorRowToolStripMenuItem.Click
+    Private Sub WordColorCellToolStripMenuItem_Click_1(sender As Object, e As EventArgs) Handles WordColorCellToolStripMenuItem.Click
         Try
             Select Case TabControl2.SelectedTab.Text
                 Case Is = "Table 1"
@@ -355,7 +355,7 @@ Partial Public Class frmSelectionPanel
     ''' <param name="sender"></param>
     ''' <param name="e"></param>
     ''' <remarks></remarks>
-    Private Sub RemoveRowsToolStripMenuItem_Click(sender As Object, e As EventArgs)
+    Private Sub AddOneRowToolStripMenuItem1_Click(sender As Object, e As EventArgs)
         Try
             ' Adds a row through the navigator's BindingSource, then renumbers so the new row
             ' shows its number.

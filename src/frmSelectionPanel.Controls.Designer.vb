@@ -20,7 +20,7 @@ Partial Class frmSelectionPanel
     Friend WithEvents PictureBox2 As System.Windows.Forms.PictureBox
     Friend WithEvents ToolsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents AdvancedToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents WhiteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LightGrayToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents LightGreenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents LightYellowToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents FloralWhiteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
@@ -109,7 +109,7 @@ Partial Class frmSelectionPanel
     Friend WithEvents ToolStripDropDownButton7 As System.Windows.Forms.ToolStripDropDownButton
     Friend WithEvents LoginToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents CreateWindowsAuthenticationToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents CreateWindowsAuthenticationToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CreateSqlAuthenticationToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents RoleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents CreateDatabaseRoleToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator34 As System.Windows.Forms.ToolStripSeparator
@@ -164,7 +164,7 @@ Partial Class frmSelectionPanel
     Friend WithEvents StatusStrip7 As System.Windows.Forms.StatusStrip
     Friend WithEvents ToolStripStatusLabel8 As System.Windows.Forms.ToolStripStatusLabel
     Friend WithEvents ToolStripDropDownButton4 As System.Windows.Forms.ToolStripSplitButton
-    Friend WithEvents RemoveRowsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AddOneRowToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents AddRowToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem8 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripComboBox9 As System.Windows.Forms.ToolStripComboBox
@@ -178,7 +178,7 @@ Partial Class frmSelectionPanel
     Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSplitButton1 As System.Windows.Forms.ToolStripSplitButton
     Friend WithEvents BackcolorCellToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents BackcolorRowToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents WordColorCellToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator37 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents BackcolorRowToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents WordColorRowToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
@@ -189,7 +189,7 @@ Partial Class frmSelectionPanel
     Friend WithEvents btnSearch As System.Windows.Forms.Button
     Friend WithEvents StatusStrip1 As System.Windows.Forms.StatusStrip
     Friend WithEvents ToolStripDropDownButton1 As System.Windows.Forms.ToolStripDropDownButton
-    Friend WithEvents SeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Top50ToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ColumnsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripComboBox5 As System.Windows.Forms.ToolStripComboBox
     Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
@@ -301,7 +301,7 @@ Partial Class frmSelectionPanel
     Friend WithEvents OpenToolStripButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents SaveToolStripButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents toolStripSeparator As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents PrintToolStripButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ExitToolStripButton As System.Windows.Forms.ToolStripButton
     Friend WithEvents Panel16 As System.Windows.Forms.Panel
     Friend WithEvents ToolStrip4 As System.Windows.Forms.ToolStrip
     Friend WithEvents ToolStripSplitButton4 As System.Windows.Forms.ToolStripSplitButton

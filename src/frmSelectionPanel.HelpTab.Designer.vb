@@ -299,7 +299,7 @@ Partial Class frmSelectionPanel
         '
         Me.ToolStrip3.Dock = System.Windows.Forms.DockStyle.None
         Me.ToolStrip3.GripStyle = System.Windows.Forms.ToolStripGripStyle.Hidden
-        Me.ToolStrip3.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewToolStripButton, Me.OpenToolStripButton, Me.SaveToolStripButton, Me.toolStripSeparator, Me.btnUpdatemenu, Me.PrintToolStripButton, Me.ToolStripDropDownButton3})
+        Me.ToolStrip3.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.NewToolStripButton, Me.OpenToolStripButton, Me.SaveToolStripButton, Me.toolStripSeparator, Me.btnUpdatemenu, Me.ExitToolStripButton, Me.ToolStripDropDownButton3})
         Me.ToolStrip3.Location = New System.Drawing.Point(5, 1)
         Me.ToolStrip3.Name = "ToolStrip3"
         Me.ToolStrip3.Size = New System.Drawing.Size(153, 25)
@@ -351,14 +351,14 @@ Partial Class frmSelectionPanel
         Me.btnUpdatemenu.Text = "Updates"
         Me.btnUpdatemenu.ToolTipText = "Check for updates"
         '
-        'PrintToolStripButton
+        'ExitToolStripButton
         '
-        Me.PrintToolStripButton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.PrintToolStripButton.Image = CType(resources.GetObject("PrintToolStripButton.Image"), System.Drawing.Image)
-        Me.PrintToolStripButton.ImageTransparentColor = System.Drawing.Color.Magenta
-        Me.PrintToolStripButton.Name = "PrintToolStripButton"
-        Me.PrintToolStripButton.Size = New System.Drawing.Size(23, 22)
-        Me.PrintToolStripButton.Text = "Exit"
+        Me.ExitToolStripButton.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
+        Me.ExitToolStripButton.Image = CType(resources.GetObject("ExitToolStripButton.Image"), System.Drawing.Image)
+        Me.ExitToolStripButton.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.ExitToolStripButton.Name = "ExitToolStripButton"
+        Me.ExitToolStripButton.Size = New System.Drawing.Size(23, 22)
+        Me.ExitToolStripButton.Text = "Exit"
         '
         'ToolStripDropDownButton3
         '

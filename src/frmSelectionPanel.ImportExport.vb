@@ -11,7 +11,7 @@ Partial Public Class frmSelectionPanel
         export_to_text_without(DirectCast(TabControl2.SelectedTab.Controls(0), DataGridView))
     End Sub
 
-    Private Sub PrintToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PrintToolStripButton.Click
+    Private Sub ExitToolStripButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripButton.Click
         End
     End Sub
 
@@ -401,7 +401,7 @@ Partial Public Class frmSelectionPanel
     ''' The header pair and the delimiter pair are each mutually exclusive, so at most one branch
     ''' matches. If either pair is left with no box checked, the message below is shown.
     ''' </summary>
-    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles btnImportCSV.Click
+    Private Sub btnImportCSV_Click(sender As Object, e As EventArgs) Handles btnImportCSV.Click
         Try
             ' The CSV and text buttons share these checkboxes. Their import routines differ only
             ' in the dialog filter, so a text file can be read with the comma option and a CSV
@@ -426,7 +426,7 @@ Partial Public Class frmSelectionPanel
        
     End Sub
 
-    Private Sub Button1_Click(sender As Object, e As EventArgs) Handles btnImportText.Click
+    Private Sub btnImportText_Click(sender As Object, e As EventArgs) Handles btnImportText.Click
         Try
             If cbHeaderImport.Checked = True AndAlso cbCommaImport.Checked = True Then
                 import_txt_comma_header()
@@ -451,25 +451,25 @@ Partial Public Class frmSelectionPanel
     ''' that box is now cleared, so the pair cannot loop. Clearing a box never checks its partner,
     ''' so both boxes can end up cleared. The three handlers below follow the same rule.
     ''' </summary>
-    Private Sub CheckBox1_CheckedChanged(sender As Object, e As EventArgs) Handles cbHeaderCol.CheckedChanged
+    Private Sub cbHeaderCol_CheckedChanged(sender As Object, e As EventArgs) Handles cbHeaderCol.CheckedChanged
         If cbHeaderCol.Checked = True Then
             cbWithoutHeader.Checked = False
         End If
     End Sub
 
-    Private Sub CheckBox2_CheckedChanged(sender As Object, e As EventArgs) Handles cbWithoutHeader.CheckedChanged
+    Private Sub cbWithoutHeader_CheckedChanged(sender As Object, e As EventArgs) Handles cbWithoutHeader.CheckedChanged
         If cbWithoutHeader.Checked = True Then
             cbHeaderCol.Checked = False
         End If
     End Sub
 
-    Private Sub CheckBox3_CheckedChanged(sender As Object, e As EventArgs) Handles cbPointImport.CheckedChanged
+    Private Sub cbPointImport_CheckedChanged(sender As Object, e As EventArgs) Handles cbPointImport.CheckedChanged
         If cbPointImport.Checked = True Then
             cbCommaImport.Checked = False
         End If
     End Sub
 
-    Private Sub CheckBox4_CheckedChanged(sender As Object, e As EventArgs) Handles cbCommaImport.CheckedChanged
+    Private Sub cbCommaImport_CheckedChanged(sender As Object, e As EventArgs) Handles cbCommaImport.CheckedChanged
         If cbCommaImport.Checked = True Then
             cbPointImport.Checked = False
         End If

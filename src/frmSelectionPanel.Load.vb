@@ -96,7 +96,7 @@ Partial Public Class frmSelectionPanel
 
 
         For Each iForm In My_Forms
-            AddHandler iForm.FormClosing, AddressOf _myCoolForms_FormClosing
+            AddHandler iForm.FormClosing, AddressOf frmSelectionPanel_FormClosing
         Next
 
         ' The integers are converted to strings for the picker, giving choices from 50 to 10000.
@@ -279,7 +279,7 @@ Partial Public Class frmSelectionPanel
     ''' Only the first matching branch runs. Ctrl+Alt combinations are tested before plain Ctrl
     ''' ones, so Ctrl+Alt+S reaches save_querytable rather than btnSave.
     ''' </summary>
-    Private Sub frmCustomerDetails_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
+    Private Sub frmSelectionPanel_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
 
         If e.Control AndAlso e.Alt AndAlso e.KeyCode = Keys.D1 Then
             Try

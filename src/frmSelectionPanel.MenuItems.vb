@@ -185,7 +185,7 @@ Partial Public Class frmSelectionPanel
         open_tsql()
 
     End Sub
-    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDonate.Click
+    Private Sub btnDonate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDonate.Click
         'Just send you to my donation page in my site
         Dim strurl As String = "http://www.vendor-site.example/p/donate.html"
         Process.Start(strurl)
@@ -198,12 +198,12 @@ Partial Public Class frmSelectionPanel
 
     End Sub
 
-    Private Sub Button2_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAbout.Click
+    Private Sub btnAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAbout.Click
         Dim x As New About
         x.ShowDialog(Me)
 
     End Sub
-    Private Sub Button1_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnELearning.Click
+    Private Sub btnELearning_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnELearning.Click
         Try
             add_brw()
         Catch ex As Exception
@@ -373,7 +373,7 @@ Partial Public Class frmSelectionPanel
 
     End Sub
 
-    Private Sub AddOneRowToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AddOneRowToolStripMenuItem.Click, RemoveRowsToolStripMenuItem.Click
+    Private Sub AddOneRowToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AddOneRowToolStripMenuItem.Click, AddOneRowToolStripMenuItem1.Click
 
         Try
             ' The navigator's add item is clicked so the new row goes through BindingNavigator1's
@@ -446,14 +446,14 @@ Partial Public Class frmSelectionPanel
     End Sub
 
     ''' <summary>
-    ''' Despite the handler name, this only flips PrintToolStripButton's visibility. It does not
+    ''' Despite the handler name, this only flips ExitToolStripButton's visibility. It does not
     ''' exit.
     ''' </summary>
     Private Sub ExitToolStripMenuItem_Click_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
-        If PrintToolStripButton.Visible = True Then
-            PrintToolStripButton.Visible = False
+        If ExitToolStripButton.Visible = True Then
+            ExitToolStripButton.Visible = False
         Else
-            PrintToolStripButton.Visible = True
+            ExitToolStripButton.Visible = True
 
         End If
 
@@ -529,7 +529,7 @@ Partial Public Class frmSelectionPanel
 
     End Sub
 
-    Private Sub Button1_Click_2(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnStop.Click
+    Private Sub btnStop_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnStop.Click
 
         CType(TabControl2.SelectedTab.Controls(0), WebBrowser).Stop()
         CType(TabControl2.SelectedTab.Controls(0), WebBrowser).ScriptErrorsSuppressed = True

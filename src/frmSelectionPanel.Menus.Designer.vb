@@ -12,7 +12,7 @@ Partial Class frmSelectionPanel
         Me.ToolsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.AdvancedToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.DefaultToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.WhiteToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.LightGrayToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.LightGreenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.LightYellowToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.FloralWhiteToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -150,7 +150,7 @@ Partial Class frmSelectionPanel
         Me.ToolStripDropDownButton7 = New System.Windows.Forms.ToolStripDropDownButton()
         Me.LoginToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.CreateWindowsAuthenticationToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.CreateWindowsAuthenticationToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
+        Me.CreateSqlAuthenticationToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.RoleToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.CreateDatabaseRoleToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator34 = New System.Windows.Forms.ToolStripSeparator()
@@ -232,7 +232,7 @@ Partial Class frmSelectionPanel
         Me.ToolStripMenuItem6 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSplitButton1 = New System.Windows.Forms.ToolStripSplitButton()
         Me.BackcolorCellToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.BackcolorRowToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.WordColorCellToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator37 = New System.Windows.Forms.ToolStripSeparator()
         Me.BackcolorRowToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
         Me.WordColorRowToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -240,7 +240,7 @@ Partial Class frmSelectionPanel
         Me.BackcolorGridToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.StatusStrip1 = New System.Windows.Forms.StatusStrip()
         Me.ToolStripDropDownButton1 = New System.Windows.Forms.ToolStripDropDownButton()
-        Me.SeToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.Top50ToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ColumnsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripComboBox5 = New System.Windows.Forms.ToolStripComboBox()
         Me.ToolStripSeparator10 = New System.Windows.Forms.ToolStripSeparator()
@@ -266,7 +266,7 @@ Partial Class frmSelectionPanel
         Me.StatusStrip7 = New System.Windows.Forms.StatusStrip()
         Me.ToolStripStatusLabel8 = New System.Windows.Forms.ToolStripStatusLabel()
         Me.ToolStripDropDownButton4 = New System.Windows.Forms.ToolStripSplitButton()
-        Me.RemoveRowsToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.AddOneRowToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.AddRowToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem8 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripComboBox9 = New System.Windows.Forms.ToolStripComboBox()
@@ -404,7 +404,7 @@ Partial Class frmSelectionPanel
         Me.SaveToolStripButton = New System.Windows.Forms.ToolStripButton()
         Me.toolStripSeparator = New System.Windows.Forms.ToolStripSeparator()
         Me.btnUpdatemenu = New System.Windows.Forms.ToolStripButton()
-        Me.PrintToolStripButton = New System.Windows.Forms.ToolStripButton()
+        Me.ExitToolStripButton = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripDropDownButton3 = New System.Windows.Forms.ToolStripDropDownButton()
         Me.NewTaskToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.OpenSavedQueryToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -510,7 +510,7 @@ Partial Class frmSelectionPanel
         '
         'AdvancedToolStripMenuItem
         '
-        Me.AdvancedToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DefaultToolStripMenuItem, Me.WhiteToolStripMenuItem, Me.LightGreenToolStripMenuItem, Me.LightYellowToolStripMenuItem, Me.FloralWhiteToolStripMenuItem, Me.LightBlueToolStripMenuItem, Me.SkyBlueToolStripMenuItem, Me.PinkToolStripMenuItem, Me.DeepPinkToolStripMenuItem, Me.VioletToolStripMenuItem, Me.OrangeToolStripMenuItem})
+        Me.AdvancedToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.DefaultToolStripMenuItem, Me.LightGrayToolStripMenuItem, Me.LightGreenToolStripMenuItem, Me.LightYellowToolStripMenuItem, Me.FloralWhiteToolStripMenuItem, Me.LightBlueToolStripMenuItem, Me.SkyBlueToolStripMenuItem, Me.PinkToolStripMenuItem, Me.DeepPinkToolStripMenuItem, Me.VioletToolStripMenuItem, Me.OrangeToolStripMenuItem})
         Me.AdvancedToolStripMenuItem.Image = CType(resources.GetObject("AdvancedToolStripMenuItem.Image"), System.Drawing.Image)
         Me.AdvancedToolStripMenuItem.Name = "AdvancedToolStripMenuItem"
         Me.AdvancedToolStripMenuItem.Size = New System.Drawing.Size(152, 22)
@@ -525,12 +525,12 @@ Partial Class frmSelectionPanel
         Me.DefaultToolStripMenuItem.Size = New System.Drawing.Size(139, 22)
         Me.DefaultToolStripMenuItem.Text = "Default"
         '
-        'WhiteToolStripMenuItem
+        'LightGrayToolStripMenuItem
         '
-        Me.WhiteToolStripMenuItem.CheckOnClick = True
-        Me.WhiteToolStripMenuItem.Name = "WhiteToolStripMenuItem"
-        Me.WhiteToolStripMenuItem.Size = New System.Drawing.Size(139, 22)
-        Me.WhiteToolStripMenuItem.Text = "Light Gray "
+        Me.LightGrayToolStripMenuItem.CheckOnClick = True
+        Me.LightGrayToolStripMenuItem.Name = "LightGrayToolStripMenuItem"
+        Me.LightGrayToolStripMenuItem.Size = New System.Drawing.Size(139, 22)
+        Me.LightGrayToolStripMenuItem.Text = "Light Gray "
         '
         'LightGreenToolStripMenuItem
         '

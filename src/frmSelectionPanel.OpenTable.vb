@@ -44,7 +44,7 @@ Partial Public Class frmSelectionPanel
     ''' The "Webpage" tab holds no grid rows, so it only gets the notice. Application.ExitThread
     ''' runs only when export is declined; after an export the close carries on without it.
     ''' </summary>
-    Private Sub _myCoolForms_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub frmSelectionPanel_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
         If TabControl2.SelectedTab.Text = "Webpage" Then
             MsgBox("ELRANEX SQL is closing ..." + ControlChars.NewLine + "Note: Only a tab page with records can be exported to Excel", MsgBoxStyle.Information, "EXIT -ELRANEX SQL Pro Plus")
         Else

@@ -675,7 +675,7 @@ Partial Class frmSelectionPanel
         '
         'LoginToolStripMenuItem
         '
-        Me.LoginToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CreateWindowsAuthenticationToolStripMenuItem, Me.CreateWindowsAuthenticationToolStripMenuItem1})
+        Me.LoginToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.CreateWindowsAuthenticationToolStripMenuItem, Me.CreateSqlAuthenticationToolStripMenuItem})
         Me.LoginToolStripMenuItem.Image = CType(resources.GetObject("LoginToolStripMenuItem.Image"), System.Drawing.Image)
         Me.LoginToolStripMenuItem.Name = "LoginToolStripMenuItem"
         Me.LoginToolStripMenuItem.Size = New System.Drawing.Size(165, 22)
@@ -688,12 +688,12 @@ Partial Class frmSelectionPanel
         Me.CreateWindowsAuthenticationToolStripMenuItem.Size = New System.Drawing.Size(242, 22)
         Me.CreateWindowsAuthenticationToolStripMenuItem.Text = "Create Windows Authentication"
         '
-        'CreateWindowsAuthenticationToolStripMenuItem1
+        'CreateSqlAuthenticationToolStripMenuItem
         '
-        Me.CreateWindowsAuthenticationToolStripMenuItem1.Image = CType(resources.GetObject("CreateWindowsAuthenticationToolStripMenuItem1.Image"), System.Drawing.Image)
-        Me.CreateWindowsAuthenticationToolStripMenuItem1.Name = "CreateWindowsAuthenticationToolStripMenuItem1"
-        Me.CreateWindowsAuthenticationToolStripMenuItem1.Size = New System.Drawing.Size(242, 22)
-        Me.CreateWindowsAuthenticationToolStripMenuItem1.Text = "Create SQL Authentication"
+        Me.CreateSqlAuthenticationToolStripMenuItem.Image = CType(resources.GetObject("CreateSqlAuthenticationToolStripMenuItem.Image"), System.Drawing.Image)
+        Me.CreateSqlAuthenticationToolStripMenuItem.Name = "CreateSqlAuthenticationToolStripMenuItem"
+        Me.CreateSqlAuthenticationToolStripMenuItem.Size = New System.Drawing.Size(242, 22)
+        Me.CreateSqlAuthenticationToolStripMenuItem.Text = "Create SQL Authentication"
         '
         'RoleToolStripMenuItem
         '

@@ -448,7 +448,7 @@ Partial Class frmSelectionPanel
         'ToolStripSplitButton1
         '
         Me.ToolStripSplitButton1.BackColor = System.Drawing.Color.White
-        Me.ToolStripSplitButton1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BackcolorCellToolStripMenuItem, Me.BackcolorRowToolStripMenuItem, Me.ToolStripSeparator37, Me.BackcolorRowToolStripMenuItem2, Me.WordColorRowToolStripMenuItem, Me.ToolStripSeparator36, Me.BackcolorGridToolStripMenuItem})
+        Me.ToolStripSplitButton1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.BackcolorCellToolStripMenuItem, Me.WordColorCellToolStripMenuItem, Me.ToolStripSeparator37, Me.BackcolorRowToolStripMenuItem2, Me.WordColorRowToolStripMenuItem, Me.ToolStripSeparator36, Me.BackcolorGridToolStripMenuItem})
         Me.ToolStripSplitButton1.ForeColor = System.Drawing.Color.DarkBlue
         Me.ToolStripSplitButton1.Image = CType(resources.GetObject("ToolStripSplitButton1.Image"), System.Drawing.Image)
         Me.ToolStripSplitButton1.ImageAlign = System.Drawing.ContentAlignment.TopCenter
@@ -465,11 +465,11 @@ Partial Class frmSelectionPanel
         Me.BackcolorCellToolStripMenuItem.Size = New System.Drawing.Size(163, 22)
         Me.BackcolorCellToolStripMenuItem.Text = "Backcolor cell"
         '
-        'BackcolorRowToolStripMenuItem
+        'WordColorCellToolStripMenuItem
         '
-        Me.BackcolorRowToolStripMenuItem.Name = "BackcolorRowToolStripMenuItem"
-        Me.BackcolorRowToolStripMenuItem.Size = New System.Drawing.Size(163, 22)
-        Me.BackcolorRowToolStripMenuItem.Text = "Word color cell"
+        Me.WordColorCellToolStripMenuItem.Name = "WordColorCellToolStripMenuItem"
+        Me.WordColorCellToolStripMenuItem.Size = New System.Drawing.Size(163, 22)
+        Me.WordColorCellToolStripMenuItem.Text = "Word color cell"
         '
         'ToolStripSeparator37
         '
@@ -515,7 +515,7 @@ Partial Class frmSelectionPanel
         'ToolStripDropDownButton1
         '
         Me.ToolStripDropDownButton1.BackColor = System.Drawing.Color.White
-        Me.ToolStripDropDownButton1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SeToolStripMenuItem, Me.ToolStripSeparator7, Me.Top100ToolStripMenuItem, Me.ToolStripSeparator12, Me.Top250ToolStripMenuItem, Me.ToolStripSeparator9, Me.Top1000ToolStripMenuItem})
+        Me.ToolStripDropDownButton1.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.Top50ToolStripMenuItem, Me.ToolStripSeparator7, Me.Top100ToolStripMenuItem, Me.ToolStripSeparator12, Me.Top250ToolStripMenuItem, Me.ToolStripSeparator9, Me.Top1000ToolStripMenuItem})
         Me.ToolStripDropDownButton1.ForeColor = System.Drawing.Color.DarkBlue
         Me.ToolStripDropDownButton1.Image = CType(resources.GetObject("ToolStripDropDownButton1.Image"), System.Drawing.Image)
         Me.ToolStripDropDownButton1.ImageAlign = System.Drawing.ContentAlignment.TopCenter
@@ -526,12 +526,12 @@ Partial Class frmSelectionPanel
         Me.ToolStripDropDownButton1.TextAlign = System.Drawing.ContentAlignment.BottomCenter
         Me.ToolStripDropDownButton1.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         '
-        'SeToolStripMenuItem
+        'Top50ToolStripMenuItem
         '
-        Me.SeToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ColumnsToolStripMenuItem, Me.ToolStripSeparator10, Me.AllToolStripMenuItem1})
-        Me.SeToolStripMenuItem.Name = "SeToolStripMenuItem"
-        Me.SeToolStripMenuItem.Size = New System.Drawing.Size(152, 22)
-        Me.SeToolStripMenuItem.Text = "Top 50"
+        Me.Top50ToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ColumnsToolStripMenuItem, Me.ToolStripSeparator10, Me.AllToolStripMenuItem1})
+        Me.Top50ToolStripMenuItem.Name = "Top50ToolStripMenuItem"
+        Me.Top50ToolStripMenuItem.Size = New System.Drawing.Size(152, 22)
+        Me.Top50ToolStripMenuItem.Text = "Top 50"
         '
         'ColumnsToolStripMenuItem
         '
@@ -687,7 +687,7 @@ Partial Class frmSelectionPanel
         'ToolStripDropDownButton4
         '
         Me.ToolStripDropDownButton4.BackColor = System.Drawing.Color.White
-        Me.ToolStripDropDownButton4.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.RemoveRowsToolStripMenuItem, Me.AddRowToolStripMenuItem, Me.ToolStripMenuItem8})
+        Me.ToolStripDropDownButton4.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.AddOneRowToolStripMenuItem1, Me.AddRowToolStripMenuItem, Me.ToolStripMenuItem8})
         Me.ToolStripDropDownButton4.ForeColor = System.Drawing.Color.DarkBlue
         Me.ToolStripDropDownButton4.Image = CType(resources.GetObject("ToolStripDropDownButton4.Image"), System.Drawing.Image)
         Me.ToolStripDropDownButton4.ImageAlign = System.Drawing.ContentAlignment.TopCenter
@@ -699,11 +699,11 @@ Partial Class frmSelectionPanel
         Me.ToolStripDropDownButton4.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageAboveText
         Me.ToolStripDropDownButton4.ToolTipText = "Add row to table "
         '
-        'RemoveRowsToolStripMenuItem
+        'AddOneRowToolStripMenuItem1
         '
-        Me.RemoveRowsToolStripMenuItem.Name = "RemoveRowsToolStripMenuItem"
-        Me.RemoveRowsToolStripMenuItem.Size = New System.Drawing.Size(200, 22)
-        Me.RemoveRowsToolStripMenuItem.Text = "Add one row"
+        Me.AddOneRowToolStripMenuItem1.Name = "AddOneRowToolStripMenuItem1"
+        Me.AddOneRowToolStripMenuItem1.Size = New System.Drawing.Size(200, 22)
+        Me.AddOneRowToolStripMenuItem1.Text = "Add one row"
         '
         'AddRowToolStripMenuItem
         '

@@ -253,7 +253,7 @@ Partial Public Class frmSelectionPanel
     ''' <summary>
     ''' Handles TextChanged, so the tab title follows every keystroke.
     ''' </summary>
-    Private Sub txtTabRename_Click(sender As Object, e As EventArgs) Handles txtTabRename.TextChanged
+    Private Sub txtTabRename_TextChanged(sender As Object, e As EventArgs) Handles txtTabRename.TextChanged
         TabControl2.SelectedTab.Text = txtTabRename.Text
     End Sub
 
@@ -283,7 +283,7 @@ Partial Public Class frmSelectionPanel
         RichTextBox1.Text = "CREATE LOGIN [$DomainName$\$UserName$] FROM WINDOWS"
     End Sub
 
-    Private Sub CreateWindowsAuthenticationToolStripMenuItem1_Click_1(sender As Object, e As EventArgs) Handles CreateWindowsAuthenticationToolStripMenuItem1.Click
+    Private Sub CreateSqlAuthenticationToolStripMenuItem_Click_1(sender As Object, e As EventArgs) Handles CreateSqlAuthenticationToolStripMenuItem.Click
         RichTextBox1.Text = "CREATE LOGIN $LoginName$ WITH PASSWORD = N'$Password_val$'"
     End Sub
 

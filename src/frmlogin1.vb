@@ -50,7 +50,7 @@ Public Class frmlogin1
 
         Me.Cursor = Cursors.Default
     End Sub
-    Private Sub _myCoolForms_FormClosing(sender As Object, e As FormClosingEventArgs)
+    Private Sub frmlogin1_FormClosing(sender As Object, e As FormClosingEventArgs)
         Application.ExitThread()
     End Sub
 
@@ -67,7 +67,7 @@ Public Class frmlogin1
     Private Sub frmlogin1_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Dim Forms As Form() = {Me}
         For Each F As Form In Forms
-            AddHandler F.FormClosing, AddressOf Me._myCoolForms_FormClosing
+            AddHandler F.FormClosing, AddressOf Me.frmlogin1_FormClosing
         Next
 
         btnAddDb.Enabled = True
@@ -540,7 +540,7 @@ Public Class frmlogin1
 
     End Sub
 
-    Private Sub btnAdd_Click(sender As System.Object, e As System.EventArgs) Handles btnAddDb.Click
+    Private Sub btnAddDb_Click(sender As System.Object, e As System.EventArgs) Handles btnAddDb.Click
         Dim newDatabaseForm As New db_new
         ' db_new reads its connection from NORVEDEX_Cnn.ini, which holds this login only once a database is picked.
         Dim csb As New SqlClient.SqlConnectionStringBuilder With {.DataSource = cboServer.Text, .IntegratedSecurity = CheckBox1.Checked, .UserID = txtuser.Text, .Password = txtpass.Text}

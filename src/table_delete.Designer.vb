@@ -31,7 +31,7 @@ Partial Class table_delete
         Me.txtservershow = New System.Windows.Forms.TextBox
         Me.Label3 = New System.Windows.Forms.Label
         Me.GroupBox2 = New System.Windows.Forms.GroupBox
-        Me.btnAdd = New System.Windows.Forms.Button
+        Me.btnDelete = New System.Windows.Forms.Button
         Me.Label1 = New System.Windows.Forms.Label
         Me.txttable = New System.Windows.Forms.TextBox
         Me.txtcnn = New System.Windows.Forms.TextBox
@@ -50,7 +50,7 @@ Partial Class table_delete
         Me.lblMessage = New System.Windows.Forms.Label
         Me.TabPage2 = New System.Windows.Forms.TabPage
         Me.txtresult = New System.Windows.Forms.TextBox
-        Me.btnParser = New System.Windows.Forms.Button
+        Me.btnClearAll = New System.Windows.Forms.Button
         Me.GroupBox1.SuspendLayout()
         Me.TabControl1.SuspendLayout()
         Me.TabPage1.SuspendLayout()
@@ -143,17 +143,17 @@ Partial Class table_delete
         Me.GroupBox2.TabIndex = 70
         Me.GroupBox2.TabStop = False
         '
-        'btnAdd
+        'btnDelete
         '
-        Me.btnAdd.Image = CType(resources.GetObject("btnAdd.Image"), System.Drawing.Image)
-        Me.btnAdd.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.btnAdd.Location = New System.Drawing.Point(144, 105)
-        Me.btnAdd.Name = "btnAdd"
-        Me.btnAdd.Size = New System.Drawing.Size(69, 24)
-        Me.btnAdd.TabIndex = 69
-        Me.btnAdd.Text = "Delete"
-        Me.btnAdd.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.btnAdd.UseVisualStyleBackColor = True
+        Me.btnDelete.Image = CType(resources.GetObject("btnDelete.Image"), System.Drawing.Image)
+        Me.btnDelete.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.btnDelete.Location = New System.Drawing.Point(144, 105)
+        Me.btnDelete.Name = "btnDelete"
+        Me.btnDelete.Size = New System.Drawing.Size(69, 24)
+        Me.btnDelete.TabIndex = 69
+        Me.btnDelete.Text = "Delete"
+        Me.btnDelete.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnDelete.UseVisualStyleBackColor = True
         '
         'Label1
         '
@@ -320,17 +320,17 @@ Partial Class table_delete
         Me.txtresult.Size = New System.Drawing.Size(363, 85)
         Me.txtresult.TabIndex = 0
         '
-        'btnParser
+        'btnClearAll
         '
-        Me.btnParser.Image = CType(resources.GetObject("btnParser.Image"), System.Drawing.Image)
-        Me.btnParser.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
-        Me.btnParser.Location = New System.Drawing.Point(222, 393)
-        Me.btnParser.Name = "btnParser"
-        Me.btnParser.Size = New System.Drawing.Size(74, 24)
-        Me.btnParser.TabIndex = 83
-        Me.btnParser.Text = "Clear All"
-        Me.btnParser.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
-        Me.btnParser.UseVisualStyleBackColor = True
+        Me.btnClearAll.Image = CType(resources.GetObject("btnClearAll.Image"), System.Drawing.Image)
+        Me.btnClearAll.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
+        Me.btnClearAll.Location = New System.Drawing.Point(222, 393)
+        Me.btnClearAll.Name = "btnClearAll"
+        Me.btnClearAll.Size = New System.Drawing.Size(74, 24)
+        Me.btnClearAll.TabIndex = 83
+        Me.btnClearAll.Text = "Clear All"
+        Me.btnClearAll.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.btnClearAll.UseVisualStyleBackColor = True
         '
         'table_delete
         '
@@ -338,7 +338,7 @@ Partial Class table_delete
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.BackColor = System.Drawing.Color.White
         Me.ClientSize = New System.Drawing.Size(398, 422)
-        Me.Controls.Add(Me.btnParser)
+        Me.Controls.Add(Me.btnClearAll)
         Me.Controls.Add(Me.TabControl1)
         Me.Controls.Add(Me.btnAdvanced2)
         Me.Controls.Add(Me.btnAdvanced)
@@ -350,7 +350,7 @@ Partial Class table_delete
         Me.Controls.Add(Me.txtcnn)
         Me.Controls.Add(Me.Label4)
         Me.Controls.Add(Me.GroupBox2)
-        Me.Controls.Add(Me.btnAdd)
+        Me.Controls.Add(Me.btnDelete)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.txttable)
         Me.Controls.Add(Me.GroupBox1)
@@ -380,7 +380,7 @@ Partial Class table_delete
     Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
-    Friend WithEvents btnAdd As System.Windows.Forms.Button
+    Friend WithEvents btnDelete As System.Windows.Forms.Button
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Friend WithEvents txttable As System.Windows.Forms.TextBox
     Friend WithEvents txtcnn As System.Windows.Forms.TextBox
@@ -398,7 +398,7 @@ Partial Class table_delete
     Friend WithEvents TabPage2 As System.Windows.Forms.TabPage
     Friend WithEvents txtresult As System.Windows.Forms.TextBox
     Friend WithEvents Label5 As System.Windows.Forms.Label
-    Friend WithEvents btnParser As System.Windows.Forms.Button
+    Friend WithEvents btnClearAll As System.Windows.Forms.Button
     Friend WithEvents RichTextBox1 As System.Windows.Forms.RichTextBox
     Friend WithEvents txtservershow As System.Windows.Forms.TextBox
     Friend WithEvents txtdbshow As System.Windows.Forms.TextBox

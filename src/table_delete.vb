@@ -131,7 +131,7 @@ Public Class table_delete
         End Try
     End Sub
 
-    Private Sub btnAdd_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAdd.Click
+    Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         Try
             If txttable.Text <> "" Then
                 Dim confirm As DialogResult = MessageBox.Show("Do you want to delete table '" & txttable.Text & "'?", "Delete table", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
@@ -157,7 +157,7 @@ Public Class table_delete
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles btnExecute.Click
+    Private Sub btnExecute_Click(ByVal sender As System.Object, ByVal e As EventArgs) Handles btnExecute.Click
         Try
             lblMessage.Visible = False
             Dim serName As String = txthidesv.Text
@@ -205,7 +205,7 @@ Public Class table_delete
         Me.txttable.Text = TreeView1.SelectedNode.Text
     End Sub
 
-    Private Sub btnParser_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnParser.Click
+    Private Sub btnClearAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearAll.Click
         txtresult.Text = ""
         RichTextBox1.Text = ""
     End Sub

@@ -101,7 +101,7 @@ Public Class DbDialogTests
                        Sub(d)
                            d.btnRefresh.PerformClick()
                            d.TreeView1.SelectedNode = d.TreeView1.Nodes(0).Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "t3")
-                           d.btnAdd.PerformClick()
+                           d.btnDelete.PerformClick()
                        End Sub)
                    Assert.Equal("Delete table info|Table 't3' was deleted", UI.LastMessage())
                End Sub)
@@ -143,7 +143,7 @@ Public Class DbDialogTests
                            d.txtcolumn.Text = "note"
                            d.ComboBox1.Text = "[nvarchar]"
                            d.txtlength.Text = "30"
-                           d.btnAdd.PerformClick()
+                           d.btnPreview.PerformClick()
                            d.btnAdd1.PerformClick()
                            d.btnExecute.PerformClick()
                            Assert.Equal("New table info|Column 'note' was updated", UI.LastMessage())
@@ -152,7 +152,7 @@ Public Class DbDialogTests
                            d.btnSelect.PerformClick()
                            d.btnRefresh.PerformClick()
                            d.TreeView1.SelectedNode = d.TreeView1.Nodes(0).Nodes.Cast(Of TreeNode).First(Function(n) n.Text = "note")
-                           d.btnAdd.PerformClick()
+                           d.btnPreview.PerformClick()
                            d.btnAdd1.PerformClick()
                            d.btnExecute.PerformClick()
                            Assert.Equal("New table info|Column 'note' was updated", UI.LastMessage())

@@ -83,7 +83,7 @@ Public Class DialogTests
         Maria.FreshDb("dg_status")
         UI.Run(Sub()
                    Dim main = Session.MainWindow("dg_status")
-                   InDialog(Of About)(main, "Button2_Click_1",
+                   InDialog(Of About)(main, "btnAbout_Click",
                        Sub(d) Assert.Matches("^Version \d+\.\d+\.\d+\.\d+$", d.lblVersion.Text))
                    InDialog(Of frmHello)(main, "ToolStripButton6_Click_1",
                        Sub(d)

@@ -99,7 +99,7 @@ Public Class EditAndImportTests
 
                    f.cbHeaderImport.Checked = True
                    f.cbCommaImport.Checked = True
-                   WithFile(f, "Button2_Click", csv)
+                   WithFile(f, "btnImportCSV_Click", csv)
                    Assert.Equal({"code", "label"}, Grid(f).Columns.Cast(Of DataGridViewColumn).Select(Function(c) c.HeaderText).ToArray())
                    Assert.Equal("7;seven|8;eight", Shown(Grid(f)))
                End Sub)
@@ -116,9 +116,9 @@ Public Class EditAndImportTests
         Maria.Exec(Db, "CREATE TABLE pair (a VARCHAR(30), b VARCHAR(30))")
         UI.Run(Sub()
                    Dim f = Opened("pair")
-                   For Each c In {(False, True, "Button1_Click", txt, "Column0|Column1", "7;se.ven|8;eight"),
-                                  (False, False, "Button1_Click", txt, "Column0|Column1", "7,se;ven|8,eight;"),
-                                  (True, False, "Button2_Click", csv, "a|b", "1,5;2")}
+                   For Each c In {(False, True, "btnImportText_Click", txt, "Column0|Column1", "7;se.ven|8;eight"),
+                                  (False, False, "btnImportText_Click", txt, "Column0|Column1", "7,se;ven|8,eight;"),
+                                  (True, False, "btnImportCSV_Click", csv, "a|b", "1,5;2")}
                        f.cbHeaderImport.Checked = c.Item1
                        f.cbWithoutHeaderImport.Checked = Not c.Item1
                        f.cbCommaImport.Checked = c.Item2
@@ -129,7 +129,7 @@ Public Class EditAndImportTests
                    Next
                    ' Unchecking leaves both boxes of a pair clear: neither job runs.
                    f.cbPointImport.Checked = False
-                   UI.CallPrivate(f, "Button2_Click", Nothing, EventArgs.Empty)
+                   UI.CallPrivate(f, "btnImportCSV_Click", Nothing, EventArgs.Empty)
                    Assert.Equal("Import info|Select at least two options", UI.LastMessage())
                    f.cbHeaderCol.Checked = False
                    f.cbWithoutHeader.Checked = False
@@ -198,7 +198,7 @@ Public Class EditAndImportTests
                    Dim f = Opened()
                    Dim g = Grid(f)
                    g.CurrentCell = g(1, 0)
-                   UI.CallPrivate(f, "frmCustomerDetails_KeyDown", f, New KeyEventArgs(Keys.Control Or Keys.C))
+                   UI.CallPrivate(f, "frmSelectionPanel_KeyDown", f, New KeyEventArgs(Keys.Control Or Keys.C))
                    Assert.Equal("apple", Clipboard.GetText())
                    g.CurrentCell = g(1, 1)
                    ' The cell menu's handler, as its ItemClicked calls it (Mono's PerformClick does not raise ItemClicked).
@@ -228,7 +228,7 @@ Public Class EditAndImportTests
                    UI.CallPrivate(f, "contextmenu_click", f.ContenuData, New ToolStripItemClickedEventArgs(f.cmsPaste))
                    Assert.Equal({"kiwi", "lime", "cherry"}, g.Rows.Cast(Of DataGridViewRow).Take(3).Select(Function(r) CStr(r.Cells(1).Value)).ToArray())
                    g.CurrentCell = g(1, 2)
-                   UI.CallPrivate(f, "frmCustomerDetails_KeyDown", f, New KeyEventArgs(Keys.Control Or Keys.V))
+                   UI.CallPrivate(f, "frmSelectionPanel_KeyDown", f, New KeyEventArgs(Keys.Control Or Keys.V))
                    Assert.Equal({"kiwi", "lime", "kiwi", "lime"}, CType(g.DataSource, BindingSource).Cast(Of DataRowView).Select(Function(r) r("name").ToString).ToArray())
                End Sub)
     End Sub
@@ -271,7 +271,7 @@ Public Class EditAndImportTests
                    f.BackcolorCellToolStripMenuItem.PerformClick()
                    UI.Pump() ' lets the kit see the reused dialog close
                    f.ColorDialog1.Color = Color.Blue
-                   f.BackcolorRowToolStripMenuItem.PerformClick()
+                   f.WordColorCellToolStripMenuItem.PerformClick()
                    f.FontDialog1.Font = New Font("Courier New", 12)
                    f.ToolStripMenuItem5.PerformClick()
                    ' Font row twice on another row, a style and size picked in the dialog each time;

@@ -81,7 +81,7 @@ Public Class GridTests
         UI.Run(Sub()
                    Dim f = Opened()
                    Dim g = Grid(f)
-                   f.RemoveRowsToolStripMenuItem.PerformClick()
+                   f.AddOneRowToolStripMenuItem1.PerformClick()
                    Assert.Equal(New Point(0, 5), g.CurrentCellAddress)
                    TypeIn(g, 0, 5, "6")
                    Key(g, Keys.Tab)

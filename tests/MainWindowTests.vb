@@ -53,7 +53,7 @@ Public Class MainWindowTests
         MakeDb()
         UI.Run(Sub()
                    Dim f = Session.MainWindow("p3_main")
-                   UI.CallPrivate(f, "frmCustomerDetails_KeyDown", f, New KeyEventArgs(Keys.F1))
+                   UI.CallPrivate(f, "frmSelectionPanel_KeyDown", f, New KeyEventArgs(Keys.F1))
                    Assert.IsType(Of WebBrowser)(f.TabControl2.SelectedTab.Controls(0))
                    f.ToolStripButton1.PerformClick()
                    Assert.False(f.TreeView1.Visible)
