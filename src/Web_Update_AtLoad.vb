@@ -14,7 +14,7 @@ Module Web_Update_AtLoad
     Sub Main()
         Try
             If New Version(update_lines()(0).Trim) > My.Application.Info.Version Then
-                Application.OpenForms.OfType(Of frmSelectionPanel).Last.btn.Visible = True
+                Application.OpenForms.OfType(Of frmSelectionPanel).Last.UpdateButton.Visible = True
             End If
         Catch ex As Exception
         End Try

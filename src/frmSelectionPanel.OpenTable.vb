@@ -19,7 +19,7 @@ Partial Public Class frmSelectionPanel
     ''' Assigning through this setter also moves any Handles-clause handlers of btnUpdate onto the
     ''' new button, because the field is declared WithEvents.
     ''' </summary>
-    Public Property btn() As System.Windows.Forms.Button
+    Public Property UpdateButton() As System.Windows.Forms.Button
         Get
             Return btnUpdate
         End Get

@@ -14,7 +14,7 @@ Public Class frmlogin1
     End Function
 
     '+++++++++++++++++++++++++DRIVER DB LISTLOAD+++++++++++++
-    Public Property addtocbo As ComboBox
+    Public Property ServerCombo As ComboBox
         Get
             Return cboServer
         End Get

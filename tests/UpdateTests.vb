@@ -16,8 +16,8 @@ Public Class UpdateTests
                    ' The check runs when the main window loads the table opened last.
                    Session.OpenTable(Session.MainWindow("up_newer"), "t")
                    Dim main = Session.MainWindow("up_newer")
-                   Assert.True(main.btn.Visible)
-                   main.btn.PerformClick()
+                   Assert.True(main.UpdateButton.Visible)
+                   main.UpdateButton.PerformClick()
                    Assert.Equal("Update info|A new version 99.1 is available" & vbNewLine & "Get it from : http://localhost/get", UI.LastMessage())
                End Sub)
     End Sub
@@ -29,7 +29,7 @@ Public Class UpdateTests
         UI.Run(Sub()
                    Session.OpenTable(Session.MainWindow("up_older"), "t")
                    Dim main = Session.MainWindow("up_older")
-                   Assert.False(main.btn.Visible)
+                   Assert.False(main.UpdateButton.Visible)
                    Web_update.Main()
                    Assert.StartsWith("Update info|The program is up to date", UI.LastMessage())
                End Sub)
